@@ -1,0 +1,6 @@
+''' <summary>
+''' Help text and layout live entirely in the designer partial class.
+''' </summary>
+Public Class HelpCombinePiles
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents btn_担当者M_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_担当者M_貼り付け As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_担当者M_行挿入 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_担当者M_行削除 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_担当者M_行追加 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_CF柱状_並べ替え As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmn_CF柱状_読込先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_CF柱状_読込先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_CF柱状_保存先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_CF柱状_保存先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_CF鋼管_読込先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_CF鋼管_読込先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_CF鋼管_保存先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_CF鋼管_保存先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_メモリ柱状_読込先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_メモリ柱状_読込先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_メモリ柱状_保存先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_メモリ柱状_保存先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_メモリ鋼管_読込先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_メモリ鋼管_読込先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_メモリ鋼管_保存先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_メモリ鋼管_保存先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tol_CF鋼管 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_CF鋼管_表示 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF鋼管_DB保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_CF鋼管_読込先 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF鋼管_カード情報 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF鋼管_エラー一覧 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_CF鋼管_並べ替え As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DateTextBox3 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents DateTextBox4 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Sheet3 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents btn_CF柱状_フォーマット As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF鋼管_フォーマット As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txt_CF柱状_現場No As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents btn_CF柱状_検索 As System.Windows.Forms.Button
+    Friend WithEvents cmn_杭一覧 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_杭一覧_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_現場検索 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_現場検索_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_杭一覧_印刷 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmn_担当者M As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_担当者M_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_担当者M_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu_担当者M_行追加 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_担当者M_行挿入 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_担当者M_行削除 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnl_現場検索 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents pnl_CF柱状 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents pnl_CF鋼管 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents tol_メモリ柱状 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_メモリ柱状_表示 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_DB保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_クリア As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_メモリ柱状_並べ替え As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_読込先 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_カード情報 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_エラー一覧 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_メモリ柱状_フォーマット As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnl_メモリ柱状 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents txt_メモリ柱状_現場No As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents btn_メモリ柱状_検索 As System.Windows.Forms.Button
+    Friend WithEvents txt_メモリ柱状_備考 As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents cbo_メモリ柱状_担当者名 As TELVOTOR.LanriVik.Control.SuperComboBox
+    Friend WithEvents txt_メモリ柱状_住所 As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents txt_メモリ柱状_現場名 As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents txt_メモリ柱状_施工終了日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents txt_メモリ柱状_施工開始日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btn_メモリ柱状_住所 As System.Windows.Forms.Button
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,52 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents btn_メモリ鋼管_カード情報 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ鋼管_エラー一覧 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_メモリ鋼管_フォーマット As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_取り出し As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ鋼管_取り出し As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnu_メモリ柱状_読込先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_CF柱状_読込先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_CF柱状_保存先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_メモリ柱状_保存先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_CF鋼管_読込先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_CF鋼管_保存先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_メモリ鋼管_読込先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_メモリ鋼管_保存先_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_担当者M_クリア As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_現場検索_削除 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlp_現場検索 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_現場検索_上 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_現場検索_検索条件 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+    Friend WithEvents sht_現場一覧 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents SuperLabel2 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents tlp_CF柱状 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_CF柱状_上 As System.Windows.Forms.Panel
+    Friend WithEvents SuperLabel5 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents Panel21 As System.Windows.Forms.Panel
+    Friend WithEvents tlp_メモリ柱状 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_メモリ柱状_上 As System.Windows.Forms.Panel
+    Friend WithEvents SuperLabel11 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents Panel23 As System.Windows.Forms.Panel
+    Friend WithEvents tlp_CF鋼管 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_CF鋼管_上 As System.Windows.Forms.Panel
+    Friend WithEvents SuperLabel8 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents Panel25 As System.Windows.Forms.Panel
+    Friend WithEvents tlp_メモリ鋼管 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_メモリ鋼管_上 As System.Windows.Forms.Panel
+    Friend WithEvents SuperLabel14 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents Panel27 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents txt_CF柱状_配合比 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents txt_CF柱状_セメント比重 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txt_メモリ柱状_配合比 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txt_メモリ柱状_セメント比重 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents txt_CF鋼管_配合比 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents txt_CF鋼管_セメント比重 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents txt_メモリ鋼管_配合比 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents txt_メモリ鋼管_セメント比重 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents NumberTextBox1 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents tlt_Main As System.Windows.Forms.ToolTip
+    Friend WithEvents tlp_メモリ鋼管_移動 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_メモリ鋼管_移動 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents tlp_メモリ柱状_移動 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_メモリ柱状_移動 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents tlp_CF鋼管_移動 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_CF鋼管_移動 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents tlp_CF柱状_移動 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_CF柱状_移動 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents btn_CF柱状_データ形式 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF鋼管_データ形式 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ柱状_データ形式 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_メモリ鋼管_データ形式 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tim_更新通知 As System.Windows.Forms.Timer
+    Friend WithEvents mnu_現場検索_現場データを開く As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu_現場検索_追記_CF柱状 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_現場検索_追記_CF鋼管 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_現場検索_追記_メモリ柱状 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_現場検索_追記_メモリ鋼管 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_CF柱状_現場no As System.Windows.Forms.Button
+    Friend WithEvents btn_CF鋼管_現場no As System.Windows.Forms.Button
+    Friend WithEvents btn_メモリ柱状_現場no As System.Windows.Forms.Button
+    Friend WithEvents btn_メモリ鋼管_現場no As System.Windows.Forms.Button
+    Friend WithEvents btn_杭一覧_追記 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents mnu_杭一覧_追記_CF柱状 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_杭一覧_追記_CF鋼管 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_杭一覧_追記_メモリ柱状 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_杭一覧_追記_メモリ鋼管 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_メモリ柱状_ダンプ As System.Windows.Forms.ToolStripButton
+End Class

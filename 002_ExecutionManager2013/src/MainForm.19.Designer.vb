@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents SuperLabel26 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents Panel41 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel16 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents SuperPanel7 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents Button31 As System.Windows.Forms.Button
+    Friend WithEvents Button32 As System.Windows.Forms.Button
+    Friend WithEvents Button33 As System.Windows.Forms.Button
+    Friend WithEvents Panel42 As System.Windows.Forms.Panel
+    Friend WithEvents Sheet10 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents SuperLabel27 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents mnu_杭一覧_追記_GIタッチパネル As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ram_Main As C1.Win.C1Ribbon.RibbonApplicationMenu
+    Friend WithEvents RibbonConfigToolBar1 As C1.Win.C1Ribbon.RibbonConfigToolBar
+    Friend WithEvents RibbonQat1 As C1.Win.C1Ribbon.RibbonQat
+    Friend WithEvents rtab_ファイル As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents rgrp_終了 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_終了 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rtab_ツール As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents rgrp_設定 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_設定 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rtab_ヘルプ As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents rgrp_操作手順 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_チュートリアル As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rbtn_マニュアル As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rgrp_サポート As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_最新版のダウンロード As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rbtn_サポートホームページ As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rbtn_Webお問い合わせ As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rbtn_リモートサポート As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rgrp_バージョン情報 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_バージョン情報 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rgrp_データ形式 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_データ形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents dtbc_Main As C1.Win.C1Command.C1DockingTab
+    Friend WithEvents dtab_現場検索 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtab_杭一覧 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtab_GIタッチパネルデータ読込 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtbc_柱状_CFカード読込 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtbc_鋼管_CFカード読込 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtbc_柱状_RS232メモリーカード読込 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtbc_鋼管_RS232メモリーカード読込 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents dtbc_担当者登録 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents RibbonSeparator2 As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents RibbonSeparator4 As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents rbtn_side_終了 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rgrp_データベース As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_圧縮 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents RibbonSeparator6 As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents rbnt_全現場消去 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents sts_Main As C1.Win.C1Ribbon.C1StatusBar
+    Friend WithEvents stlbl_データ形式 As C1.Win.C1Ribbon.RibbonLabel
+    Friend WithEvents stprg_進捗 As C1.Win.C1Ribbon.RibbonProgressBar
+End Class

@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents stlbl_日付 As C1.Win.C1Ribbon.RibbonLabel
+    Friend WithEvents stlbl_時刻 As C1.Win.C1Ribbon.RibbonLabel
+    Friend WithEvents RibbonSeparator1 As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents stlbl_メッセージ As C1.Win.C1Ribbon.RibbonLabel
+    Friend WithEvents rgrp_施工条件登録 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_施工条件登録 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents cmn_タッチパネル_読込先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_タッチパネル_読込先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_タッチパネル_読込先_貼付 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_タッチパネル_保存先 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_タッチパネル_保存先_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_タッチパネル_保存先_貼付 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents rgrp_自動運転ツール As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbtn_自動運転ツール As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents btn_杭一覧_XL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_インポート_2013形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents RibbonSeparator3 As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents btn_インポート_2007形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents btn_インポート_旧形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents btn_インポート_旧形式_単一現場 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rgrp_エクスポート As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents btn_エクスポート_2013形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents RibbonSeparator7 As C1.Win.C1Ribbon.RibbonSeparator
+    Friend WithEvents btn_エクスポート2007形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents btn_エクスポート_旧形式 As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents rgrp_空白 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rgrp_インポート As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents rbn_Main As C1.Win.C1Ribbon.C1Ribbon
+    Friend WithEvents pnl_杭一覧 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents pnl_杭一覧_杭一覧 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents tlp_杭一覧 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_杭一覧_上 As System.Windows.Forms.Panel
+    Friend WithEvents nud_杭一覧_羽根枚数 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btn_杭一覧_現場no As System.Windows.Forms.Button
+    Friend WithEvents txt_杭一覧_配合比 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_セメント比重 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents btn_杭一覧_住所 As System.Windows.Forms.Button
+    Friend WithEvents txt_杭一覧_備考 As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents SuperLabel4 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents cbo_杭一覧_担当者名 As TELVOTOR.LanriVik.Control.SuperComboBox
+    Friend WithEvents txt_杭一覧_住所 As TELVOTOR.LanriVik.Control.SuperTextBox
+End Class

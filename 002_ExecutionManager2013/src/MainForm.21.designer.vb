@@ -1,0 +1,54 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_現場名 As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_現場No As TELVOTOR.LanriVik.Control.SuperTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_施工開始日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents txt_杭一覧_施工終了日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents btn_現場_検索 As System.Windows.Forms.Button
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Friend WithEvents tlp_杭一覧_杭一覧 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Friend WithEvents sht_杭一覧 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnl_杭一覧_日付範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents cbo_杭一覧_日付終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_杭一覧_日付開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents rdo_杭一覧_日付_範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_杭一覧_日付_全て As System.Windows.Forms.RadioButton
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents btn_杭一覧_並べ替え2 As System.Windows.Forms.Button
+    Friend WithEvents btn_杭一覧_項目設定2 As System.Windows.Forms.Button
+    Friend WithEvents btn_杭一覧_印刷可否反転 As System.Windows.Forms.Button
+    Friend WithEvents btn_杭一覧_杭一覧行削除2 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox杭一覧_優先順位 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdo_杭一覧_編集済み優先 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_杭一覧_未編集優先 As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_杭一覧2 As System.Windows.Forms.Panel
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents pnl_杭一覧_固化材使用量 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_杭一覧_固化材使用量_単位 As System.Windows.Forms.Label
+    Friend WithEvents lbl_杭一覧_固化材使用量 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_固化材使用量 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents pnl_杭一覧_トータル流量 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_杭一覧_トータル流量 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_トータル流量 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_杭一覧_トータル流量_単位 As System.Windows.Forms.Label
+    Friend WithEvents pnl_杭一覧_杭総延長 As System.Windows.Forms.Panel
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents txt_杭一覧_杭総延長 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents SuperLabel3 As TELVOTOR.LanriVik.Control.SuperLabel
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu_杭一覧_下セル連続コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dtbc_機種登録 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents sht_機種M As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents tol_機種M As System.Windows.Forms.ToolStrip
+End Class

@@ -1,0 +1,53 @@
+Partial Class MainForm
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents timer_Watch As System.Windows.Forms.Timer
+    Friend WithEvents tol_現場検索 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_現場検索_検索 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_現場検索_住所 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tol_杭一覧 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tol_CF柱状 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_CF柱状_住所 As System.Windows.Forms.Button
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents sht_CF柱状_読込 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents btn_CF柱状_全削除 As System.Windows.Forms.Button
+    Friend WithEvents btn_CF柱状_削除 As System.Windows.Forms.Button
+    Friend WithEvents btn_CF柱状_全追加 As System.Windows.Forms.Button
+    Friend WithEvents btn_CF柱状_追加 As System.Windows.Forms.Button
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents sht_CF柱状_保存 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents btn_CF柱状_読込先 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF柱状_DB保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents iml_Tab As System.Windows.Forms.ImageList
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents toolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_杭一覧_現場データ削除 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_杭一覧_杭一覧行削除 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF柱状_表示 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_CF柱状_カード情報 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_CF柱状_エラー一覧 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_杭一覧_項目設定 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_現場検索_クリア As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txt_現場検索_施工開始日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents txt_現場検索_施工終了日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents txt_CF柱状_施工終了日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents txt_CF柱状_施工開始日 As TELVOTOR.LanriVik.Control.DateTextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btn_杭一覧_保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tol_担当者M As System.Windows.Forms.ToolStrip
+    Friend WithEvents sht_担当者M As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents btn_担当者M_保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,52 @@
+Partial Class PileForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents spl_施工 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tol_施工_データ As System.Windows.Forms.ToolStrip
+    Friend WithEvents pic_施工 As System.Windows.Forms.PictureBox
+    Friend WithEvents sht_施工 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents btn_施工_データ_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_データ_貼り付け As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tolsep_施工データ_1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmn_施工_データ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_データ_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_データ_貼り付け As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txt_現場名 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents grp_施工_データ_表示深度間隔 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents num_施工_データ_表示深度間隔 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grp_施工_データ_施工種別 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdo_施工_鋼管 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txt_担当者名 As System.Windows.Forms.TextBox
+    Friend WithEvents tolsep_施工データ_2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_施工_行追加 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_行挿入 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_行削除 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu_行追加 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_行挿入 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_行削除 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_施工_グラフ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_グラフ_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tol_Main As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_Up As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_Down As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_データ表示 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_グラフ表示 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_グラフとデータ表示 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_項目 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_印刷 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmn_施工_データ_読取 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_データ_読取_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grp_施工_データ_区間指定 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents num_施工_データ_区間指定間隔 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents mnu_グラフ_ファイル出力 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlp_データ As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnl_データ As System.Windows.Forms.Panel
+    Friend WithEvents chk_施工_データ_表示深度間隔 As System.Windows.Forms.CheckBox
+End Class

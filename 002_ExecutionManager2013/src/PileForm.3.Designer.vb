@@ -1,0 +1,55 @@
+Partial Class PileForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rdo_施工_データ_0m基準 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_施工_データ_開始位置基準 As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_施工_旧データ入出力 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents mnu_施工_旧施工管理システム編集データ形式で出力 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_施工_旧施工管理システム編集データ形式で入力 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tolsep_施工データ_3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents chk_施工_グラフ選択点 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_施工_上 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents sts_Main As System.Windows.Forms.StatusStrip
+    Friend WithEvents stlbl_メッセージ As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents stprg_進捗 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents tol_施工_グラフ As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_施工_グラフ_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_グラフ_出力 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbc_main As System.Windows.Forms.TabControl
+    Friend WithEvents tab_施工 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_区間 As System.Windows.Forms.TabPage
+    Friend WithEvents spl_区間 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pnl_区間_上 As System.Windows.Forms.Panel
+    Friend WithEvents tol_区間_データ As System.Windows.Forms.ToolStrip
+    Friend WithEvents pnl_区間_下 As System.Windows.Forms.Panel
+    Friend WithEvents tol_区間_グラフ As System.Windows.Forms.ToolStrip
+    Friend WithEvents sht_区間 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents pic_区間 As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_区間_データ_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_区間_グラフ_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_区間_グラフ_出力 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents cmn_区間_グラフ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_区間_グラフ_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_区間_グラフ_出力 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chk_施工_データ_深度頂点 As System.Windows.Forms.CheckBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btn_施工_データ_頂点表示設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_Excel連携 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_データ編集開始 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tab_階層 As System.Windows.Forms.TabPage
+    Friend WithEvents spl_階層 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents tol_階層_データ As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_階層_データ_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tol_階層_グラフ As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_階層_グラフ_コピー As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_階層_グラフ_出力 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents sht_階層 As GrapeCity.Win.ElTabelleSheet.Sheet
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+End Class

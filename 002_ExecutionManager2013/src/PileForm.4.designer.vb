@@ -1,0 +1,52 @@
+Partial Class PileForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pic_階層 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmn_階層_グラフ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_階層_グラフ_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_階層_グラフ_出力 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cbo_階層_グラフ_ズーム As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents num_施工_データ_深度間隔_対象外_cm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chk_施工_データ_深度間隔_対象外 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_施工_データ_元CSVデータ生成 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工_データ_最大値_圧入力 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents txt_施工_データ_最大値_回転トルク As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents txt_施工_データ_最大値_積算回転数 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents txt_施工_データ_最大値_積算流量 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents txt_施工_データ_最大値_深度 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents btn_施工_データ_最大値_深度 As System.Windows.Forms.Button
+    Friend WithEvents btn_施工_データ_最大値_積算流量 As System.Windows.Forms.Button
+    Friend WithEvents btn_施工_データ_最大値_積算回転数 As System.Windows.Forms.Button
+    Friend WithEvents btn_施工_データ_最大値_回転トルク As System.Windows.Forms.Button
+    Friend WithEvents btn_施工_データ_最大値_圧入力 As System.Windows.Forms.Button
+    Friend WithEvents chk_施工_任意データ As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工_開始終了データ As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_施工_時間一括 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlp_保存 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btn_施工_データ_未編集保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_施工データを保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lbl_区間_空掘長 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txt_区間_空掘長 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents lbl_区間_cm As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cmn_区間_データ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_区間_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_区間_貼付 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmn_階層_データ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnu_階層_コピー As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu_階層_貼付 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_閉じる As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btn_施工_指定間隔_背景色 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btn_施工_指定間隔_クリア As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tab_杭打設結果表 As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,61 @@
+Partial Class PileRepSettingsForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents cbo_階層_グラフ_グラフ種類 As TELVOTOR.LanriVik.Control.SuperComboBox
+    Friend WithEvents lbl_階層_グラフ_ラベル枠色 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_ヘッダーゼロ埋め As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents pnl_データ_最大値_電流 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_太字_電流 As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_データ_最大値_色_電流 As System.Windows.Forms.Label
+    Friend WithEvents chk_データ_最大値_電流 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工データ_電流 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最小値_電流 As System.Windows.Forms.Panel
+    Friend WithEvents txt_施工データ_最小値_電流 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents grp_施工グラフ_電流 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_施工グラフ_最大値_電流 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_施工グラフ_フォント_電流 As System.Windows.Forms.Button
+    Friend WithEvents cbo_施工グラフ_最大値_電流 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_線種_電流 As TELVOTOR.LanriVik.Control.SuperComboBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_電流 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_電流 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_電流 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_電流 As System.Windows.Forms.CheckBox
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents chk_階層_グラフ_列_積算羽根切 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_積算流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_圧入力 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_回転トルク As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_ｾﾒﾝﾄ比重 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_羽根枚数 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_WC As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_改良径 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_号棟杭番のゼロ埋め As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_施工時間 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_階層_グラフ_ヘッダー_フォント As System.Windows.Forms.Button
+    Friend WithEvents chk_階層_グラフ_ヘッダー_施工日時 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_杭番 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_号棟 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_担当 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_ヘッダー_現場 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_階層_グラフ_ヘッダー_施工日時 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdo_階層_グラフ_ヘッダー_日付のみ As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_階層_グラフ_ヘッダー_日付と時間 As System.Windows.Forms.RadioButton
+    Friend WithEvents chk_階層_グラフ_列_添加量 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_階層 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents cbo_区間グラフ_小数点桁数 As TELVOTOR.LanriVik.Control.SuperComboBox
+    Friend WithEvents chk_区間グラフ_小数点表示 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_区間グラフ_小数点桁数 As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_階層グラフ_小数点桁数 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class PileRepSettingsForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chk_施工グラフ_深度 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_施工グラフ_深度 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_施工グラフ_表示色_深度 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_印刷色_深度 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_深度 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents grp_施工グラフ_フィード速度 As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_施工グラフ_瞬時流量 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_瞬時流量 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_瞬時流量 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_瞬時流量 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_瞬時流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_フィード速度 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_フィード速度 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_フィード速度 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_フィード速度 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_施工グラフ_積算流量 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_積算流量 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_積算流量 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_積算流量 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_積算流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_施工グラフ_回転数 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_回転数 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_回転数 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_回転数 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_施工グラフ_積算回転数 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_積算回転数 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_積算回転数 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_積算回転数 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_積算回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_施工グラフ_回転トルク As System.Windows.Forms.GroupBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_回転トルク As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_回転トルク As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_回転トルク As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_回転トルク As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_施工グラフ_圧入力 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txt_施工グラフ_線幅_圧入力 As TELVOTOR.LanriVik.Control.NumberTextBox
+    Friend WithEvents lbl_施工グラフ_印刷色_圧入力 As System.Windows.Forms.Label
+    Friend WithEvents lbl_施工グラフ_表示色_圧入力 As System.Windows.Forms.Label
+    Friend WithEvents chk_施工グラフ_圧入力 As System.Windows.Forms.CheckBox
+End Class

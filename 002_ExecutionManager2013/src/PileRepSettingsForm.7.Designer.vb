@@ -1,0 +1,67 @@
+Partial Class PileRepSettingsForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rdo_施工グラフ_日付のみ As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_施工グラフ_日付と時間 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_グラフ_背景色 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_施工グラフ_背景色 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdo_施工グラフ_個別表示 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_施工グラフ_集約表示 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_施工グラフ_担当 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_現場 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_施工時間 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_施工日時 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_杭番 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_号棟 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_施工グラフ_フォント_フッター As System.Windows.Forms.Button
+    Friend WithEvents btn_施工グラフ_フォント_ヘッダー As System.Windows.Forms.Button
+    Friend WithEvents fnd_main As System.Windows.Forms.FontDialog
+    Friend WithEvents ttp_main As System.Windows.Forms.ToolTip
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_線種_深度 As TELVOTOR.LanriVik.Control.SuperComboBox
+    Friend WithEvents cbo_施工グラフ_最大値_深度 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_フィード速度 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_瞬時流量 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_積算流量 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_回転数 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_積算回転数 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_回転トルク As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cbo_施工グラフ_最大値_圧入力 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_施工グラフ_フッター_最大トルク As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_フッター_積算流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_フッター_最大深度 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工グラフ_区間データも As System.Windows.Forms.CheckBox
+
+    Friend WithEvents tab_区間グラフ As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_区間グラフ_区間羽根切色 As System.Windows.Forms.Label
+    Friend WithEvents lbl_区間グラフ_区間流量色 As System.Windows.Forms.Label
+    Friend WithEvents btn_区間グラフ_目盛フォント As System.Windows.Forms.Button
+    Friend WithEvents btn_区間グラフ_データ値フォント As System.Windows.Forms.Button
+    Friend WithEvents btn_区間グラフ_カラムヘッダーフォント As System.Windows.Forms.Button
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents chk_区間グラフ_TOTAL描画 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_区間グラフ_TOTALデータ値フォント As System.Windows.Forms.Button
+End Class

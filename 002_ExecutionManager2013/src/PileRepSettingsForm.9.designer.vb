@@ -1,0 +1,52 @@
+Partial Class PileRepSettingsForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chk_データ_最大値_フィード速度 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_積算流量 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_積算流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_回転数 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_積算回転数 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_積算回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_羽根切回転数 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_羽根切回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_羽根切回数 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_羽根切回数 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_回転トルク As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_回転トルク As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_データ_最大値_圧入力 As System.Windows.Forms.Panel
+    Friend WithEvents chk_データ_最大値_圧入力 As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_データ_最大値_色_深度 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_瞬時流量 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_フィード速度 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_積算流量 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_回転数 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_積算回転数 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_羽根切回転数 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_羽根切回数 As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_回転トルク As System.Windows.Forms.Label
+    Friend WithEvents lbl_データ_最大値_色_圧入力 As System.Windows.Forms.Label
+    Friend WithEvents chk_データ_最大値_太字_深度 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_瞬時流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_フィード速度 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_積算流量 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_積算回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_羽根切回転数 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_羽根切回数 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_回転トルク As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_最大値_太字_圧入力 As System.Windows.Forms.CheckBox
+    Friend WithEvents tab_階層グラフ As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_階層_グラフ_羽根切判定OK色 As System.Windows.Forms.Label
+    Friend WithEvents lbl_階層_グラフ_流量判定OK色 As System.Windows.Forms.Label
+    Friend WithEvents lbl_階層_グラフ_空掘色 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_階層_グラフ_列_実施羽根切2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_実施羽根切1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_実施流量2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_実施流量1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_貫入速度 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_階層_グラフ_列_距離 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents btn_階層_グラフ_フォント As System.Windows.Forms.Button
+End Class

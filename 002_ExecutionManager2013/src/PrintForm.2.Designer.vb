@@ -1,0 +1,66 @@
+Partial Public Class PrintForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbc_Main As System.Windows.Forms.TabControl
+    Friend WithEvents tab_杭一覧 As System.Windows.Forms.TabPage
+    Friend WithEvents tab_施工データ As System.Windows.Forms.TabPage
+    Friend WithEvents btn_キャンセル As System.Windows.Forms.Button
+    Friend WithEvents btn_印刷 As System.Windows.Forms.Button
+    Friend WithEvents btn_プレビュー As System.Windows.Forms.Button
+    Friend WithEvents tab_施工グラフ As System.Windows.Forms.TabPage
+    Friend WithEvents chk_杭一覧_印刷する As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_データ_印刷する As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_グラフ_印刷する As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_杭一覧_ページ設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_プリンタ設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_データ_ページ設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_グラフ_ページ設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_データ_項目設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_グラフ_項目設定 As System.Windows.Forms.Button
+    Friend WithEvents grp_グラフ_印刷の方法 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnl_杭一覧 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents pnl_施工データ As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents pnl_施工グラフ As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents grp_グラフ_印刷対象 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents rdo_グラフ_範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents rdo_グラフ_個別指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents pnl_グラフ_範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents pnl_グラフ_個別指定 As System.Windows.Forms.Panel
+    Friend WithEvents grp_データ_印刷対象 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnl_データ_個別指定 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents pnl_データ_範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents rdo_データ_個別指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_データ_範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents grp_データ_施工種別 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdo_データ_鋼管 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_データ_柱状 As System.Windows.Forms.RadioButton
+
+End Class

@@ -1,0 +1,63 @@
+Partial Class PrintForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grp_杭一覧_表記 As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_杭一覧_表記_設定 As System.Windows.Forms.Button
+    Friend WithEvents chk_杭一覧_表記_変更 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_データ_表記 As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_データ_表記_設定 As System.Windows.Forms.Button
+    Friend WithEvents chk_データ_表記_変更 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_グラフ_表記 As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_グラフ_表記_設定 As System.Windows.Forms.Button
+    Friend WithEvents chk_グラフ_表記_変更 As System.Windows.Forms.CheckBox
+    Friend WithEvents tab_階層グラフ As System.Windows.Forms.TabPage
+    Friend WithEvents pnl_階層_グラフ As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents chk_階層_グラフ_ページ番号を描画 As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_階層_グラフ_印刷対象 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents rdo_階層_グラフ_全て As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_階層_グラフ_個別指定 As System.Windows.Forms.Panel
+    Friend WithEvents cbo_階層_グラフ_個別指定_号棟杭番3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_階層_グラフ_個別指定_号棟杭番4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_階層_グラフ_個別指定_号棟杭番2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_階層_グラフ_個別指定_号棟杭番1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents pnl_階層_グラフ_範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents cbo_階層_グラフ_範囲指定_号棟杭番_終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_階層_グラフ_範囲指定_号棟杭番_開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents rdo_階層_グラフ_個別指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdo_階層_グラフ_範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_階層_グラフ_ページ設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_階層_グラフ_項目設定 As System.Windows.Forms.Button
+    Friend WithEvents chk_階層_グラフ_印刷する As System.Windows.Forms.CheckBox
+    Friend WithEvents rdo_データ_日付範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_データ_日付範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents pnl_グラフ_日付範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents rdo_グラフ_日付範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_区間_日付範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class PrintForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents rdo_区間_日付範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_階層_グラフ_日付範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents rdo_階層_グラフ_日付範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents cbo_データ_日付終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_データ_日付開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_グラフ_日付終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_グラフ_日付開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_区間_日付開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_区間_日付終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_階層_グラフ_日付終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_階層_グラフ_日付開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnl_杭一覧_色ライン As System.Windows.Forms.Panel
+    Friend WithEvents lbl_杭一覧_色ライン色 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents chk_杭一覧_色ライン As System.Windows.Forms.CheckBox
+    Friend WithEvents cbo_杭一覧_色ライン項目 As System.Windows.Forms.ComboBox
+    Friend WithEvents cld_a As System.Windows.Forms.ColorDialog
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents num_施工_データ_深度間隔_対象外_cm As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chk_施工_データ_深度間隔_対象外 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_施工_任意データ As System.Windows.Forms.CheckBox
+    Friend WithEvents tab_杭打設結果表 As System.Windows.Forms.TabPage
+    Friend WithEvents chk_多層_グラフ_印刷する As System.Windows.Forms.CheckBox
+    Friend WithEvents pnl_杭打設結果表 As TELVOTOR.LanriVik.Control.SuperPanel
+    Friend WithEvents chk_多層_グラフ_ページ番号を描画 As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_多層_グラフ_ページ設定 As System.Windows.Forms.Button
+    Friend WithEvents btn_多層_グラフ_項目設定 As System.Windows.Forms.Button
+    Friend WithEvents grp_多層_グラフ_印刷対象 As System.Windows.Forms.GroupBox
+    Friend WithEvents pnl_多層_グラフ_日付範囲指定 As System.Windows.Forms.Panel
+    Friend WithEvents cbo_多層_グラフ_日付終了 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo_多層_グラフ_日付開始 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents rdo_多層_グラフ_日付範囲指定 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents rdo_多層_グラフ_全て As System.Windows.Forms.RadioButton
+    Friend WithEvents pnl_多層_グラフ_個別指定 As System.Windows.Forms.Panel
+    Friend WithEvents cbo_多層_グラフ_個別指定_号棟杭番3 As System.Windows.Forms.ComboBox
+End Class
