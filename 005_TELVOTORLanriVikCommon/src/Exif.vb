@@ -562,7 +562,7 @@ Public Class Exif
     Public ReadOnly Property MakerNote() As String
         Get
             If (Me._makerNote Is Nothing) Then
-                Me._makerNote = GetStringValue(Me._image, 37121)
+                Me._makerNote = GetStringValue(Me._image, 37500)
             End If
             Return Me._makerNote
         End Get
