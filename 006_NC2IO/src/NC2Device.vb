@@ -22,4 +22,38 @@ Public Class NC2Device
     Me.Handshake = Handshake.RequestToSend
     Me.ParityReplace = CByte(Asc("?"))
   End Sub
+
+  ''' <summary>
+  ''' Mono's SerialPort does not implement ParityReplace and ReceivedBytesThreshold: setting them
+  ''' throws NotImplementedException. These two hide them, pass the value on where the port takes
+  ''' it, and keep it.
+  ''' </summary>
+  Private m_parityReplace As Byte
+  Private m_receivedBytesThreshold As Integer = 1
+
+  Public Shadows Property ParityReplace() As Byte
+    Get
+      Return m_parityReplace
+    End Get
+    Set(ByVal value As Byte)
+      Try
+        MyBase.ParityReplace = value
+      Catch ex As NotImplementedException
+      End Try
+      m_parityReplace = value
+    End Set
+  End Property
+
+  Public Shadows Property ReceivedBytesThreshold() As Integer
+    Get
+      Return m_receivedBytesThreshold
+    End Get
+    Set(ByVal value As Integer)
+      Try
+        MyBase.ReceivedBytesThreshold = value
+      Catch ex As NotImplementedException
+      End Try
+      m_receivedBytesThreshold = value
+    End Set
+  End Property
 End Class

@@ -1,0 +1,39 @@
+/*
+ * A stand-in for the modem lines of the NC2 device's serial cable, for the NC2 device stand-in
+ * (NC2Device.exe) on a socat pseudo-terminal. A pty has no modem lines: ioctl TIOCMGET/TIOCMSET
+ * fail on it, so Mono's SerialPort can neither open it (it sets DTR) nor read CtsHolding and
+ * DsrHolding, which NC2Command polls. Preloaded into the program (LD_PRELOAD), this answers those
+ * ioctls on a terminal that has no lines as a connected, ready device would: CTS, DSR and CD on,
+ * and keeps the DTR/RTS the program sets. Every other ioctl and every real serial port is left
+ * alone.
+ */
+#define _GNU_SOURCE
+#include <dlfcn.h>
+#include <errno.h>
+#include <stdarg.h>
+#include <sys/ioctl.h>
+#include <unistd.h>
+
+static int lines = TIOCM_CTS | TIOCM_DSR | TIOCM_CAR;
+
+int ioctl(int fd, unsigned long req, ...)
+{
+  static int (*real)(int, unsigned long, ...);
+  va_list ap;
+  va_start(ap, req);
+  int *arg = va_arg(ap, int *);
+  va_end(ap);
+  if (!real)
+    real = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
+  int r = real(fd, req, arg), e = errno;
+  if (r == -1 && (e == ENOTTY || e == EINVAL) && isatty(fd)) {
+    switch (req) {
+    case TIOCMGET: *arg = lines; return 0;
+    case TIOCMSET: lines = *arg | TIOCM_CTS | TIOCM_DSR | TIOCM_CAR; return 0;
+    case TIOCMBIS: lines |= *arg; return 0;
+    case TIOCMBIC: lines &= ~(*arg & (TIOCM_DTR | TIOCM_RTS)); return 0;
+    }
+  }
+  errno = e;
+  return r;
+}
