@@ -313,7 +313,7 @@ Public NotInheritable Class CFCardFile
     ret.杭番 = 杭番
     ' A pile built from a card file always starts at revision 1.
     ret.Revision = 1
-    ret.電流データ有り = CType(IIf(m_withElectricCurrent, Pile.電流.使用, Pile.電流.未使用), Pile.電流)
+    ret.電流データ有り = CType(IIf(m_withElectricCurrent, Pile.電流.あり, Pile.電流.なし), Pile.電流)
     If f IsNot Nothing Then
       ret.現場 = f
       ret.現場ID = f.現場ID

@@ -209,7 +209,7 @@ Public Class CFSelectFieldForm
                         ' lines. A detail line before any P, or a P before any F, throws and ends
                         ' the listing.
                         CurrentStoreDataEntry = New StoreDataEntry()
-                        CurrentStoreDataEntry.Field = New EMData.Field()
+                        CurrentStoreDataEntry.Field = New Field()
                         CurrentStoreDataEntry.Field.FromCSV(line.Substring(2))
                         c.現場名 = CurrentStoreDataEntry.Field.現場名
                     Case "P"
@@ -217,7 +217,7 @@ Public Class CFSelectFieldForm
                             CurrentStoreDataEntry.PilesAndResults.Add(CurrentPileAndResults)
                         End If
                         CurrentPileAndResults = New PileAndResults
-                        Dim p As New EMData.Pile
+                        Dim p As New Pile
                         p.現場 = CurrentStoreDataEntry.Field
                         p.現場ID = CurrentStoreDataEntry.Field.現場ID
                         p.FromCSV(line.Substring(2))
@@ -226,7 +226,7 @@ Public Class CFSelectFieldForm
                         CurrentPileAndResults.SectionData = Nothing
                         CurrentPileAndResults.ClassDatas = Nothing
 
-                        c.工法 = EMData.Pile.fun施工種別(p.施工種別)
+                        c.工法 = Pile.fun施工種別(p.施工種別)
 
                         If 開始日付取得 Then
                             c.施工開始日 = p.開始日
@@ -234,22 +234,22 @@ Public Class CFSelectFieldForm
                         End If
                         c.施工終了日 = p.終了日
                     Case "S"
-                        Dim s = New EMData.SectionData
+                        Dim s = New SectionData
                         s.杭 = CurrentPileAndResults.Pile
                         s.杭ID = CurrentPileAndResults.Pile.杭ID
                         s.FromCSV(line.Substring(2))
                         CurrentPileAndResults.SectionData = s
                     Case "C"
                         If ((CurrentPileAndResults.ClassDatas Is Nothing)) Then
-                            CurrentPileAndResults.ClassDatas = New List(Of EMData.ClassData)
+                            CurrentPileAndResults.ClassDatas = New List(Of ClassData)
                         End If
-                        Dim c2 = New EMData.ClassData
+                        Dim c2 = New ClassData
                         c2.杭 = CurrentPileAndResults.Pile
                         c2.杭ID = CurrentPileAndResults.Pile.杭ID
                         c2.FromCSV(line.Substring(2))
                         CurrentPileAndResults.ClassDatas.Add(c2)
                     Case "R"
-                        Dim e = New EMData.ExecutionResult
+                        Dim e = New ExecutionResult
                         e.杭 = CurrentPileAndResults.Pile
                         e.杭ID = CurrentPileAndResults.Pile.杭ID
                         e.FromCSV(line.Substring(2))
@@ -262,18 +262,18 @@ Public Class CFSelectFieldForm
                         CurrentPileAndResults.AutoOperationColumnar = a
                     Case "T"
                         If ((CurrentPileAndResults.ClassSettings Is Nothing)) Then
-                            CurrentPileAndResults.ClassSettings = New List(Of EMData.ClassSetting)
+                            CurrentPileAndResults.ClassSettings = New List(Of ClassSetting)
                         End If
-                        Dim t = New EMData.ClassSetting
+                        Dim t = New ClassSetting
                         t.杭 = CurrentPileAndResults.Pile
                         t.杭ID = CurrentPileAndResults.Pile.杭ID
                         t.FromCSV(line.Substring(2))
                         CurrentPileAndResults.ClassSettings.Add(t)
                     Case "W"
                         If ((CurrentPileAndResults.MultilayerDatas Is Nothing)) Then
-                            CurrentPileAndResults.MultilayerDatas = New List(Of EMData.MultilayerData)
+                            CurrentPileAndResults.MultilayerDatas = New List(Of MultilayerData)
                         End If
-                        Dim w = New EMData.MultilayerData
+                        Dim w = New MultilayerData
                         w.杭 = CurrentPileAndResults.Pile
                         w.杭ID = CurrentPileAndResults.Pile.杭ID
                         w.FromCSV(line.Substring(2))

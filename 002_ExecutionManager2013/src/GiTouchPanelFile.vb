@@ -387,7 +387,7 @@ Public NotInheritable Class GiTouchPanelFile
         pile.号棟 = 号棟
         pile.杭番 = 杭番
         pile.Revision = 1
-        pile.電流データ有り = If(m_withElectricCurrent, Pile.電流.有り, Pile.電流.無し)
+        pile.電流データ有り = If(m_withElectricCurrent, Pile.電流.あり, Pile.電流.なし)
         pile.改良長 = 改良長
         pile.空掘深度 = 空掘深度
 

@@ -374,7 +374,7 @@ Public NotInheritable Class NC2DataReader
       retval.号棟 = 号棟
       retval.杭番 = 杭番
       retval.Revision = 1
-      retval.電流データ有り = Pile.電流.無し
+      retval.電流データ有り = Pile.電流.なし
       If Not f Is Nothing Then
          retval.現場 = f
          retval.現場ID = f.現場ID
@@ -383,7 +383,7 @@ Public NotInheritable Class NC2DataReader
       Return retval
    End Function
 
-   Public Function GenExecutionResults(Optional ByVal p As Pile = Nothing) As System.Collections.Generic.List(Of ExecutionResult)
+   Public Function GenExecutionResults(Optional ByVal p As Pile = Nothing) As System.Collections.Generic.List(Of ExecutionResult) Implements IPileGeneration.GenExecutionResults
       ' An empty record list gives an empty result list.
       Dim retval As List(Of ExecutionResult) = New List(Of ExecutionResult)
       m_lastError = ""

@@ -151,7 +151,7 @@ Public Class RS232MemCardInfoForm
                 ' gives 2,100,000 \ 2,100 = 1,000 m. A TotalLength of 0 would throw here.
                 Dim rest_m As Integer = rest \ (currentSetting.TotalLength * 21)
                 Dim u As UnitConverter.Result = UnitConverter.ByteToNaturalRep(rest, 0)
-                Me.txt_残容量.Text = u.Value.ToString() + "[" + u.UnitString() + "]" + _
+                Me.txt_残容量.Text = u.Value.ToString() + "[" + u.UnitString + "]" + _
                         " (" + rest_m.ToString() + "[m]分)"
             End If
 
