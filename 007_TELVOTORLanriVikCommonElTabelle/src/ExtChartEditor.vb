@@ -208,7 +208,7 @@ Public Class ExtChartEditor
 #End Region
 
 #Region "editor methods overriding"
-    Protected Overrides Sub Terminate(ByVal cellPackge As CellPackage, ByVal embeddedControl As Control, ByVal canceled As Boolean)
+    Protected Overrides Sub Terminate(ByVal cellPackge As CellPackage, ByVal embeddedControl As System.Windows.Forms.Control, ByVal canceled As Boolean)
         MyBase.Terminate(cellPackge, embeddedControl, canceled)
     End Sub
 
