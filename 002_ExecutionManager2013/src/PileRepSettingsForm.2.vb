@@ -185,7 +185,7 @@ Partial Public Class PileRepSettingsForm
     Private Sub initializeCombo_折れ線テンション(ByVal c As ComboBox, ByVal itm As Decimal)
         Call c.Items.Clear()
 
-        For Each val In m_comboItems_折れ線テンション
+        For Each val As ComboBoxItem(Of Decimal) In m_comboItems_折れ線テンション
             Dim index As Integer = c.Items.Add(val)
 
             If val.Data = itm Then
@@ -231,7 +231,7 @@ Partial Public Class PileRepSettingsForm
 
         Call c.Items.Clear()
 
-        For Each val In values
+        For Each val As String In values
             c.Items.Add(val)
         Next
 

@@ -34,15 +34,15 @@ Partial Public Class PileRepSettingsForm
                     rdo_施工グラフ_個別表示.Checked = True
             End Select
             Select Case .グラフ_施工日時
-                Case UserSetting.グラフ施工日時t.日時
+                Case UserSetting.グラフ施工日時t.時間も
                     rdo_施工グラフ_日付と時間.Checked = True
-                Case UserSetting.グラフ施工日時t.日付のみ
+                Case UserSetting.グラフ施工日時t.施工日のみ
                     rdo_施工グラフ_日付のみ.Checked = True
             End Select
             Select Case .グラフ_パラメータ
-                Case UserSetting.グラフパラメータt.対時間
+                Case UserSetting.グラフパラメータt.時間
                     rdo_施工グラフ_対時間.Checked = True
-                Case UserSetting.グラフパラメータt.対深度
+                Case UserSetting.グラフパラメータt.深度
                     rdo_施工グラフ_対深度.Checked = True
             End Select
 
@@ -260,9 +260,9 @@ Partial Public Class PileRepSettingsForm
         Select Case theUSet.階層_グラフ_ヘッダー_施工日時種類
             ' As on the construction graph tab, a value matching neither case leaves both radio
             ' buttons as the designer set them.
-            Case UserSetting.グラフ施工日時t.日時
+            Case UserSetting.グラフ施工日時t.時間も
                 Me.rdo_階層_グラフ_ヘッダー_日付と時間.Checked = True
-            Case UserSetting.グラフ施工日時t.日付のみ
+            Case UserSetting.グラフ施工日時t.施工日のみ
                 Me.rdo_階層_グラフ_ヘッダー_日付のみ.Checked = True
         End Select
 

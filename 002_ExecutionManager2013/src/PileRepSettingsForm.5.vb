@@ -14,19 +14,19 @@ Partial Public Class PileRepSettingsForm
     Private Sub set_施工グラフ()
         Dim s As UserSetting = UserSetting.GetObject(True)
         If rdo_施工グラフ_集約表示.Checked = True Then
-            s.グラフ_種類 = グラフ種類t.集約表示
+            s.グラフ_種類 = グラフ種類t.集約
         Else
-            s.グラフ_種類 = グラフ種類t.スペース指定
+            s.グラフ_種類 = グラフ種類t.個別
         End If
         If rdo_施工グラフ_対時間.Checked = True Then
-            s.グラフ_パラメータ = グラフパラメータt.対時間
+            s.グラフ_パラメータ = グラフパラメータt.時間
         Else
-            s.グラフ_パラメータ = グラフパラメータt.ラップ一致
+            s.グラフ_パラメータ = グラフパラメータt.深度
         End If
         If rdo_施工グラフ_日付と時間.Checked = True Then
-            s.グラフ_施工日時 = グラフ施工日時t.日付と時間
+            s.グラフ_施工日時 = グラフ施工日時t.時間も
         Else
-            s.グラフ_施工日時 = グラフ施工日時t.日付のみ
+            s.グラフ_施工日時 = グラフ施工日時t.施工日のみ
         End If
         s.印刷_グラフ_現場 = chk_施工グラフ_現場.Checked
         s.印刷_グラフ_担当 = chk_施工グラフ_担当.Checked
@@ -218,9 +218,9 @@ Partial Public Class PileRepSettingsForm
         'ヘッダー印刷設定
         '--------------------------
         If rdo_階層_グラフ_ヘッダー_日付と時間.Checked = True Then
-            s.階層_グラフ_ヘッダー_施工日時種類 = グラフ施工日時t.日付と時間
+            s.階層_グラフ_ヘッダー_施工日時種類 = グラフ施工日時t.時間も
         Else
-            s.階層_グラフ_ヘッダー_施工日時種類 = グラフ施工日時t.日付のみ
+            s.階層_グラフ_ヘッダー_施工日時種類 = グラフ施工日時t.施工日のみ
         End If
         s.階層_グラフ_ヘッダー_現場 = chk_階層_グラフ_ヘッダー_現場.Checked
         s.階層_グラフ_ヘッダー_担当 = chk_階層_グラフ_ヘッダー_担当.Checked

@@ -7,7 +7,7 @@ Partial Public Class PileRepSettingsForm
         ' The item is matched by its data value, not its index, so reordering the combo items does
         ' not change the default. If no item carries Torque, the selection is left as it was.
         For Each item As ComboBoxItem(Of UserSettingClassGraphType) In Me.cbo_階層_グラフ_グラフ種類.Items
-            If item.Data = UserSettingClassGraphType.Torque Then
+            If item.Data = UserSettingClassGraphType.回転トルク Then
                 ' Changing the selection raises SelectedIndexChanged, which renames the left-graph
                 ' footer checkbox after the chosen type.
                 Me.cbo_階層_グラフ_グラフ種類.SelectedItem = item
@@ -401,13 +401,13 @@ Partial Public Class PileRepSettingsForm
     ''' </summary>
     Private ReadOnly m_comboItems_階層グラフ種類() As ComboBoxItem(Of UserSettingClassGraphType) =
         New ComboBoxItem(Of UserSettingClassGraphType)() {
-            New ComboBoxItem(Of UserSettingClassGraphType)("フィード速度", UserSettingClassGraphType.Move),
-            New ComboBoxItem(Of UserSettingClassGraphType)("瞬時流量", UserSettingClassGraphType.Pump),
-            New ComboBoxItem(Of UserSettingClassGraphType)("積算流量", UserSettingClassGraphType.Total),
-            New ComboBoxItem(Of UserSettingClassGraphType)("回転数", UserSettingClassGraphType.Rod),
-            New ComboBoxItem(Of UserSettingClassGraphType)("積算回転数", UserSettingClassGraphType.Rod_Total),
-            New ComboBoxItem(Of UserSettingClassGraphType)("回転トルク", UserSettingClassGraphType.Torque),
-            New ComboBoxItem(Of UserSettingClassGraphType)("圧入力", UserSettingClassGraphType.Atsu)
+            New ComboBoxItem(Of UserSettingClassGraphType)("フィード速度", UserSettingClassGraphType.フィード速度),
+            New ComboBoxItem(Of UserSettingClassGraphType)("瞬時流量", UserSettingClassGraphType.瞬時流量),
+            New ComboBoxItem(Of UserSettingClassGraphType)("積算流量", UserSettingClassGraphType.積算流量),
+            New ComboBoxItem(Of UserSettingClassGraphType)("回転数", UserSettingClassGraphType.回転数),
+            New ComboBoxItem(Of UserSettingClassGraphType)("積算回転数", UserSettingClassGraphType.積算回転数),
+            New ComboBoxItem(Of UserSettingClassGraphType)("回転トルク", UserSettingClassGraphType.回転トルク),
+            New ComboBoxItem(Of UserSettingClassGraphType)("圧入力", UserSettingClassGraphType.圧入力)
         }
 
 End Class

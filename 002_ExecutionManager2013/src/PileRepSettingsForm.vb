@@ -25,35 +25,6 @@ Partial Public Class PileRepSettingsForm
     Friend WithEvents GroupBox8 As GroupBox
 
 #Region "列挙型等の定義"
-    ''' <summary>
-    ''' 開く形態の指定
-    ''' </summary>
-    ''' <remarks></remarks>
-    Public Enum OpenMode
-        ''' <summary>
-        ''' データ入力モード
-        ''' </summary>
-        ''' <remarks></remarks>
-        [DataSetting] = 0
-
-        ''' <summary>
-        ''' 施工グラフ
-        ''' </summary>
-        ''' <remarks></remarks>
-        [SekoGraph]
-
-        ''' <summary>
-        '''  区間表
-        ''' </summary>
-        ''' <remarks></remarks>
-        [KukanGraph]
-
-        ''' <summary>
-        '''  階層グラフ
-        ''' </summary>
-        ''' <remarks></remarks>
-        [KaisouGraph]
-    End Enum
 
 #End Region
 

@@ -96,7 +96,7 @@ Namespace Print
             Dim ret As String = Nothing
 
             Select Case us.印刷_杭一覧_色ライン項目
-                Case UserSettingPileListColorLineColumn.施工開始日
+                Case UserSettingPileListColorLineColumn.日付
                     ret = m_sheet(2, row).Text
 
                 Case UserSettingPileListColorLineColumn.号棟
@@ -357,18 +357,18 @@ Namespace Print
             ' m_firstPage is cleared only after a page has been rendered. If printing is aborted
             ' first, the next call builds the buffer again.
             If Not m_abortPrint Then
-                Dim listPos As ListPrinterRenderPosition = ListPrinterRenderPosition.Top
+                Dim listPos As ListPrinterRenderPosition = ListPrinterRenderPosition.Left
 
-                ' Setting values outside 0 to 2 keep the Top position.
+                ' Setting values outside 0 to 2 keep the Left position.
                 Select Case us.印刷_杭一覧_リスト位置
                     Case 0
-                        listPos = ListPrinterRenderPosition.Top
+                        listPos = ListPrinterRenderPosition.Left
 
                     Case 1
                         listPos = ListPrinterRenderPosition.Center
 
                     Case 2
-                        listPos = ListPrinterRenderPosition.Bottom
+                        listPos = ListPrinterRenderPosition.Right
                 End Select
 
                 m_listPrinter.Render(e.Graphics, e.MarginBounds, MyBase.CurrentPage, listPos)

@@ -1,4 +1,5 @@
 Imports System.Globalization
+Imports ExecutionManager2013.Graph.RenderUtil
 
 Namespace Graph.Multilayer
 ''' <summary>
@@ -36,7 +37,7 @@ Public Class MultilayerDataSet
         ' The clone is taken before the parameter changes, and ReplaceInstance puts it back at the
         ' end, so the change below lasts only while this report is built.
         Dim temp_setting As UserSetting = setting.Clone()
-        setting.グラフ_パラメータ = UserSetting.グラフパラメータt.庄司様仕様
+        setting.グラフ_パラメータ = UserSetting.グラフパラメータt.深度
         'データオブジェクト
         Dim rep As New MultilayerDataSet()
         rep.Header = MultilayerHeaderDataSet.CreateFromMemory(pile, _

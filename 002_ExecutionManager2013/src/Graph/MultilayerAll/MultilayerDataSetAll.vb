@@ -16,7 +16,7 @@ Namespace Graph.MultilayerAll
             ' clone is restored at the end. If an exception is thrown before then, DEFAULT stays
             ' in effect.
             Dim ゴミ箱 As UserSetting = gUs.Clone()
-            gUs.グラフ_パラメータ = UserSetting.グラフパラメータt.DEFAULT
+            gUs.グラフ_パラメータ = UserSetting.グラフパラメータt.時間
 
             dataset.Header = MultilayerHeaderDataSetAll.CreateFromMemory(pars, for_print)
             dataset.ColumnHeader = MultilayerColumnHeaderDataSetAll.CreateFromMemory(pars, for_print)

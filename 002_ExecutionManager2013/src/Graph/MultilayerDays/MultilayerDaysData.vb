@@ -91,7 +91,7 @@ Public Class MultilayerDataSetDays
         Dim bk_user As UserSetting = user.Clone()
         ' Header, column captions, rows, line graph and footer are all built while this graph
         ' setting is in force; it is restored only after the footer.
-        user.グラフ_パラメータ = UserSetting.グラフパラメータt.擬似スラグラフ
+        user.グラフ_パラメータ = UserSetting.グラフパラメータt.深度
 
         render_obj.Header = MultilayerHeaderDataSetDays.CreateFromMemory(pars, for_print)
         render_obj.ColumnHeader = MultilayerColumnHeaderDataSetDays.CreateFromMemory(pars, for_print)

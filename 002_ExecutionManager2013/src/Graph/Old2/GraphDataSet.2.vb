@@ -72,14 +72,14 @@ Public NotInheritable Class LinePartData
         End If
 
         '回転トルク
-        If os.グラフ_回転トルク AndAlso p.電流データ有り = Pile.電流.無し Then
+        If os.グラフ_回転トルク AndAlso p.電流データ有り = Pile.電流.なし Then
             Dim lpdp As New LinePartDataPart
             lpdp.LoadFromMemory(ers, LinePartDataPart.ColumnT.回転トルク, fixMaxDepth, forPrint)
             ret._lines.Add(lpdp)
         End If
 
         '電流
-        If os.グラフ_電流 AndAlso p.電流データ有り = Pile.電流.有り Then
+        If os.グラフ_電流 AndAlso p.電流データ有り = Pile.電流.あり Then
             Dim lpdp As New LinePartDataPart
             lpdp.LoadFromMemory(ers, LinePartDataPart.ColumnT.電流, fixMaxDepth, forPrint)
             ret._lines.Add(lpdp)

@@ -53,8 +53,8 @@ Namespace Graph.OnlySectionData
         ''' <param name="secd">計測したタイミング.</param>
         ''' <param name="forPrint">このデータの用途が印刷時のものであればtrue.</param>
         Public Shared Function CreateFromMemory( _
-            ByVal p As EMData.Pile, _
-            ByVal ers As System.Collections.Generic.List(Of EMData.ExecutionResult), _
+            ByVal p As Pile, _
+            ByVal ers As System.Collections.Generic.List(Of ExecutionResult), _
             ByVal secd As SectionData, _
             ByVal par_現場名有無 As HeaderPartData.RepType, _
             ByVal forPrint As Boolean _

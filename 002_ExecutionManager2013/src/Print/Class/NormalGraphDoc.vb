@@ -12,7 +12,7 @@ Namespace Print.Class
             MyBase.New(gdss.Count)
             m_graphDataSets = gdss
             Dim us As UserSetting = UserSetting.GetObject(True)
-            MyBase.SetPageNoStyle(us.グラフ_フォント_ヘッダー, Color.Black, HeaderAlign.右, False, "{0}/{1}")
+            MyBase.SetPageNoStyle(us.グラフ_フォント_ヘッダー, Color.Black, HeaderAlign.Right, False, "{0}/{1}")
             MyBase.DrawPageNo = us.印刷_階層_グラフ_ページ番号描画
         End Sub
 

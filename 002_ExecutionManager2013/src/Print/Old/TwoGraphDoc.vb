@@ -43,7 +43,7 @@ Namespace Print.Old
             'ページ番号の設定
             Dim setting As UserSetting = UserSetting.GetObject(True)
 
-            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign._右, _
+            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign.Right, _
                                        False, "{0}/{1}")
             'ページ描画するか
             MyBase.DrawPageNo = setting.印刷_グラフ_ページ番号描画
@@ -78,7 +78,7 @@ Namespace Print.Old
             If (Me.m_firstPage AndAlso _
                 e.PageSettings.PrinterSettings.PrintRange = PrintRange.SomePages) Then
 
-                Me.m_currentPosition = MyBase.CurrentPage * 4
+                Me.m_currentPosition = MyBase.CurrentPage * 2
             End If
 
             '------------------------------------------------------------

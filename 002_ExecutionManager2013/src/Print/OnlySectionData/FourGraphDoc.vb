@@ -39,7 +39,7 @@ Namespace Print.OnlySectionData
             Dim setting As UserSetting = UserSetting.GetObject(True)
 
             'ページ番号の設定
-            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign._右, _
+            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign.Right, _
                                        False, "{0}/{1}")
             'ページ描画するか
             MyBase.DrawPageNo = setting.印刷_区間_ページ番号描画

@@ -32,7 +32,7 @@ Namespace Print.OnlySectionData
             Dim setting As UserSetting = UserSetting.GetObject(True)
 
             'ページ番号の設定
-            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign._右, _
+            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign.Right, _
                                        False, "{0}/{1}")
 
             'ページ描画するか

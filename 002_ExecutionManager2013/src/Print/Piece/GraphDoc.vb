@@ -36,7 +36,7 @@ Namespace Print.Piece
             Dim setting As UserSetting = UserSetting.GetObject(True)
 
             'ページ番号の設定
-            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign._右, _
+            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign.Right, _
                                        False, "{0}/{1}")
             'ページ描画するか
             MyBase.DrawPageNo = setting.印刷_グラフ_ページ番号描画
@@ -160,7 +160,7 @@ Namespace Print.Piece
             ' first graph only and is applied to every graph.
             MyBase.MaxPage = Me.m_divNum * gdss.Count
 
-            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign._右, _
+            MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign.Right, _
                                        False, "{0}/{1}")
 
             'ページ描画するか
