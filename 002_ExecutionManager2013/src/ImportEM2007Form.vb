@@ -79,11 +79,11 @@ Public Class ImportEM2007Form
             If (Me.rdo_同一現場上書き.Checked = True) Then
                 param.同一現場処理区分 = ImportEM2007DupProc.同一現場上書き
             ElseIf (Me.rdo_同一現場不可.Checked = True) Then
-                param.同一現場処理区分 = ImportEM2007DupProc.取込不可
+                param.同一現場処理区分 = ImportEM2007DupProc.同一現場不可
             ElseIf (Me.rdo_同一現場追記.Checked = True) Then
                 param.同一現場処理区分 = ImportEM2007DupProc.同一現場追記
             ElseIf (Me.rdo_同一現場杭追記.Checked = True) Then
-                param.同一現場処理区分 = ImportEM2007DupProc.同一現場杭単位追記
+                param.同一現場処理区分 = ImportEM2007DupProc.同一現場杭追記
             End If
 
             If (ImportEM2007.DoIt(param, AddressOf onDoing)) Then

@@ -74,13 +74,13 @@ Public Class ImportEM2013Form
             prm.読込先 = Me.txt_ファイル名.Text
 
             If Me.rdo_同一現場上書き.Checked Then
-                prm.同一現場処理区分 = ImportEM2013DupProc.上書き
+                prm.同一現場処理区分 = ImportEM2013DupProc.同一現場上書き
             ElseIf Me.rdo_同一現場不可.Checked Then
-                prm.同一現場処理区分 = ImportEM2013DupProc.登録不可
+                prm.同一現場処理区分 = ImportEM2013DupProc.同一現場不可
             ElseIf Me.rdo_同一現場追記.Checked Then
-                prm.同一現場処理区分 = ImportEM2013DupProc.追記
+                prm.同一現場処理区分 = ImportEM2013DupProc.同一現場追記
             ElseIf Me.rdo_同一現場杭追記.Checked Then
-                prm.同一現場処理区分 = ImportEM2013DupProc.杭追記
+                prm.同一現場処理区分 = ImportEM2013DupProc.同一現場杭追記
             End If
 
             If ImportEM2013.DoIt(prm, AddressOf Me.onDoing) Then
