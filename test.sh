@@ -8,8 +8,12 @@ dotnet build ExecutionManager2013.slnx -c Release -nologo -v q || exit 1
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 dlls=$(ls tests/*/bin/Release/*.Tests.dll)
 x=""; [ -z "${DISPLAY:-}" ] && x="xvfb-run -a"
-LD_PRELOAD=$PWD/stubs/NC2Device/bin/Release/libptymodem.so $x mono "$runner" $dlls -noappdomain -parallel none | tee /tmp/em2013-tests.log
-rc=${PIPESTATUS[0]}
+rc=0; : > /tmp/em2013-tests.log
+# One process per test assembly, so that no assembly's windows or timers reach another's.
+for dll in $dlls; do
+  LD_PRELOAD=$PWD/stubs/NC2Device/bin/Release/libptymodem.so $x mono "$runner" "$dll" -noappdomain -parallel none | tee -a /tmp/em2013-tests.log
+  [ "${PIPESTATUS[0]}" -eq 0 ] || rc=1
+done
 sum() { grep -E "^\s+[^ ]+\s+Total: " /tmp/em2013-tests.log | grep -v GRAND | sed -E "s/.*$1: *([0-9]+).*/\1/" | awk '{s+=$1} END {print s+0}'; }
 total=$(sum Total); failed=$(( $(sum Failed) + $(sum Errors) )); skipped=$(sum Skipped)
 echo "$(( ${total:-0} - ${failed:-0} - ${skipped:-0} )) passed, ${failed:-0} failed"

@@ -36,3 +36,17 @@ Public Enum ImportEM2013DupProc
     同一現場追記 = 2
     同一現場杭追記 = 3
 End Enum
+
+''' <summary>
+''' 施工種別のうち杭最大値の算出で区別するもの（Pile.施工 の値と重ならない番号）
+''' </summary>
+Public Enum Enm__施工種別
+    初期堀 = 100
+End Enum
+
+Public NotInheritable Class ConstantValue
+    ''' <summary>
+    ''' 出力ファイル（EM2007/EM2013 形式、XL）の文字コード
+    ''' </summary>
+    Public Shared ReadOnly DefaultOutputEncoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(932)
+End Class

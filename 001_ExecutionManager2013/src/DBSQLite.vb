@@ -4,7 +4,7 @@ Imports TELVOTOR.LanriVik.Control
 ''' <summary>
 ''' Holds one connection from Open until Close; Close resets every field to Nothing.
 ''' </summary>
-Public Class DBSQLite
+Partial Public Class DBSQLite
     Implements IDB
 
     Protected _cnn As System.Data.SQLite.SQLiteConnection = Nothing
@@ -194,6 +194,8 @@ Public Class DBSQLite
                                             System.Security.AccessControl.AccessControlType.Allow)
                     fs.AddAccessRule(par)
                     IO.File.SetAccessControl(dst, fs)
+                Catch ex As PlatformNotSupportedException
+                    ' Mono にはファイルのアクセス権がない。コピーは済んでいる。
                 Catch ex As Exception
                     ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     res = False

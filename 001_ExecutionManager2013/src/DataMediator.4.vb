@@ -473,8 +473,7 @@ Partial Public NotInheritable Class DataMediator
         Dim dbserver As VirtualDatabaseServer = VirtualDatabaseServer.GetObject()
 
         Dim sb As New StringBuilder
-        ' Target_Flow is not among these columns. It is written only by createSQL_UpdatePile.
-        sb.AppendLine("insert into Pile(FieldID,ExeType,StartDate,StartTime,EndDate,EndTime,Ridge,PileNo,Revision,With_Electric_Current,DataType,Improvement_Langth,Empty_Depth,Pile_Diameter,SM_Specific,SM_Value,W_C,Wing_Cut_Number,Wing_Number,Pile_Conditions,Pile_Conditions_Unit,Pile_Conditions_Rounding,Target_Depth,Sum_Flow,Flow,Latitude,Longitude,Jointpile,Plcver,Pcver,Torque,Press,Class_Number,Wing_Number_Top,Bottom_Torque,UserEdited) values ( ")
+        sb.AppendLine("insert into Pile(FieldID,ExeType,StartDate,StartTime,EndDate,EndTime,Ridge,PileNo,Revision,With_Electric_Current,DataType,Improvement_Langth,Empty_Depth,Pile_Diameter,SM_Specific,SM_Value,W_C,Wing_Cut_Number,Wing_Number,Pile_Conditions,Pile_Conditions_Unit,Pile_Conditions_Rounding,Target_Depth,Sum_Flow,Flow,Latitude,Longitude,Jointpile,Plcver,Pcver,Torque,Press,Class_Number,Wing_Number_Top,Target_Flow,Bottom_Torque,UserEdited) values ( ")
         sb.AppendLine(p.現場ID.ToString() & ", ") 'FieldID
         sb.AppendLine(p.施工種別.ToString() & ", ") 'ExeType
         ' Dates and times are converted with CStr, so the stored text follows the current
@@ -515,6 +514,7 @@ Partial Public NotInheritable Class DataMediator
         sb.AppendLine("'" & dbserver.EscapeStr(p.管理圧入力.ToString()) & "', ") 'Press
         sb.AppendLine(p.階層数.ToString() & ", ") 'Class_Number
         sb.AppendLine(p.先端羽根枚数.ToString() & ", ") 'Wing_Number_Top
+        sb.AppendLine(p.目標積算流量.ToString() & ", ") 'Target_Flow
         sb.AppendLine("'" & dbserver.EscapeStr(p.着底トルク.ToString()) & "', ") 'Bottom_Torque
         ' The last value closes the list. No semicolon follows.
         sb.AppendLine(p.ユーザー編集.ToString() & ") ") 'UserEdited
@@ -529,7 +529,7 @@ Partial Public NotInheritable Class DataMediator
 
         Dim sb As New StringBuilder
         sb.AppendLine("update Pile set ")
-        ' Column by column this must match createSQL_InsertPile, plus Target_Flow.
+        ' Column by column this must match createSQL_InsertPile.
         sb.AppendLine("    FieldID = " & p.現場ID.ToString() & ", ")
         sb.AppendLine("    ExeType = " & p.施工種別.ToString() & ", ")
         sb.AppendLine("    StartDate = '" & dbserver.EscapeStr(CStr(p.開始日)) & "', ")

@@ -57,6 +57,7 @@ Partial Public NotInheritable Class DataMediator
             sql.AppendLine("    Pile.Class_Number   as Class_Number, ")
             sql.AppendLine("    Pile.Wing_Number_Top   as Wing_Number_Top, ")
             sql.AppendLine("    Pile.Target_Flow   as Target_Flow, ")
+            sql.AppendLine("    Pile.Bottom_Torque   as Bottom_Torque, ")
             sql.AppendLine("    Pile.UserEdited as UserEdited ")
             sql.AppendLine("from Pile ")
             sql.AppendLine("where ")
@@ -220,7 +221,7 @@ Partial Public NotInheritable Class DataMediator
                 sql = "delete from ClassSetting where PileID = " & p.杭ID.ToString()
                 vds.Exec(sql)
 
-                sql = "delete from Recipe where PileID = " & p.杭ID.ToString()
+                sql = "delete from MultilayerData where PileID = " & p.杭ID.ToString()
                 vds.Exec(sql)
 
                 sql = "delete from ClassData where PileID = " & p.杭ID.ToString()

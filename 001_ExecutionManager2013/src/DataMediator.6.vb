@@ -816,8 +816,7 @@ Partial Public NotInheritable Class DataMediator
                 End If
                 newAutoOC.杭ID = newPile.杭ID
                 newAutoOC.杭 = newPile
-                sql = createSQL_InsertAutoOperationColumnar(newAutoOC)
-                vds.Exec(sql)
+                vds.Exec(createSQL_InsertAutoOperationColumnar(newAutoOC))
             End If
 
             If Not newMultilayerDs Is Nothing Then

@@ -1,4 +1,4 @@
-Public NotInheritable Class VirtualDatabaseServer
+Partial Public NotInheritable Class VirtualDatabaseServer
     'Singleton
     Protected Shared _instance As VirtualDatabaseServer = Nothing
     ''' <summary>

@@ -5,7 +5,7 @@ Imports System.Data.SQLite
 Imports System.Runtime.InteropServices
 Imports System.Windows.Forms
 
-Public Interface IDB
+Partial Public Interface IDB
 
     Property Reader As DbDataReader
     Property ReaderCommand As System.Data.Common.DbCommand

@@ -762,6 +762,10 @@ Public NotInheritable Class Pile
     'Revision=100は、ユーザーによって編集された版であることを示す
     Public Const EDITED_REVISION As Integer = 100
 
+    '多層データの着底判定の回数と深度データの数（MultilayerData の配列の要素数）
+    Public Const 最大着底判定回数 As Integer = MultilayerData.ITEMS_NUM + 1
+    Public Const 最大深度データ数 As Integer = MultilayerData.ITEMS_NUM2 + 1
+
     Public Sub New()
     End Sub
 

@@ -56,6 +56,8 @@ Public MustInherit Class XmlFile
                         fld.SetValue(Me, val.Split(","))
                     ElseIf fld.FieldType Is GetType(String) Then
                         fld.SetValue(Me, val)
+                    ElseIf fld.FieldType.BaseType Is GetType(System.Enum) Then
+                        fld.SetValue(Me, [Enum].ToObject(fld.FieldType, Integer.Parse(val)))
                     End If
                 Catch ex As Exception
                     ExtMessageBox.Show(ex.Message)
@@ -87,7 +89,7 @@ Public MustInherit Class XmlFile
             ElseIf fld.FieldType Is GetType(Array) Then
                 Dim a As Array = fld.GetValue(Me)
                 Dim sb As New Text.StringBuilder
-                For Each val In a
+                For Each val As Object In a
                     If sb.Length = 0 Then
                         sb.Append(val)
                     Else
@@ -178,7 +180,7 @@ Public MustInherit Class XmlFile
             fn = GetDefaultFilePath()
         End If
         doc.Save(fn)
-
+        Return True
     End Function
 
 End Class

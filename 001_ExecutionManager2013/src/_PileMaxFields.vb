@@ -38,7 +38,7 @@ Public NotInheritable Class _PileMaxFields
             ' Flow and rotation are maxima over all rows. Torque, press force and current come
             ' from one row only: the first one that reaches the greatest depth, since the strict >
             ' keeps the earliest. ers must not be empty, because ers(idx) is read afterwards.
-            If env.杭最大値_着点_タイプ = UserSetting.Enm__杭最大値_着点_タイプ.最大深度のデータ値 Then
+            If env.杭最大値_着点_タイプ = UserSettingPileMaxAtMaxDepthType.最初の深度の時の値 Then
                 Dim idx As Integer = 0
                 For n As Integer = 0 To ers.Count - 1
                     With ers(n)
@@ -53,7 +53,7 @@ Public NotInheritable Class _PileMaxFields
                 Me.回転トルク = ers(idx).回転トルク
                 Me.圧入力 = ers(idx).圧入力
                 Me.電流 = ers(idx).電流
-            ElseIf env.杭最大値_着点_タイプ = UserSetting.Enm__杭最大値_着点_タイプ.データ毎に最大値 Then
+            ElseIf env.杭最大値_着点_タイプ = UserSettingPileMaxAtMaxDepthType.最大値 Then
                 For n As Integer = 0 To ers.Count - 1
                     With ers(n)
                         Me.最大深度 = Math.Max(Me.最大深度, .深度)
@@ -70,7 +70,7 @@ Public NotInheritable Class _PileMaxFields
                         End If
                     End With
                 Next
-            ElseIf env.杭最大値_着点_タイプ = UserSetting.Enm__杭最大値_着点_タイプ.着底として算出 Then
+            ElseIf env.杭最大値_着点_タイプ = UserSettingPileMaxAtMaxDepthType.着底範囲の最大値 Then
                 '最大深度、積算流量、積算回転数はデータ単位の最大値
                 For n As Integer = 0 To ers.Count - 1
                     With ers(n)
