@@ -227,7 +227,7 @@ Partial Public NotInheritable Class DataMediator
         Dim db As VirtualDatabaseServer = VirtualDatabaseServer.GetObject()
 
         Dim countSave As Integer = 0
-        Dim maxCount As Integer = 6
+        Dim maxCount As Integer = 8
         Dim sql As String = ""
         Try
             db.Open(False)
