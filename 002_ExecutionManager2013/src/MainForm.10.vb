@@ -19,7 +19,7 @@ Partial Public Class MainForm
 
         Dim dm As DataMediator = DataMediator.GetObject()
         Dim setting As UserSetting = UserSetting.GetObject(True)
-        Dim ResMessage As ResMessage = NC2IO.ResMessage.GetObject()
+        Dim ResMessage As ResMessage = ResMessage.GetObject()
 
         Dim errlist As New List(Of CFErrorsListForm.ErrorItem)
         Dim WithElectricCurrent As Boolean = False
@@ -548,9 +548,9 @@ Partial Public Class MainForm
                     .Item(0, rowid).Text = cf.号棟
                     .Item(1, rowid).Text = cf.杭番
                     ' Only UnderWater and OutWall get a label; every other kind shows "なし".
-                    If (cf.種別 = Pile.施工.UnderWater) Then
+                    If (cf.種別 = ExecutionResult.施工部分種別.底部) Then
                         .Item(2, rowid).Text = "底部"
-                    ElseIf (cf.種別 = Pile.施工.OutWall) Then
+                    ElseIf (cf.種別 = ExecutionResult.施工部分種別.壁部) Then
                         .Item(2, rowid).Text = "壁部"
                     Else
                         .Item(2, rowid).Text = "なし"

@@ -93,8 +93,8 @@ Partial Public Class MainForm
         sht_CF鋼管_読込.Columns(19).Hidden = (setting.ClassDataEnabled = False)
         sht_CF鋼管_保存.Columns(19).Hidden = (setting.ClassDataEnabled = False)
 
-        sht_CF鋼管_読込.Columns(2).Hidden = (setting.Melravex100Enabled = False)
-        sht_CF鋼管_保存.Columns(2).Hidden = (setting.Melravex100Enabled = False)
+        sht_CF鋼管_読込.Columns(2).Hidden = (setting.Mrc100Enabled = False)
+        sht_CF鋼管_保存.Columns(2).Hidden = (setting.Mrc100Enabled = False)
 
         ' Captions are also set back to the defaults when aliases are off, because this method may
         ' run again after the setting changes.
@@ -431,8 +431,8 @@ Partial Public Class MainForm
         sht_杭一覧.Columns(6).Enabled = setting.杭一覧_号棟杭番編集可
         sht_杭一覧.Columns(7).Enabled = setting.杭一覧_号棟杭番編集可
         'DB未対応の為、非表示
-        sht_杭一覧.Columns(8).Hidden = (setting.Melravex100Enabled = False)
-        sht_杭一覧.Columns(8).Hidden = (setting.Melravex100Enabled = False)
+        sht_杭一覧.Columns(8).Hidden = (setting.Mrc100Enabled = False)
+        sht_杭一覧.Columns(8).Hidden = (setting.Mrc100Enabled = False)
         '要判定
         sht_杭一覧.Columns(20).Enabled = setting.PileCheckTargetEnabled
         ' Target columns are editable only when target checks are enabled.
@@ -452,13 +452,13 @@ Partial Public Class MainForm
         Dim items As ComboBoxItem(Of Pile.施工)() = {
                                 New ComboBoxItem(Of Pile.施工)("柱状", Pile.施工.柱状),
                                 New ComboBoxItem(Of Pile.施工)("鋼管", Pile.施工.鋼管),
-                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.無し施工),
-                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.V柱),
-                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.複合型),
-                                New ComboBoxItem(Of Pile.施工)("多層", Pile.施工.多層混合処理),
-                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.多軸),
-                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.SDセメント),
-                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.その他)
+                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.JG),
+                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.SSS_G),
+                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.HITSコラム),
+                                New ComboBoxItem(Of Pile.施工)("多層", Pile.施工.CDM),
+                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.エポコラム),
+                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.エコジオ),
+                                New ComboBoxItem(Of Pile.施工)("-", Pile.施工.EFコラム)
         } '改修時
         ' Editable False limits the construction column to the listed values. Several kinds share
         ' the label "-", so they look the same in the list.

@@ -210,7 +210,7 @@ Partial Public Class MainForm
 
 #Region " ファイル形式"
     Private Sub setProfileNameRep()
-        Dim profileManager = ProfileManager.GetObject
+        Dim profileManager As ProfileManager = ProfileManager.GetObject
         Dim res = ResMessage.GetObject
         Dim setting = UserSetting.GetObject(True)
         ' The data format name is added to the status bar only when more than one profile exists.

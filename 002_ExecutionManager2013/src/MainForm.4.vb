@@ -119,14 +119,14 @@ Partial Public Class MainForm
     Private Sub represent_担当者名コンボ(ByVal cmb As System.Windows.Forms.ComboBox)
         ' A Nothing result leaves the combo as it was. An empty list clears it. The text is
         ' blanked so no 担当者 is read until one is picked.
-        Dim charges As List(Of EMData.Charge)
+        Dim charges As List(Of Charge)
 
         charges = DataMediator.GetObject.LoadCharges()
 
         If (charges IsNot Nothing) Then
             cmb.Items.Clear()
-            For Each c As EMData.Charge In charges
-                Dim cbi As ComboBoxItem(Of EMData.Charge) = New ComboBoxItem(Of EMData.Charge)(c.名前, c)
+            For Each c As Charge In charges
+                Dim cbi As ComboBoxItem(Of Charge) = New ComboBoxItem(Of Charge)(c.名前, c)
                 cmb.Items.Add(cbi)
             Next
 
@@ -142,14 +142,14 @@ Partial Public Class MainForm
     Private Sub represent_機種名コンボ(ByVal cmb As System.Windows.Forms.ComboBox)
         ' A Nothing result leaves the combo as it was. An empty list clears it. The text is
         ' blanked so no 機種 is read until one is picked.
-        Dim models As List(Of EMData.Model)
+        Dim models As List(Of Model)
 
         models = DataMediator.GetObject.LoadModels()
 
         If (models IsNot Nothing) Then
             cmb.Items.Clear()
-            For Each m As EMData.Model In models
-                Dim cbi As ComboBoxItem(Of EMData.Model) = New ComboBoxItem(Of EMData.Model)(m.機種名, m)
+            For Each m As Model In models
+                Dim cbi As ComboBoxItem(Of Model) = New ComboBoxItem(Of Model)(m.機種名, m)
                 cmb.Items.Add(cbi)
             Next
 
@@ -572,9 +572,9 @@ Partial Public Class MainForm
         fld.配合比 = p配合比
         fld.備考 = txt備考.Text.Trim
         If saveFromCFCard Then
-            fld.最終保存区分 = EMData.Field_LastSaveType.FromCFCard
+            fld.最終保存区分 = Field_LastSaveType.CF柱状
         Else
-            fld.最終保存区分 = EMData.Field_LastSaveType.FromDatabase
+            fld.最終保存区分 = Field_LastSaveType.メモリ柱状
         End If
         fld.羽根枚数 = p羽根枚数
         If cbimodel IsNot Nothing Then
@@ -609,7 +609,7 @@ Partial Public Class MainForm
             newPile.号棟 = sht保存(0, r).Text
             newPile.杭番 = sht保存(1, r).Text
 
-            newPile.データ区分 = DataType.Original
+            newPile.データ区分 = Pile.区分.通常
 
             'ユーザー編集 0:新データ 1:編集あり 
             newPile.ユーザー編集 = 0
@@ -675,7 +675,7 @@ Partial Public Class MainForm
                 newPile.号棟 = sht保存(0, r).Text
                 newPile.杭番 = sht保存(1, r).Text
 
-                newPile.データ区分 = DataType.Filtered
+                newPile.データ区分 = Pile.区分.フィルタリング
 
                 'ユーザー編集 0:新データ 1:編集あり 
                 newPile.ユーザー編集 = 0
@@ -689,7 +689,7 @@ Partial Public Class MainForm
                 newPile.号棟 = sht保存(0, r).Text
                 newPile.杭番 = sht保存(1, r).Text
 
-                newPile.データ区分 = DataType.Original
+                newPile.データ区分 = Pile.区分.通常
 
                 'ユーザー編集 0:新データ 1:編集あり 
                 newPile.ユーザー編集 = 0

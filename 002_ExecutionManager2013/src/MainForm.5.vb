@@ -11,7 +11,7 @@ Imports TELVOTOR.LanriVik.Printing.Holders
 Partial Public Class MainForm
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private WithEvents newRecipe As Object
+    'Private WithEvents newRecipe As Object  ' newRecipe は MainForm.3.vb の宣言を使う
 
 #Region "柱状データ取込2016"
 
@@ -45,9 +45,9 @@ Partial Public Class MainForm
 
         sd.Field = 現場
         If saveFromCFCard = True Then
-            sd.Field.最終保存区分 = Field_LastSaveType.CfCard
+            sd.Field.最終保存区分 = Field_LastSaveType.CF柱状
         Else
-            sd.Field.最終保存区分 = Field_LastSaveType.Torokuki
+            sd.Field.最終保存区分 = Field_LastSaveType.メモリ柱状
         End If
 
         'データベース上の杭を取得
@@ -69,13 +69,13 @@ Partial Public Class MainForm
             Dim propclass As CFClassFile = DirectCast(sht保存(19, row).Tag, CFClassFile)
             Dim us As UserSetting = UserSetting.GetObject(True)
             currentPile = dp.Original.GenPile(現場)
-            currentPile.施工種別 = Pile_WorkType.Zrod
+            currentPile.施工種別 = Pile.施工.柱状
             currentPile.Revision = 1
 
             currentPile.号棟 = CStr(sht保存(0, row).Text)
             currentPile.杭番 = CStr(sht保存(1, row).Text)
-            currentPile.データ区分 = Pile_DataType.TorokuKifile
-            currentPile.ユーザー編集 = Pile_EditedUserType.NotEdited
+            currentPile.データ区分 = Pile.区分.通常
+            currentPile.ユーザー編集 = Pile.編集.未編集
 
             results = dp.Original.GenExecutionResults(Nothing)
 
@@ -179,26 +179,26 @@ Partial Public Class MainForm
             If dp.Filtered IsNot Nothing Then
 
                 currentPile = dp.Filtered.GenPile(現場)
-                currentPile.施工種別 = Pile_WorkType.Zrod
+                currentPile.施工種別 = Pile.施工.柱状
                 currentPile.Revision = 100
 
                 currentPile.号棟 = CStr(sht保存(0, row).Text)
                 currentPile.杭番 = CStr(sht保存(1, row).Text)
-                currentPile.データ区分 = Pile_DataType.Filtered
-                currentPile.ユーザー編集 = Pile_EditedUserType.NotEdited
+                currentPile.データ区分 = Pile.区分.フィルタリング
+                currentPile.ユーザー編集 = Pile.編集.未編集
 
                 results = dp.Filtered.GenExecutionResults(Nothing)
             Else
                 'Filteredデータがないとき
 
                 currentPile = dp.Original.GenPile(現場)
-                currentPile.施工種別 = Pile_WorkType.Zrod
+                currentPile.施工種別 = Pile.施工.柱状
                 currentPile.Revision = 100
 
                 currentPile.号棟 = CStr(sht保存(0, row).Text)
                 currentPile.杭番 = CStr(sht保存(1, row).Text)
-                currentPile.データ区分 = Pile_DataType.TorokuKifile
-                currentPile.ユーザー編集 = Pile_EditedUserType.NotEdited
+                currentPile.データ区分 = Pile.区分.通常
+                currentPile.ユーザー編集 = Pile.編集.未編集
 
                 results = dp.Original.GenExecutionResults(Nothing)
 
@@ -354,7 +354,7 @@ SaveEnd:
         Dim dm As DataMediator = DataMediator.GetObject()
 
         Dim sd As New StoreDataEntry
-        Dim f As New EMData.Field
+        Dim f As New Field
 
         Dim savecancel As Boolean = False
 
@@ -375,7 +375,7 @@ SaveEnd:
         f.セメント比重 = pセメント比重
         f.配合比 = p配合比
         f.備考 = txt備考.Text.Trim
-        f.最終保存区分 = Field_LastSaveType.GITouchPanel
+        f.最終保存区分 = Field_LastSaveType.新タッチパネル
         f.羽根枚数 = p羽根枚数
         If cbo機種Setting IsNot Nothing Then
             f.機種ID = cbo機種Setting.Data.機種ID
@@ -411,8 +411,8 @@ SaveEnd:
 
             currentPile.号棟 = CStr(sht保存(0, row).Text)
             currentPile.杭番 = CStr(sht保存(1, row).Text)
-            currentPile.データ区分 = Pile_DataType.TorokuKifile
-            currentPile.ユーザー編集 = Pile_EditedUserType.NotEdited
+            currentPile.データ区分 = Pile.区分.通常
+            currentPile.ユーザー編集 = Pile.編集.未編集
 
             results = dp.Original.GenExecutionResults(Nothing)
 
@@ -454,7 +454,7 @@ SaveEnd:
                 If currentPile.号棟.Trim = savePar.Pile.号棟.Trim And currentPile.杭番.Trim = savePar.Pile.杭番.Trim And currentPile.Revision = savePar.Pile.Revision Then
                     ' Only two agitation runs can be merged. Any other pairing with the same key
                     ' needs the user's answer.
-                    If currentPile.施工種別 = Pile_WorkType.GIWAgitation AndAlso savePar.Pile.施工種別 = Pile_WorkType.GIWAgitation Then
+                    If currentPile.施工種別 = Pile.施工.柱状 AndAlso savePar.Pile.施工種別 = Pile.施工.柱状 Then
                         Dim ana As String = ""
                         Dim ana0 As whichIsOverloadOrAddResult = whichIsOverloadOrAdd(savePar.Pile, currentPile, results, ana)
                         If ana0 = whichIsOverloadOrAddResult.Add Then
@@ -496,14 +496,14 @@ SaveEnd:
                             Next
 
                             '結果の統合によるデータの更新
-                            If savePar.Pile.ユーザー編集 = Pile_EditedUserType.NotEdited Then
-                                If savePar.Pile.データ区分 = Pile_DataType.TorokuKifile And currentPile.データ区分 = Pile_DataType.TorokuKifile Then
-                                    savePar.Pile.データ区分 = Pile_DataType.TorokuKifile
+                            If savePar.Pile.ユーザー編集 = Pile.編集.未編集 Then
+                                If savePar.Pile.データ区分 = Pile.区分.通常 And currentPile.データ区分 = Pile.区分.通常 Then
+                                    savePar.Pile.データ区分 = Pile.区分.通常
                                 Else
-                                    savePar.Pile.データ区分 = Pile_DataType.Filtered
+                                    savePar.Pile.データ区分 = Pile.区分.フィルタリング
                                 End If
                             Else
-                                savePar.Pile.データ区分 = Pile_DataType.TorokuKifile
+                                savePar.Pile.データ区分 = Pile.区分.通常
                             End If
 
                             ' Edit flags of both parts are combined with Or, so an edit on either
@@ -589,8 +589,8 @@ SaveEnd:
 
                 currentPile.号棟 = CStr(sht保存(0, row).Text)
                 currentPile.杭番 = CStr(sht保存(1, row).Text)
-                currentPile.データ区分 = Pile_DataType.Filtered
-                currentPile.ユーザー編集 = Pile_EditedUserType.NotEdited
+                currentPile.データ区分 = Pile.区分.フィルタリング
+                currentPile.ユーザー編集 = Pile.編集.未編集
 
                 results = dp.Filtered.GenExecutionResults(Nothing)
             Else
@@ -601,8 +601,8 @@ SaveEnd:
 
                 currentPile.号棟 = CStr(sht保存(0, row).Text)
                 currentPile.杭番 = CStr(sht保存(1, row).Text)
-                currentPile.データ区分 = Pile_DataType.TorokuKifile
-                currentPile.ユーザー編集 = Pile_EditedUserType.NotEdited
+                currentPile.データ区分 = Pile.区分.通常
+                currentPile.ユーザー編集 = Pile.編集.未編集
 
                 results = dp.Original.GenExecutionResults(Nothing)
 
@@ -647,7 +647,7 @@ SaveEnd:
                 If currentPile.号棟.Trim = savePar.Pile.号棟.Trim And currentPile.杭番.Trim = savePar.Pile.杭番.Trim And currentPile.Revision = savePar.Pile.Revision Then
                     ' Revision 100 follows the same merge rules, but a non-agitation match
                     ' replaces the queued entry without a prompt.
-                    If currentPile.施工種別 = Pile_WorkType.GIWAgitation AndAlso savePar.Pile.施工種別 = Pile_WorkType.GIWAgitation Then
+                    If currentPile.施工種別 = Pile.施工.柱状 AndAlso savePar.Pile.施工種別 = Pile.施工.柱状 Then
                         Dim ana As String = ""
                         Dim ana0 As whichIsOverloadOrAddResult = whichIsOverloadOrAdd(savePar.Pile, currentPile, results, ana)
                         If ana0 = whichIsOverloadOrAddResult.Add Then
@@ -678,14 +678,14 @@ SaveEnd:
                             Next
 
                             '結果の統合によるデータの更新
-                            If savePar.Pile.ユーザー編集 = Pile_EditedUserType.NotEdited Then
-                                If savePar.Pile.データ区分 = Pile_DataType.TorokuKifile And currentPile.データ区分 = Pile_DataType.TorokuKifile Then
-                                    savePar.Pile.データ区分 = Pile_DataType.TorokuKifile
+                            If savePar.Pile.ユーザー編集 = Pile.編集.未編集 Then
+                                If savePar.Pile.データ区分 = Pile.区分.通常 And currentPile.データ区分 = Pile.区分.通常 Then
+                                    savePar.Pile.データ区分 = Pile.区分.通常
                                 Else
-                                    savePar.Pile.データ区分 = Pile_DataType.Filtered
+                                    savePar.Pile.データ区分 = Pile.区分.フィルタリング
                                 End If
                             Else
-                                savePar.Pile.データ区分 = Pile_DataType.TorokuKifile
+                                savePar.Pile.データ区分 = Pile.区分.通常
                             End If
 
                             savePar.Pile.ユーザー編集 = savePar.Pile.ユーザー編集 Or currentPile.ユーザー編集

@@ -13,7 +13,7 @@ Partial Public Class MainForm
 #Region "柱状変形グラフ 保存 読込(需要無さそうなので一旦コメントアウト)"
     ''' <summary>
     ''' Each sheet row is stored twice: once as Revision 1 with the original data, then as a
-    ''' Field.REVISION.CORRECTED copy. The copy uses the filtered data when it exists. Answering No
+    ''' Pile.EDITED_REVISION copy. The copy uses the filtered data when it exists. Answering No
     ''' in a dialog skips the whole row, and Cancel stores nothing at all. The result is True only
     ''' when StoreToDatabase succeeds.
     ''' </summary>
@@ -43,7 +43,7 @@ Partial Public Class MainForm
         psEntry.Field = 現場
         ' This marks the field as last saved from mapped user files. Appending can make the stored
         ' data differ from that file.
-        psEntry.Field.最終保存区分 = Field_LastSaveType.MappingUserFile　'※追記する場合ミスマッチの可能性が出てくるので注意！！
+        psEntry.Field.最終保存区分 = Field_LastSaveType.新タッチパネル　'※追記する場合ミスマッチの可能性が出てくるので注意！！
         ' The site's stored piles are loaded once, before the loop, so piles added during this
         ' save are found only through psEntry.PilesAndResults.
         Dim oldPiles As List(Of Pile) = dMe.LoadPiles(現場)
@@ -73,8 +73,8 @@ Partial Public Class MainForm
             p.Revision = 1
             p.号棟 = sht保存.Item(COL_タッチパネル_読込メイン.号棟, r).Text
             p.杭番 = sht保存.Item(COL_タッチパネル_読込メイン.杭番, r).Text
-            p.データ区分 = Pile_DataType.Original
-            p.ユーザー編集 = Pile_UserEdit.None
+            p.データ区分 = Pile.区分.通常
+            p.ユーザー編集 = Pile.編集.未編集
             ers = dp.Original.GenExecutionResults(Nothing)
 
             If sdf IsNot Nothing Then
@@ -117,7 +117,7 @@ Partial Public Class MainForm
                         And p.Revision = pair.Pile.Revision Then
                     ' Append or replace is only decided when both piles are 柱状. Any other pairing
                     ' always goes to the overwrite dialog.
-                    If p.施工種別 = ConstructionType.柱状 AndAlso pair.Pile.施工種別 = ConstructionType.柱状 Then
+                    If p.施工種別 = Pile.施工.柱状 AndAlso pair.Pile.施工種別 = Pile.施工.柱状 Then
                         Dim msg As String = ""
                         If whichIsOverloadOrAdd(pair.Pile, p, ers, msg) = whichIsOverloadOrAddResult.Add Then
                             If pair.ExecutionResults IsNot Nothing Then
@@ -259,7 +259,7 @@ Partial Public Class MainForm
                     If p.号棟.Trim = oldPile.号棟.Trim _
                             And p.杭番.Trim = oldPile.杭番.Trim _
                             And p.Revision = oldPile.Revision Then
-                        If p.施工種別 = ConstructionType.柱状 AndAlso oldPile.施工種別 = ConstructionType.柱状 Then  '' 柱状　**施工順はここで判別をしている。
+                        If p.施工種別 = Pile.施工.柱状 AndAlso oldPile.施工種別 = Pile.施工.柱状 Then  '' 柱状　**施工順はここで判別をしている。
                             Dim msg As String = ""
                             If whichIsOverloadOrAdd(oldPile, p, ers, msg) = whichIsOverloadOrAddResult.Add Then
                                 '' 追記の場合は、今回の新しい成績表に、保存されているデータを加え、上書きする
@@ -376,19 +376,19 @@ Partial Public Class MainForm
                 p = dp.Filtered.GenPile(現場)
                 ' The corrected copy prefers the filtered data. Its key differs from Revision 1
                 ' only in Revision, so the two entries never match each other.
-                p.Revision = Field.REVISION.CORRECTED   '修正削除(100)で対応
+                p.Revision = Pile.EDITED_REVISION   '修正削除(100)で対応
                 p.号棟 = sht保存.Item(COL_タッチパネル_読込メイン.号棟, r).Text
                 p.杭番 = sht保存.Item(COL_タッチパネル_読込メイン.杭番, r).Text
-                p.データ区分 = Pile_DataType.Filtered
-                p.ユーザー編集 = Pile_UserEdit.None
+                p.データ区分 = Pile.区分.フィルタリング
+                p.ユーザー編集 = Pile.編集.未編集
                 ers = dp.Filtered.GenExecutionResults(Nothing)
             Else
                 p = dp.Original.GenPile(現場)
-                p.Revision = Field.REVISION.CORRECTED   '修正削除(100)で対応
+                p.Revision = Pile.EDITED_REVISION   '修正削除(100)で対応
                 p.号棟 = sht保存.Item(COL_タッチパネル_読込メイン.号棟, r).Text
                 p.杭番 = sht保存.Item(COL_タッチパネル_読込メイン.杭番, r).Text
-                p.データ区分 = Pile_DataType.Original
-                p.ユーザー編集 = Pile_UserEdit.None
+                p.データ区分 = Pile.区分.通常
+                p.ユーザー編集 = Pile.編集.未編集
                 ers = dp.Original.GenExecutionResults(Nothing)
             End If
 
@@ -431,7 +431,7 @@ Partial Public Class MainForm
                         And p.杭番.Trim = pair.Pile.杭番.Trim _
                         And p.Revision = pair.Pile.Revision Then
                     '' 柱状用に変更
-                    If p.施工種別 = ConstructionType.柱状 AndAlso pair.Pile.施工種別 = ConstructionType.柱状 Then
+                    If p.施工種別 = Pile.施工.柱状 AndAlso pair.Pile.施工種別 = Pile.施工.柱状 Then
                         Dim msg As String = ""
                         ' With Add, the new records continue the existing entry. Otherwise the
                         ' entry is replaced below.
@@ -459,14 +459,14 @@ Partial Public Class MainForm
                                     pair.ExecutionResults.Add(er)
                                 Next er
                                 '' NewPileに情報を設定
-                                If (pair.Pile.ユーザー編集 = Pile_UserEdit.None) Then
-                                    If (pair.Pile.データ区分 = Pile_DataType.Original) And (p.データ区分 = Pile_DataType.Original) Then
-                                        pair.Pile.データ区分 = Pile_DataType.Original
+                                If (pair.Pile.ユーザー編集 = Pile.編集.未編集) Then
+                                    If (pair.Pile.データ区分 = Pile.区分.通常) And (p.データ区分 = Pile.区分.通常) Then
+                                        pair.Pile.データ区分 = Pile.区分.通常
                                     Else
-                                        pair.Pile.データ区分 = Pile_DataType.Filtered
+                                        pair.Pile.データ区分 = Pile.区分.フィルタリング
                                     End If
                                 Else
-                                    pair.Pile.データ区分 = Pile_DataType.Original
+                                    pair.Pile.データ区分 = Pile.区分.通常
                                 End If
 
                                 ' p.ユーザー編集 is always None at this point, so the existing flags are

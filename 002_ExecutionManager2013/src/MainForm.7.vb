@@ -5,7 +5,7 @@ Imports NC2IO
 Partial Public Class MainForm
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Property newRecipe As Object
+    'Private Property newRecipe As Object  ' newRecipe は MainForm.3.vb の宣言を使う
 
 #Region "Prototype"
     ''' <summary>

@@ -47,9 +47,9 @@ Partial Public Class MainForm
 
         dataOnMemory.Field = 現場
         If saveFromCFCard Then
-            dataOnMemory.Field.最終保存区分 = Field_LastSaveType.CF
+            dataOnMemory.Field.最終保存区分 = Field_LastSaveType.CF鋼管
         Else
-            dataOnMemory.Field.最終保存区分 = Field_LastSaveType.Memory
+            dataOnMemory.Field.最終保存区分 = Field_LastSaveType.メモリ鋼管
         End If
 
         '重複チェック用にファイル中の全杭の一覧をDBから取得
@@ -73,14 +73,14 @@ Partial Public Class MainForm
             '原本のデータを返す
             Dim pile As Pile = lne.Original.GenPile(現場)
 
-            pile.施工種別 = PileExecutionType.Steel
+            pile.施工種別 = Pile.施工.鋼管
             pile.Revision = 1
             pile.号棟 = sht保存(0, line).Text
             pile.杭番 = sht保存(1, line).Text
 
-            pile.データ区分 = Pile_DataType.Original
+            pile.データ区分 = Pile.区分.通常
 
-            pile.ユーザー編集 = Pile_UserEdit.False
+            pile.ユーザー編集 = Pile.編集.未編集
 
             Dim execResults As List(Of ExecutionResult) = lne.Original.GenExecutionResults()
 
@@ -308,16 +308,16 @@ Partial Public Class MainForm
 
                 pile = lne.Filtered.GenPile(現場)
 
-                pile.施工種別 = PileExecutionType.Steel
+                pile.施工種別 = Pile.施工.鋼管
                 ' Revision 100 keeps this record apart from the Revision 1 record of the same
                 ' pile, since matching includes Revision.
                 pile.Revision = 100
                 pile.号棟 = sht保存(0, line).Text
                 pile.杭番 = sht保存(1, line).Text
 
-                pile.データ区分 = Pile_DataType.Filtered
+                pile.データ区分 = Pile.区分.フィルタリング
 
-                pile.ユーザー編集 = Pile_UserEdit.False
+                pile.ユーザー編集 = Pile.編集.未編集
 
                 execResults = lne.Filtered.GenExecutionResults()
 
@@ -325,14 +325,14 @@ Partial Public Class MainForm
 
                 pile = lne.Original.GenPile(現場)
 
-                pile.施工種別 = PileExecutionType.Steel
+                pile.施工種別 = Pile.施工.鋼管
                 pile.Revision = 100
                 pile.号棟 = sht保存(0, line).Text
                 pile.杭番 = sht保存(1, line).Text
 
-                pile.データ区分 = Pile_DataType.Original
+                pile.データ区分 = Pile.区分.通常
 
-                pile.ユーザー編集 = Pile_UserEdit.False
+                pile.ユーザー編集 = Pile.編集.未編集
 
                 execResults = lne.Original.GenExecutionResults()
 
@@ -393,14 +393,14 @@ Partial Public Class MainForm
                             ' The combined record stays Original only when neither part was
                             ' user-edited and both are Original; any filtered part makes it
                             ' Filtered, and a user-edited earlier part makes it Original.
-                            If pp.Pile.ユーザー編集 = Pile_UserEdit.False Then
-                                If pp.Pile.データ区分 = Pile_DataType.Original And pile.データ区分 = Pile_DataType.Original Then
-                                    pp.Pile.データ区分 = Pile_DataType.Original
+                            If pp.Pile.ユーザー編集 = Pile.編集.未編集 Then
+                                If pp.Pile.データ区分 = Pile.区分.通常 And pile.データ区分 = Pile.区分.通常 Then
+                                    pp.Pile.データ区分 = Pile.区分.通常
                                 Else
-                                    pp.Pile.データ区分 = Pile_DataType.Filtered
+                                    pp.Pile.データ区分 = Pile.区分.フィルタリング
                                 End If
                             Else
-                                pp.Pile.データ区分 = Pile_DataType.Original
+                                pp.Pile.データ区分 = Pile.区分.通常
                             End If
 
                             pp.Pile.ユーザー編集 = pp.Pile.ユーザー編集 Or pile.ユーザー編集
@@ -485,14 +485,14 @@ Partial Public Class MainForm
 
                             ' Same data-type rule as for gathered entries, with the stored pile as
                             ' the earlier part.
-                            If db_pile.ユーザー編集 = Pile_UserEdit.False Then
-                                If db_pile.データ区分 = Pile_DataType.Original And pile.データ区分 = Pile_DataType.Original Then
-                                    pile.データ区分 = Pile_DataType.Original
+                            If db_pile.ユーザー編集 = Pile.編集.未編集 Then
+                                If db_pile.データ区分 = Pile.区分.通常 And pile.データ区分 = Pile.区分.通常 Then
+                                    pile.データ区分 = Pile.区分.通常
                                 Else
-                                    pile.データ区分 = Pile_DataType.Filtered
+                                    pile.データ区分 = Pile.区分.フィルタリング
                                 End If
                             Else
-                                pile.データ区分 = Pile_DataType.Original
+                                pile.データ区分 = Pile.区分.通常
                             End If
 
                             pile.ユーザー編集 = pile.ユーザー編集 Or db_pile.ユーザー編集

@@ -25,8 +25,8 @@ Partial Public Class MainForm
             Return
         End If
         tol_メモリ柱状.Enabled = False
-        Dim dev As New NC2IO.NC2DeviceExt(usrSetting.SerialPort)
-        Dim nc2 As New NC2IO.NC2MemoryCard(dev)
+        Dim dev As New NC2DeviceExt(usrSetting.SerialPort)
+        Dim nc2 As New NC2MemoryCard(dev)
         If nc2.CheckCardInserted Then
             m_メモリ柱状.エラー = scanAndRep_メモリ(sht_メモリ柱状_読込, sht_メモリ柱状_保存)
             ' The errors from the scan are kept in m_メモリ柱状.エラー, which is where the error-list
@@ -84,7 +84,7 @@ Partial Public Class MainForm
         For i As Integer = 0 To sht保存.MaxRows - 1
             Dim p As DataPair = DirectCast(sht保存.Rows(i).Tag, DataPair)
             If Not p Is Nothing AndAlso Not p.Original Is Nothing Then
-                Dim r As NC2IO.NC2DataReader = DirectCast(p.Original, NC2IO.NC2DataReader)
+                Dim r As NC2DataReader = DirectCast(p.Original, NC2DataReader)
                 If r.Records.Count = 0 Then
                     needLoad = True
                     Exit For
@@ -93,8 +93,8 @@ Partial Public Class MainForm
         Next
         If needLoad Then
 
-            Dim dev As New NC2IO.NC2DeviceExt(usrSetting.SerialPort)
-            Dim nc2 As New NC2IO.NC2MemoryCard(dev)
+            Dim dev As New NC2DeviceExt(usrSetting.SerialPort)
+            Dim nc2 As New NC2MemoryCard(dev)
             If nc2.CheckCardInserted Then
 
                 Me.Enabled = False
@@ -127,9 +127,9 @@ Partial Public Class MainForm
                                     For i As Integer = 0 To sht保存.MaxRows - 1
                                         Dim p As DataPair = DirectCast(sht保存.Rows(i).Tag, DataPair)
                                         If Not p Is Nothing AndAlso Not p.Original Is Nothing Then
-                                            Dim r As NC2IO.NC2DataReader = DirectCast(p.Original, NC2IO.NC2DataReader)
+                                            Dim r As NC2DataReader = DirectCast(p.Original, NC2DataReader)
                                             If r.Records.Count = 0 Then
-                                                If r.Read(dev) <> NC2IO.NC2ErrorNo.Success Then
+                                                If r.Read(dev) <> NC2DataReader.ReadResult.問題なし Then
                                                     ' With IgnoreError set, the user decides for each
                                                     ' failed row. Yes filters whatever was read, No
                                                     ' leaves the row's Filtered as it was, and Cancel
@@ -310,8 +310,8 @@ LABEL2:
             SettingsForm.ShowDialog()
             Return
         End If
-        Dim dev As New NC2IO.NC2DeviceExt(usrSetting.SerialPort)
-        Dim nc2 As New NC2IO.NC2MemoryCard(dev)
+        Dim dev As New NC2DeviceExt(usrSetting.SerialPort)
+        Dim nc2 As New NC2MemoryCard(dev)
         tol_メモリ柱状.Enabled = False
         nc2.Eject()
         tol_メモリ柱状.Enabled = True
@@ -419,8 +419,8 @@ LABEL2:
             Return
         End If
         tol_メモリ鋼管.Enabled = False
-        Dim dev As New NC2IO.NC2DeviceExt(usrSetting.SerialPort)
-        Dim nc2 As New NC2IO.NC2MemoryCard(dev)
+        Dim dev As New NC2DeviceExt(usrSetting.SerialPort)
+        Dim nc2 As New NC2MemoryCard(dev)
         If nc2.CheckCardInserted Then
             m_メモリ鋼管.エラー = scanAndRep_メモリ(sht_メモリ鋼管_読込, sht_メモリ鋼管_保存)
             If m_メモリ鋼管.エラー.Count > 0 Then

@@ -237,17 +237,17 @@ Partial Public Class MainForm
     Private Sub btn_杭一覧_追記_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_杭一覧_追記.ButtonClick
         If m_杭一覧.現場 Is Nothing Then Exit Sub
         Select Case m_杭一覧.現場.最終保存区分
-            Case Field_LastSaveType.CF柱状保存
+            Case Field_LastSaveType.CF柱状
                 mnu_杭一覧_追記_CF柱状_Click(Nothing, Nothing)
-            Case Field_LastSaveType.CF鋼管保存
+            Case Field_LastSaveType.CF鋼管
                 mnu_杭一覧_追記_CF鋼管_Click(Nothing, Nothing)
-            Case Field_LastSaveType.メモリーカード柱状
+            Case Field_LastSaveType.メモリ柱状
                 mnu_杭一覧_追記_メモリ柱状_Click(Nothing, Nothing)
-            Case Field_LastSaveType.メモリーカード鋼管
+            Case Field_LastSaveType.メモリ鋼管
                 mnu_杭一覧_追記_メモリ鋼管_Click(Nothing, Nothing)
-            Case Field_LastSaveType.GI
+            Case Field_LastSaveType.新タッチパネル
                 mnu_杭一覧_追記_GIタッチパネル_Click(Nothing, Nothing)
-            Case Field_LastSaveType.未設定
+            Case Field_LastSaveType.不明
                 btn_杭一覧_追記.ShowDropDown()
         End Select
     End Sub
@@ -469,7 +469,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub mnu_CF柱状_読込先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnu_CF柱状_読込先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_CF柱状_ファイルをメモ帳で開く.Click
         viewExecutionResultsWithNotepad(sht_CF柱状_読込)
     End Sub
 
@@ -477,7 +477,7 @@ Partial Public Class MainForm
         viewExecutionResultsWithNotepad(sht_メモリ柱状_保存)
     End Sub
 
-    Private Sub mnu_CF鋼管_保存先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnu_CF鋼管_保存先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_CF鋼管_保存先_ファイルをメモ帳で開く.Click
         viewExecutionResultsWithNotepad(sht_CF鋼管_保存)
     End Sub
 
@@ -493,11 +493,11 @@ Partial Public Class MainForm
         viewExecutionResultsWithNotepad(sht_メモリ鋼管_保存)
     End Sub
 
-    Private Sub mnu_CF柱状_保存先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnu_CF柱状_保存先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_CF柱状_保存先_ファイルをメモ帳で開く.Click
         viewExecutionResultsWithNotepad(sht_CF柱状_保存)
     End Sub
 
-    Private Sub mnu_CF鋼管_読込先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnu_CF鋼管_読込先_データをエディタで閲覧_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_CF鋼管_読込先_ファイルをメモ帳で開く.Click
         viewExecutionResultsWithNotepad(sht_CF鋼管_読込)
     End Sub
 #End Region
@@ -615,8 +615,8 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub btn_杭一覧_その他操作_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_杭一覧_高度な操作.ButtonClick
-        btn_杭一覧_高度な操作.ShowDropDown()
+    Private Sub btn_杭一覧_その他操作_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_杭一覧_高度な操作.ButtonClick, btn_杭一覧_その他操作.ButtonClick
+        CType(sender, ToolStripSplitButton).ShowDropDown()
     End Sub
 
     Private Sub btn_現場検索_施工開始日_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_現場検索_施工開始日.Click
