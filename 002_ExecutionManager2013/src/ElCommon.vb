@@ -14,10 +14,20 @@ Public NotInheritable Class ElCommon
     End Sub
 
     ''' <summary>
-    ''' シートのセル、行のサイズを内容に合わせる
+    ''' シートのセル、行のサイズを内容に合わせる。内容の無い列（開く・削除など）も題目が一行で読める幅にする。
     ''' </summary>
     Public Shared Sub AutoResize(ByVal s As Sheet, Optional ByVal colMargin As Integer = 0, Optional ByVal rowMargin As Integer = 0)
         SheetResizer.Resize(s, colMargin, rowMargin)
+        If s.ColumnHeaders.MaxRows = 0 Then Exit Sub
+        Using g As Graphics = Graphics.FromHwnd(s.Handle)
+            Dim h As Integer = 0
+            For c As Integer = 0 To s.MaxColumns - 1
+                Dim sz As SizeF = g.MeasureString(s.ColumnHeaders(c, 0).Caption, s.ColumnHeaders(c, 0).Font)
+                s.Columns(c).Width = Math.Max(s.Columns(c).Width, CInt(sz.Width) + 8)
+                h = Math.Max(h, CInt(sz.Height) + 5)
+            Next
+            s.ColumnHeaders.GetRow(0).Height = h
+        End Using
     End Sub
 
     ''' <summary>

@@ -175,6 +175,7 @@ Public NotInheritable Class Filter
                                 nlst.Add(c)
                         End Select
                     Next
+                    r = New GiTouchPanelFile(Nothing)
                     r.Records = nlst
                 End If
 

@@ -463,6 +463,8 @@ Partial Public Class MainForm
                         ExtMessageBox.Show(res_msg.GetMessage("バージョンアップ_開始確認"))
                         Application.ExitThread()
                         System.Diagnostics.Process.Start(localFilePath)
+                        ' 終わるので、下の DoEvents で終了の知らせを読み捨てない（Mono ではループが終わらなくなる）
+                        Return
                     Else
                         ExtMessageBox.Show(res_msg.GetMessage("バージョンアップ_開始失敗"))
                     End If

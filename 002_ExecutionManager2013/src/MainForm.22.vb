@@ -251,6 +251,7 @@ Partial Public Class MainForm
                 .Item(5, r).Text = mf.施工時間
                 .Item(6, r).Text = p.号棟
                 .Item(7, r).Text = p.杭番
+                .Item(9, r).Text = If(p.ユーザー編集 = Pile.編集.未編集, "", "○")
                 .Item(10, r).Value = p.セメント比重
                 .Item(11, r).Value = p.配合比
                 .Item(12, r).Value = p.羽根枚数
@@ -425,6 +426,7 @@ Partial Public Class MainForm
         End If
         If print Then
             For Each doc As PrintDocument In docs
+                doc.PrintController = New Print.ImagePrintController()
                 doc.Print()
             Next
         Else
@@ -574,7 +576,7 @@ Partial Public Class MainForm
     Private Shared Sub addPrintDoc(ByVal docs As List(Of PrintDocument), ByVal doc As PrintDocument, ByVal settings As PrinterSettings)
         Dim ps As PrinterSettings = CType(settings.Clone(), PrinterSettings)
         doc.PrinterSettings = ps
-        doc.DefaultPageSettings = CType(ps.DefaultPageSettings.Clone(), PageSettings)
+        doc.DefaultPageSettings = CType(settings.DefaultPageSettings.Clone(), PageSettings)
         docs.Add(doc)
     End Sub
 

@@ -708,6 +708,9 @@ Partial Public Class PileForm
         For c As Integer = 0 To sht_階層_編集用.MaxColumns - 1
             sht_階層_編集用.Columns(c).Enabled = editing
         Next
+        ' 階層タブは同じ場所に２つのシート：編集中は階層設定（編集用）、それ以外は階層データの表
+        sht_階層_編集用.Visible = editing
+        sht_階層.Visible = Not editing
         sht_施工.ContextMenuStrip = If(editing, cmn_施工_データ, cmn_施工_データ_読取)
         btn_施工_データ編集開始.Enabled = Not editing
         For Each item As ToolStripItem In New ToolStripItem() {btn_施工_データ_貼り付け, btn_施工_行追加, btn_施工_行挿入, btn_施工_行削除, _

@@ -187,8 +187,8 @@ Partial Public Class PileForm
     Private Sub copyGraph(ByVal pic As PictureBox)
         Dim img As Image = createGraphImageForFile(pic)
         If img Is Nothing Then Exit Sub
+        ' クリップボードが画像を持つので、ここでは破棄しない
         Clipboard.SetImage(img)
-        img.Dispose()
     End Sub
 
     Private Sub exportGraph(ByVal pic As PictureBox)
@@ -259,6 +259,7 @@ Partial Public Class PileForm
         End If
         If print Then
             For Each doc As PrintDocument In docs
+                doc.PrintController = New Print.ImagePrintController()
                 doc.Print()
             Next
         Else
@@ -308,7 +309,7 @@ Partial Public Class PileForm
     Private Shared Sub addDoc(ByVal docs As List(Of PrintDocument), ByVal doc As PrintDocument, ByVal settings As PrinterSettings)
         Dim ps As PrinterSettings = CType(settings.Clone(), PrinterSettings)
         doc.PrinterSettings = ps
-        doc.DefaultPageSettings = CType(ps.DefaultPageSettings.Clone(), PageSettings)
+        doc.DefaultPageSettings = CType(settings.DefaultPageSettings.Clone(), PageSettings)
         docs.Add(doc)
     End Sub
 

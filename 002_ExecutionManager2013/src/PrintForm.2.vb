@@ -290,6 +290,7 @@ Partial Public Class PrintForm
                 Exit For
             End If
         Next
+        用紙の種類を補う()
         m_printDialog.AllowCurrentPage = True
         m_printDialog.AllowSomePages = True
 
@@ -333,6 +334,19 @@ Partial Public Class PrintForm
         End If
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Mono は CUPS のプリンタの用紙（A3, A4 など）の Kind を Custom にして返すため、名前が PaperKind の名前と同じ用紙にその Kind を付ける。
+    ''' PageSettings_ の読み書きと用紙設定画面は Kind で用紙を探す。用紙の一覧は PrinterSettings が持ち続けるので、プリンタを選ぶたびに一度でよい。
+    ''' </summary>
+    Private Sub 用紙の種類を補う()
+        For Each size As PaperSize In m_printDialog.PrinterSettings.PaperSizes
+            Dim kind As PaperKind
+            If size.Kind = PaperKind.Custom AndAlso [Enum].TryParse(size.PaperName, kind) Then
+                size.RawKind = CInt(kind)
+            End If
+        Next
     End Sub
 
     Private m_nowLoading As Boolean = True

@@ -478,6 +478,7 @@ Partial Public Class PrintForm
         If m_printDialog.ShowDialog() = DialogResult.OK Then
             ' Only the printer name is saved, not the other dialog settings.
             UserSetting.GetObject(True).印刷_プリンタ名 = m_printDialog.PrinterSettings.PrinterName
+            用紙の種類を補う()
         End If
     End Sub
 

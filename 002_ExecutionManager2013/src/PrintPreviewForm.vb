@@ -25,6 +25,7 @@ Public Class PrintPreviewForm
         Me.cbo_帳票.Items.Clear()
         For Each doc As PrintDocument In docs
             Me.cbo_帳票.Items.Add(doc.DocumentName)
+            AddHandler doc.QueryPageSettings, AddressOf 横向きの用紙
         Next
         ' 帳票がひとつなら切替えは要らない
         Me.cbo_帳票.Visible = (docs.Count > 1)
@@ -33,6 +34,16 @@ Public Class PrintPreviewForm
         End If
         Return MyBase.ShowDialog(owner)
     End Function
+
+    ''' <summary>
+    ''' Mono のプレビューは横向きの用紙も縦の寸法の絵に描くため、プレビューのときだけ用紙の縦横を入れ替えて縦向きとして描かせる
+    ''' </summary>
+    Private Sub 横向きの用紙(ByVal sender As Object, ByVal e As QueryPageSettingsEventArgs)
+        If Not CType(sender, PrintDocument).PrintController.IsPreview OrElse Not e.PageSettings.Landscape Then Exit Sub
+        Dim ps As PaperSize = e.PageSettings.PaperSize
+        e.PageSettings.PaperSize = New PaperSize(ps.PaperName, ps.Height, ps.Width)
+        e.PageSettings.Landscape = False
+    End Sub
 
     Private Sub cbo_帳票_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbo_帳票.SelectedIndexChanged
         If Me.cbo_帳票.SelectedIndex < 0 Then Exit Sub
@@ -74,6 +85,7 @@ Public Class PrintPreviewForm
         If Me.ppc_Main.Document Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         Try
+            Me.ppc_Main.Document.PrintController = New Print.ImagePrintController()
             Me.ppc_Main.Document.Print()
         Catch ex As Exception
             TELVOTOR.LanriVik.Control.ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)

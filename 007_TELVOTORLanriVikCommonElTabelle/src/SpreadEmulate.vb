@@ -141,7 +141,7 @@ Public NotInheritable Class SpreadEmulate
                 If s.ActivePosition.Row >= 0 And s.ActivePosition.Column >= 0 Then
                     ' Splitting on CR alone leaves the LF at the start of each following line. The
                     ' Trim below removes it, along with any surrounding spaces.
-                    Dim allLine() As String = p.Split(vbCr)
+                    Dim allLine() As String = p.TrimEnd(vbCr, vbLf).Split(vbCr)
                     Dim row, col As Integer
                     row = 0
                     ' Unless noHeader is True, the first line is taken as a header and skipped,

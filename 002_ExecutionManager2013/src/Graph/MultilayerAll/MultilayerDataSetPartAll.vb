@@ -114,7 +114,7 @@ Namespace Graph.MultilayerAll
 
                             Next
                         Next
-                        ローカル_固化材_kg_累計 = RenderUtil.repFix1Decimal(Calculate.固化材使用量(ローカル_セメント使用量, par.Pile.セメント比重, par.Pile.配合比))
+                        ローカル_固化材_kg_累計 = RenderUtil.repFix1Decimal(Calculate.固化材使用量(ローカル_セメント使用量_累計, par.Pile.セメント比重, par.Pile.配合比))
 
                     End If
 
@@ -139,7 +139,7 @@ Namespace Graph.MultilayerAll
                 data.Data_セメント_使用累計 = RenderUtil.repFix1Decimal(ローカル_固化材_kg_累計)
 
 
-                ' After the row is added, the 日計 length, depth, volume and count reset. The 累計
+                ' After the row is added, the 日計 length, depth, volume, count and cement use reset. The 累計
                 ' values carry over into the next date.
                 dataset.Add(data)
                 ローカル_杭本数_日計 = 0
@@ -147,6 +147,8 @@ Namespace Graph.MultilayerAll
                 ローカル_日計_空掘深度 = 0
                 ローカル_日計_改良長 = 0
                 ローカル_日計_改良土量 = 0
+                ローカル_セメント使用量 = 0
+                ローカル_固化材_kg = 0
 
             Next
 
