@@ -116,6 +116,7 @@ Partial Public Class Sheet
             For c As Integer = 0 To v.Captions.Count - 1
                 ColumnHeaders(c, 0).Caption = v.Captions(c)
                 m_cols(c).Width = v.Widths(c)
+                If v.Editors.Count > c AndAlso v.Editors(c) IsNot Nothing Then m_cols(c).Editor = v.Editors(c)
             Next
             MaxRows = v.MaxRows
         End Set
