@@ -113,7 +113,7 @@ Public Class CFSelectFieldForm
                         ' Only the bare file name is stored. Delete and file-info rebuild the full
                         ' path from sts_message.Text plus "\", so the status text must stay equal
                         ' to loadpath.
-                        sht_現場一覧(sht_現場一覧_col.ファイル名, sht_現場一覧.MaxRows - 1).Text = DataFiles.Item(i).ToString().Replace(loadpath & "\", "")
+                        sht_現場一覧(sht_現場一覧_col.ファイル名, sht_現場一覧.MaxRows - 1).Text = DataFiles.Item(i).ToString().Replace(loadpath & IO.Path.DirectorySeparatorChar, "")
                         sht_現場一覧(sht_現場一覧_col.削除ボタン, sht_現場一覧.MaxRows - 1).Text = "削除"
 
                     End If

@@ -111,7 +111,7 @@ Public NotInheritable Class Filter
                             Case AfterProcess.消す
                                 tls(i1).Action = TargetLineAction.削除
                             Case AfterProcess.置き換え
-                                tls(i1).深度 = prm.置換値
+                                tls(i1).フィード速度 = prm.置換値
                                 tls(i1).Action = TargetLineAction.置換
                         End Select
                         changed = True

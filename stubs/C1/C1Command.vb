@@ -36,11 +36,21 @@ Namespace C1.Win.C1Command
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+
+        ''' <summary>The chosen page takes the focus (its GotFocus and Enter run, as the callers expect).</summary>
+        Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            If SelectedTab IsNot Nothing AndAlso Not SelectedTab.ContainsFocus Then SelectedTab.Focus()
+        End Sub
     End Class
 
-    ''' <summary>A TabPage (ImageIndex, Text and Controls come from it).</summary>
+    ''' <summary>A TabPage (ImageIndex, Text and Controls come from it) that can take the focus.</summary>
     Public Class C1DockingTabPage
         Inherits TabPage
+
+        Public Sub New()
+            SetStyle(ControlStyles.Selectable, True)
+        End Sub
     End Class
 
 End Namespace

@@ -5,13 +5,16 @@
  * DsrHolding, which NC2Command polls. Preloaded into the program (LD_PRELOAD), this answers those
  * ioctls on a terminal that has no lines as a connected, ready device would: CTS, DSR and CD on,
  * and keeps the DTR/RTS the program sets. Every other ioctl and every real serial port is left
- * alone.
+ * alone. A pty keeps no parity either: when the program reopens it and asks again for the even
+ * parity it could not set, glibc's tcsetattr fails (none of the changes took); on such a terminal
+ * that is taken as done.
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <errno.h>
 #include <stdarg.h>
 #include <sys/ioctl.h>
+#include <termios.h>
 #include <unistd.h>
 
 static int lines = TIOCM_CTS | TIOCM_DSR | TIOCM_CAR;
@@ -35,5 +38,20 @@ int ioctl(int fd, unsigned long req, ...)
     }
   }
   errno = e;
+  return r;
+}
+
+int tcsetattr(int fd, int act, const struct termios *t)
+{
+  static int (*real)(int, int, const struct termios *);
+  static int (*real_ioctl)(int, unsigned long, ...);
+  int m;
+  if (!real) {
+    real = (int (*)(int, int, const struct termios *))dlsym(RTLD_NEXT, "tcsetattr");
+    real_ioctl = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
+  }
+  int r = real(fd, act, t);
+  if (r == -1 && errno == EINVAL && real_ioctl(fd, TIOCMGET, &m) == -1 && errno == ENOTTY)
+    return 0;
   return r;
 }
