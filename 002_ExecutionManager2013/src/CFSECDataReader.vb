@@ -1,75 +1,13 @@
-Imports System.IO
-Imports System.Text
-
 ''' <summary>
 ''' CFカードの区間データファイル(SAMP02 の SA*.csv)を読み込むクラス
 ''' </summary>
-''' <remarks>1行目が見出し（先頭の項目が日付でない）ならそれを飛ばす</remarks>
 Public NotInheritable Class CFSECDataReader
+    Inherits CFSubDataReader(Of CFSECDataRecord)
 
-    Private m_lastError As String = ""
-    Private m_lastErrorRow As Integer = -1
-
-    ''' <summary>最初に発生したエラー内容</summary>
-    Public ReadOnly Property LastError() As String
-        Get
-            Return m_lastError
-        End Get
-    End Property
-    ''' <summary>最初に発生したエラーは何行目か（行と関係ないエラーは -1）</summary>
-    Public ReadOnly Property LastErrorRow() As Integer
-        Get
-            Return m_lastErrorRow
-        End Get
-    End Property
-
-    Private Sub setError(ByVal msg As String, ByVal row As Integer)
-        If m_lastError = "" Then
-            m_lastError = msg
-            m_lastErrorRow = row
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' ファイルを読み込む
-    ''' </summary>
-    ''' <returns>読み込めたレコード（エラーの行は含まない）</returns>
-    Public Function Read(ByVal filename As String) As List(Of CFSECDataRecord)
-        Dim rm As ResMessage = ResMessage.GetObject()
-        Dim records As New List(Of CFSECDataRecord)
-        m_lastError = ""
-        m_lastErrorRow = -1
-
-        Dim lineCount As Integer = 0
-        Try
-            Using sr As New StreamReader(filename, Encoding.GetEncoding(932))
-                Do
-                    Dim line As String = sr.ReadLine()
-                    If line Is Nothing Then Exit Do
-                    lineCount += 1
-                    If line.Trim.Length = 0 Then Continue Do
-                    Dim d As String = ""
-                    If lineCount = 1 AndAlso Not DataTypeChecker.yy_MM_dd(StringProcessor.RemoveQuote(line.Split(","c)(0)).Trim, d) Then
-                        '見出し
-                        Continue Do
-                    End If
-
-                    Dim rec As New CFSECDataRecord()
-                    If rec.Parse(line) Then
-                        records.Add(rec)
-                    Else
-                        setError(rec.LastError, lineCount)
-                    End If
-                Loop
-            End Using
-        Catch ex As Exception
-            setError(String.Format(rm.GetMessage("CF_異常データ"), ex.Message), If(lineCount > 0, lineCount, -1))
-        End Try
-
-        If records.Count = 0 Then
-            setError(rm.GetMessage("CF_データなし"), Math.Max(lineCount, 1))
-        End If
-        Return records
+    Protected Overrides Function Parse(ByVal rec As CFSECDataRecord, ByVal line As String, ByRef errorMessage As String) As Boolean
+        If rec.Parse(line) Then Return True
+        errorMessage = rec.LastError
+        Return False
     End Function
 
 End Class
