@@ -8,6 +8,8 @@ Public Class SplashForm
     ''' </summary>
     Public Sub SetMessage(ByVal message As String)
         lbl_メッセージ.Text = message
+        ' 起動処理の間はメッセージが処理されないので、題名もここで描く
+        lbl_タイトル.Refresh()
         lbl_メッセージ.Refresh()
     End Sub
 

@@ -410,7 +410,7 @@ Namespace C1.Win.C1Ribbon
 
         Private ReadOnly _top As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top, .Visible = False}
         Private ReadOnly _strip As New TabControl With {.Dock = DockStyle.Fill}
-        Private _minimized, _topShown As Boolean
+        Private _minimized, _topShown, _popped As Boolean
 
         Public ReadOnly Property Tabs As RibbonCollection(Of RibbonTab)
         Public Property ApplicationMenuHolder As RibbonApplicationMenu
@@ -431,16 +431,20 @@ Namespace C1.Win.C1Ribbon
             Dock = DockStyle.Top
             BackColor = BackColorOf(VisualStyle.Office2010Silver)
             AddHandler _strip.MouseDoubleClick, Sub() Minimized = Not Minimized
+            AddHandler _strip.MouseClick, Sub() If _minimized AndAlso Not _popped Then PopUp(True)
+            AddHandler Leave, Sub() If _popped Then PopUp(False)
             FitHeight()
         End Sub
 
-        ''' <summary>Only the tab headers show while minimized; a double click on them switches.</summary>
+        ''' <summary>Only the tab headers show while minimized; a click shows the groups until the ribbon
+        ''' loses the focus, and a double click switches.</summary>
         Public Property Minimized As Boolean
             Get
                 Return _minimized
             End Get
             Set(ByVal value As Boolean)
                 _minimized = value
+                _popped = False
                 FitHeight()
             End Set
         End Property
@@ -452,9 +456,14 @@ Namespace C1.Win.C1Ribbon
             Next
         End Sub
 
+        Private Sub PopUp(ByVal shown As Boolean)
+            _popped = shown
+            FitHeight()
+        End Sub
+
         Private Sub FitHeight()
             Dim header = If(_strip.TabCount > 0 AndAlso _strip.IsHandleCreated, _strip.GetTabRect(0).Bottom + 2, 24)
-            Height = If(_topShown, _top.Height, 0) + header + If(_minimized, 0, GroupHeight + 10)
+            Height = If(_topShown, _top.Height, 0) + header + If(_minimized AndAlso Not _popped, 0, GroupHeight + 10)
         End Sub
 
         Private Sub BuildTop()
