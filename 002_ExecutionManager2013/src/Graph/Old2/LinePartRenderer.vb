@@ -114,6 +114,11 @@ Namespace Graph.Old2
             Dim graph As New Rectangle(rp.Region.Left + stripsW, rp.Region.Top + Math.Max(xLabelH, secHead), _
                 rp.Region.Width - stripsW - If(sec Is Nothing, 0, secWidth + SECTION_GAP), 0)
             graph.Height = rp.Region.Bottom - graph.Top - secTotal
+            If graph.Width <= 0 AndAlso sec IsNot Nothing Then
+                ' Too narrow for the section table beside the graph: the graph is drawn without it.
+                sec = Nothing
+                graph = New Rectangle(rp.Region.Left + stripsW, rp.Region.Top + xLabelH, rp.Region.Width - stripsW, rp.Region.Height - xLabelH)
+            End If
             If graph.Width <= 0 OrElse graph.Height <= 0 Then Return
 
             Dim penGrid As Pen = SuperPen.Create(Convert.ToSingle(us.印刷_グラフ_座標グリッド線幅), us.印刷_グラフ_座標グリッド線色, CType(us.印刷_グラフ_座標グリッド線種, SuperPen.Pattern))
