@@ -2,47 +2,18 @@
 ''' タッチパネルデータの杭1本分の自動運転柱状データを読み込むクラス
 ''' </summary>
 Public NotInheritable Class GiTouchPanelAutoOCReader
+    Inherits GiTouchPanelSubReader(Of GiTouchPanelAutoOCRecord, AutoOperationColumnar)
 
-    Private m_lastError As String = ""
-    Private m_lastErrorRow As Integer = -1
+    ''' <summary>杭に1件だけあるデータを、1件の一覧として読む</summary>
+    Protected Overrides Function GetDatas(ByVal datas As PileAndResults) As List(Of AutoOperationColumnar)
+        If datas.AutoOperationColumnar Is Nothing Then Return Nothing
+        Return New List(Of AutoOperationColumnar) From {datas.AutoOperationColumnar}
+    End Function
 
-    ''' <summary>最初に発生したエラー内容</summary>
-    Public ReadOnly Property LastError() As String
-        Get
-            Return m_lastError
-        End Get
-    End Property
-    ''' <summary>最初に発生したエラーは何件目のデータか</summary>
-    Public ReadOnly Property LastErrorRow() As Integer
-        Get
-            Return m_lastErrorRow
-        End Get
-    End Property
-
-    Private Sub setError(ByVal msg As String, ByVal row As Integer)
-        If m_lastError = "" Then
-            m_lastError = msg
-            m_lastErrorRow = row
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' 杭の自動運転柱状データを読み込む
-    ''' </summary>
-    ''' <returns>読み込めたレコード（エラーのものは含まない）、データがなければ空</returns>
-    Public Function Read(ByVal datas As PileAndResults) As List(Of GiTouchPanelAutoOCRecord)
-        Dim records As New List(Of GiTouchPanelAutoOCRecord)
-        m_lastError = ""
-        m_lastErrorRow = -1
-        If datas.AutoOperationColumnar IsNot Nothing Then
-            Dim r As New GiTouchPanelAutoOCRecord()
-            If r.Parse(datas.AutoOperationColumnar) Then
-                records.Add(r)
-            Else
-                setError(r.LastError, 1)
-            End If
-        End If
-        Return records
+    Protected Overrides Function Parse(ByVal rec As GiTouchPanelAutoOCRecord, ByVal data As AutoOperationColumnar, ByRef errorMessage As String) As Boolean
+        If rec.Parse(data) Then Return True
+        errorMessage = rec.LastError
+        Return False
     End Function
 
 End Class

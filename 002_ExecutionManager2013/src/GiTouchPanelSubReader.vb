@@ -1,5 +1,5 @@
 ''' <summary>
-''' タッチパネルデータの杭1本分の一覧（階層データ・階層設定・多層データ）を読み込むクラスの共通部分
+''' タッチパネルデータの杭1本分のデータ（階層データ・階層設定・多層データ・区間データ・自動運転柱状データ）を読み込むクラスの共通部分
 ''' </summary>
 Public MustInherit Class GiTouchPanelSubReader(Of TRecord As New, TData)
 
