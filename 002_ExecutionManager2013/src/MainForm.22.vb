@@ -608,7 +608,8 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' 設定画面を開く。閉じたら色と日時の表示を設定に合わせて、設定を保存する。
+    ''' 設定画面を開く。閉じたら色と日時の表示を設定に合わせ、開いている現場の杭一覧を読み直すか固化材使用量を
+    ''' 計算し直して、設定を保存する。
     ''' </summary>
     Private Sub rbtn_設定_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtn_設定.Click
         ' 起動中（スプラッシュ表示中）に呼ばれたときは、先にスプラッシュを閉じる
@@ -619,6 +620,13 @@ Partial Public Class MainForm
 
         RibonForm_ColorSet()
         setDateTimeRep()
+        If m_杭一覧.現場 IsNot Nothing Then
+            If stf.NeedFieldReload Then
+                loadAndRepresent_杭一覧(m_杭一覧.現場)
+            ElseIf stf.Change_固化材使用量 Then
+                calc_固化材使用量(txt_杭一覧_セメント比重.Value, txt_杭一覧_配合比.Value)
+            End If
+        End If
         UserSetting.GetObject(True).Save(Nothing)
     End Sub
 

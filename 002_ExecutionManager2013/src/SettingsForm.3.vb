@@ -164,19 +164,32 @@ Partial Public Class SettingsForm
 
 #Region "ボタン"
 
+    ''' <summary>
+    ''' 入力の誤り（メッセージのキー）。誤りが無ければ Nothing
+    ''' </summary>
+    Private Function inputError() As String
+        If Not (chk_CFカードを利用する.Checked OrElse chk_メモリカードを利用する.Checked OrElse chk_新タッチパネルデータ利用.Checked) Then
+            Return "設定_読込デバイス未選択"
+        End If
+        If txt_SQLite_Datasource.Text.Trim.Length = 0 Then Return "設定_共有設定_空白"
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Mono では OK の DialogResult で Click より先に閉じ始めるので、入力に誤りがあれば閉じない（知らせるのは btn_OK_Click）
+    ''' </summary>
+    Private Sub frm_設定_FormClosing(ByVal sender As System.Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If Me.DialogResult = Windows.Forms.DialogResult.OK AndAlso inputError() IsNot Nothing Then e.Cancel = True
+    End Sub
+
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
         Dim res As ResMessage = ResMessage.GetObject()
 
         ' 入力に誤りがあれば閉じずにそのタブを開く
-        If Not (chk_CFカードを利用する.Checked OrElse chk_メモリカードを利用する.Checked OrElse chk_新タッチパネルデータ利用.Checked) Then
-            ExtMessageBox.Show(res.GetMessage("設定_読込デバイス未選択"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            tbc_Main.SelectedTab = tab_使用メディア
-            Me.DialogResult = Windows.Forms.DialogResult.None
-            Return
-        End If
-        If txt_SQLite_Datasource.Text.Trim.Length = 0 Then
-            ExtMessageBox.Show(res.GetMessage("設定_共有設定_空白"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            tbc_Main.SelectedTab = tab_DB設定
+        Dim err As String = inputError()
+        If err IsNot Nothing Then
+            ExtMessageBox.Show(res.GetMessage(err), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            tbc_Main.SelectedTab = If(err = "設定_共有設定_空白", tab_DB設定, tab_使用メディア)
             Me.DialogResult = Windows.Forms.DialogResult.None
             Return
         End If
@@ -345,6 +358,19 @@ Partial Public Class SettingsForm
         chk_表示_号棟杭番別名表示.CheckedChanged, txt_表示_別名号棟.TextChanged, txt_表示_別名杭番.TextChanged,
         chk_区間_グラフ表示.CheckedChanged
         m_needFieldReload = True
+    End Sub
+
+    ''' <summary>
+    ''' 選んだリボンテーマを開いているメイン画面にすぐ映す。保存は OK のときで、閉じるとメイン画面は保存された色に合わせ直す。
+    ''' </summary>
+    Private Sub cbo_リボンテーマ_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo_リボンテーマ.SelectedIndexChanged
+        Dim main As MainForm = Application.OpenForms.OfType(Of MainForm)().FirstOrDefault()
+        If main Is Nothing Then Return
+        Dim s As UserSetting = UserSetting.GetObject(True)
+        Dim saved As Integer = s.オプション_リボンテーマ
+        s.オプション_リボンテーマ = cbo_リボンテーマ.SelectedIndex
+        main.RibonForm_ColorSet()
+        s.オプション_リボンテーマ = saved
     End Sub
 
 #End Region

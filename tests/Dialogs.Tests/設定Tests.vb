@@ -59,12 +59,30 @@ Public Class 設定Tests
         Assert.Equal(UserSetting.GetObject(True).SQLite_Datasource, db.Text)
         答えて(Sub() 押す(sf, "btn_共有設定_初期化"), DialogResult.Yes)
         Assert.Equal("|FBAllUsersDir|\EM2013DB.db", db.Text)
+    End Sub
 
-        ' 読込デバイスが１つも無ければ閉じずに知らせる（何も保存しない）
-        For Each n As String In {"chk_CFカードを利用する", "chk_メモリカードを利用する", "chk_新タッチパネルデータ利用"}
-            部品(Of CheckBox)(sf, n).Checked = False
-        Next
-        Assert.Equal({文言("設定_読込デバイス未選択")}, 答えて(Sub() 押す(sf, "btn_OK")))
-        Assert.Equal({"None", "True"}, {sf.DialogResult.ToString(), UserSetting.GetObject(True).CFカード利用.ToString()})
+    <Fact>
+    Public Sub 読込デバイスが無ければOKでも閉じずに知らせ_入力は残り何も保存しない()
+        Dim sf As New SettingsForm()
+        Dim 機器 As String() = {"chk_CFカードを利用する", "chk_メモリカードを利用する", "chk_新タッチパネルデータ利用"}
+        Dim 文 As List(Of String) = Nothing
+        Dim 残り As String = Nothing
+        Dim 閉じた As Integer = 0
+        AddHandler sf.FormClosed, Sub() 閉じた += 1
+        AddHandler sf.Shown, Sub()
+                                 For Each n As String In 機器
+                                     部品(Of CheckBox)(sf, n).Checked = False
+                                 Next
+                                 文 = 答えて(Sub() 押す(sf, "btn_OK"))
+                                 ' 閉じたか（回数）と入力を見てから取消で閉じる
+                                 sf.BeginInvoke(New MethodInvoker(Sub()
+                                                                      残り = 閉じた & ":" & String.Join(",", 機器.Select(Function(n) 部品(Of CheckBox)(sf, n).Checked))
+                                                                      sf.Close()
+                                                                  End Sub))
+                             End Sub
+        sf.ShowDialog()
+        sf.Dispose()
+        Assert.Equal({文言("設定_読込デバイス未選択")}, 文)
+        Assert.Equal({"0:False,False,False", "True"}, {残り, UserSetting.GetObject(True).CFカード利用.ToString()})
     End Sub
 End Class

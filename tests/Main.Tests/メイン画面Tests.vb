@@ -94,6 +94,30 @@ Public Class メイン画面Tests
     End Sub
 
     <Fact>
+    Public Sub 設定で号棟杭番の別名を変えると開いている杭一覧に出る()
+        現場を作る("101", "東京現場", "東京都千代田区", New Date(2020, 4, 1), "高橋", "1")
+        Dim f As MainForm = 開く()
+        押す(f, "btn_現場検索_検索")
+        部品(Of Sheet)(f, "sht_現場一覧").ActivePosition = New Position(1, 0)
+        押す(f, "mnu_現場検索_現場データを開く")
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim sf As SettingsForm = Application.OpenForms.OfType(Of SettingsForm)().FirstOrDefault(Function(x) x.Visible)
+                                   If sf Is Nothing Then Return
+                                   t.Stop()
+                                   部品(Of CheckBox)(sf, "chk_表示_号棟杭番別名表示").Checked = True
+                                   部品(Of Control)(sf, "txt_表示_別名号棟").Text = "棟"
+                                   部品(Of Control)(sf, "txt_表示_別名杭番").Text = "No"
+                                   押す(sf, "btn_OK")
+                               End Sub
+            t.Start()
+            押す(f, "rbtn_設定")
+        End Using
+        Dim 杭 As Sheet = 部品(Of Sheet)(f, "sht_杭一覧")
+        Assert.Equal({"棟", "No", "101", "2"}, {杭.ColumnHeaders(6, 0).Caption, 杭.ColumnHeaders(7, 0).Caption, 部品(Of Control)(f, "txt_杭一覧_現場No").Text, 杭.MaxRows.ToString()})
+    End Sub
+
+    <Fact>
     Public Sub 担当者と機種を足して保存し_使われている担当者は消せない()
         現場を作る("101", "東京現場", "東京都千代田区", New Date(2020, 4, 1), "高橋")
         Dim f As MainForm = 開く()

@@ -51,7 +51,13 @@ Public MustInherit Class メイン試験
 
     Protected Shared Sub 押す(ByVal f As Form, ByVal name As String)
         Dim o As Object = 部品(Of Object)(f, name)
-        If TypeOf o Is ToolStripItem Then CType(o, ToolStripItem).PerformClick() Else CType(o, Button).PerformClick()
+        If TypeOf o Is C1.Win.C1Ribbon.RibbonButton Then
+            o.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, {EventArgs.Empty})
+        ElseIf TypeOf o Is ToolStripItem Then
+            CType(o, ToolStripItem).PerformClick()
+        Else
+            CType(o, Button).PerformClick()
+        End If
     End Sub
 
     ''' <summary>
