@@ -121,8 +121,17 @@ Partial Public Class DBSQLite
         End If
     End Sub
 
+    ''' <summary>
+    ''' VACUUM runs on a connection of its own, outside any transaction, so _cnn may be open or closed.
+    ''' </summary>
     Public Sub CompressData() Implements IDB.CompressData
-
+        Using cnn As New System.Data.SQLite.SQLiteConnection(_sqlite_connectionString())
+            cnn.Open()
+            Using cmd As New System.Data.SQLite.SQLiteCommand("VACUUM", cnn)
+                cmd.CommandTimeout = UserSetting.GetObject(True).DB_commandTimeout
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
     End Sub
 
     ''' <summary>
