@@ -111,8 +111,8 @@ Public Class CFSelectFieldForm
                         sht_現場一覧(sht_現場一覧_col.施工終了日, sht_現場一覧.MaxRows - 1).Text = val.施工終了日
                         sht_現場一覧(sht_現場一覧_col.ファイル作成日時, sht_現場一覧.MaxRows - 1).Text = FileDateTime
                         ' Only the bare file name is stored. Delete and file-info rebuild the full
-                        ' path from sts_message.Text plus "\", so the status text must stay equal
-                        ' to loadpath.
+                        ' path from sts_message.Text and the separator, so the status text must stay
+                        ' equal to loadpath.
                         sht_現場一覧(sht_現場一覧_col.ファイル名, sht_現場一覧.MaxRows - 1).Text = DataFiles.Item(i).ToString().Replace(loadpath & IO.Path.DirectorySeparatorChar, "")
                         sht_現場一覧(sht_現場一覧_col.削除ボタン, sht_現場一覧.MaxRows - 1).Text = "削除"
 
@@ -310,7 +310,7 @@ Public Class CFSelectFieldForm
         Select Case 列
             Case sht_現場一覧_col.削除ボタン
                 If System.Windows.Forms.MessageBox.Show("選択している現場データを削除しますか？", "現場データ削除", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk) = Windows.Forms.DialogResult.Yes Then
-                    Dim tpLoadPath As String = Me.sts_message.Text & "\"
+                    Dim tpLoadPath As String = Me.sts_message.Text & IO.Path.DirectorySeparatorChar
                     Dim path As String = sht_現場一覧(sht_現場一覧_col.ファイル名, 行).Text
                     Try
 
@@ -344,7 +344,7 @@ Public Class CFSelectFieldForm
 
     Private Sub mnu_現場一覧_ファイル情報_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_現場一覧_ファイル情報.Click
         Dim 行 As Integer = sht_現場一覧.ActivePosition.Row
-        Dim tpLoadPath As String = Me.sts_message.Text & "\"
+        Dim tpLoadPath As String = Me.sts_message.Text & IO.Path.DirectorySeparatorChar
         Dim path As String = tpLoadPath & sht_現場一覧(sht_現場一覧_col.ファイル名, 行).Text
 
         '２番目：表示される項目のビット指定

@@ -134,8 +134,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub rbtn_自動運転ツール_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtn_自動運転ツール.Click
         Dim dirPath As String = Path.GetDirectoryName(Application.StartupPath)
-        Dim idx As Integer = dirPath.LastIndexOf("\")
-        startProcess(dirPath.Substring(0, idx + 1) & "OBTAVAN\OBTAVAN 自動運転ツール\GITouchPanel.Monitor.exe")
+        startProcess(Path.Combine(dirPath, "..", "OBTAVAN", "OBTAVAN 自動運転ツール", "GITouchPanel.Monitor.exe"))
     End Sub
 
     Private Sub rbtn_最新版のダウンロード_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtn_最新版のダウンロード.Click

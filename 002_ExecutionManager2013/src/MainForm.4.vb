@@ -61,14 +61,10 @@ Partial Public Class MainForm
             dtbc_Main.TabPages.Remove(dtbc_鋼管_RS232メモリーカード読込)
         End If
 
-        ' The path is built from the parent of the startup folder, cut back to its own parent.
-        ' With a startup path of C:\A\B\C it checks C:\A\OBTAVAN\OBTAVAN
-        ' 自動運転ツール\GITouchPanel.Monitor.exe. With no backslash, idx is -1 and the path becomes
-        ' relative.
+        ' The tool is OBTAVAN\OBTAVAN 自動運転ツール\GITouchPanel.Monitor.exe under the parent of the
+        ' startup folder's parent: for a startup path of C:\A\B\C (or /A/B/C) under C:\A (or /A).
         Dim dirPath As String = Path.GetDirectoryName(Application.StartupPath)
-        Dim idx As Integer
-        idx = dirPath.LastIndexOf("\")
-        If System.IO.File.Exists(dirPath.Substring(0, idx + 1) & "OBTAVAN\OBTAVAN 自動運転ツール\GITouchPanel.Monitor.exe") Then
+        If System.IO.File.Exists(Path.Combine(dirPath, "..", "OBTAVAN", "OBTAVAN 自動運転ツール", "GITouchPanel.Monitor.exe")) Then
             rgrp_自動運転ツール.Visible = True
         Else
             rgrp_自動運転ツール.Visible = False

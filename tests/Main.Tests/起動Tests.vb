@@ -33,4 +33,16 @@ Public Class 起動Tests
         ' 画面の用意（現場検索タブを選ぶ）の前に終わっている
         Assert.NotEqual("dtab_現場検索", 部品(Of C1.Win.C1Command.C1DockingTab)(Application.OpenForms.OfType(Of MainForm).Single(), "dtbc_Main").SelectedTab.Name)
     End Sub
+
+    <Fact>
+    Public Sub 自動運転ツールが置いてあればそのグループを出す()
+        Dim 置き場 As String = Path.Combine(Application.StartupPath, "..", "..", "OBTAVAN")
+        Directory.CreateDirectory(Path.Combine(置き場, "OBTAVAN 自動運転ツール"))
+        File.WriteAllText(Path.Combine(置き場, "OBTAVAN 自動運転ツール", "GITouchPanel.Monitor.exe"), "")
+        Try
+            Assert.True(部品(Of C1.Win.C1Ribbon.RibbonGroup)(開く(), "rgrp_自動運転ツール").Visible)
+        Finally
+            Directory.Delete(置き場, True)
+        End Try
+    End Sub
 End Class

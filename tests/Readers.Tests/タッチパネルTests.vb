@@ -56,6 +56,21 @@ Public Class タッチパネルTests
     End Sub
 
     <Fact>
+    Public Sub 一覧の削除ボタンで現場ファイルを消す()
+        Dim a As String = 現場ファイル("tp/A.emdat", "2013/09/05 09:00:00")
+        us.CF新タッチパネル読込先 = Path.Combine(作業, "tp")
+        Using frm As New CFSelectFieldForm
+            frm.Show()
+            Dim sht As GrapeCity.Win.ElTabelleSheet.Sheet = 部品(Of GrapeCity.Win.ElTabelleSheet.Sheet)(frm, "sht_現場一覧")
+            sht.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(6, 0)
+            Dim 押す As Action = Sub() sht.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sht, {New KeyEventArgs(Keys.Space)})
+            Assert.Equal({"選択している現場データを削除しますか？", "現場データを削除しました"}, 答えて(押す, DialogResult.Yes))
+            Assert.Equal(0, sht.MaxRows)
+        End Using
+        Assert.False(File.Exists(a))
+    End Sub
+
+    <Fact>
     Public Sub 誤りは施工データの何行目かとともに報告され_フィルタが重複時刻を除く()
         Dim cf As GiTouchPanelFile = 読む(現場ファイル("1.emdat", "2013/09/05 09:00:00", "2013/13/45 09:00:10", "2013/09/05 09:00:20"), GiTouchPanelFile.ReadResult.問題あり)
         Assert.Equal(2, cf.LastErrorRow)
