@@ -271,7 +271,7 @@ Partial Public Class MainForm
 
     Private Sub mnu_杭一覧_アライブExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_杭一覧_アライブExcel.Click
         If m_杭一覧.現場 Is Nothing Then Exit Sub
-        Dim frm As New ExcelAGMForm(m_杭一覧.現場, piles_杭一覧(True))
+        Dim frm As New ExcelAGMForm(m_杭一覧.現場, piles_杭一覧(False))
         frm.ShowDialog()
     End Sub
 

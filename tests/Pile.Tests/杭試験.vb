@@ -20,14 +20,16 @@ Public MustInherit Class 杭試験
         dm.LoadSysSetting()
     End Sub
 
-    ''' <summary>処理中に開いたメッセージボックスに順に答え（尽きたら OK）、その文言を返す</summary>
+    ''' <summary>処理中に開いたメッセージボックスに順に答え（尽きたら OK）、その文言を返す。ほかの画面には触れない</summary>
     Protected Shared Function 答えて(ByVal 処理 As Action, ParamArray 答え() As DialogResult) As List(Of String)
         Dim 文言 As New List(Of String)
         Using t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.DialogResult = DialogResult.None)
                                    If box Is Nothing Then Return
-                                   文言.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                                   Dim fi As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                   If fi Is Nothing Then Return
+                                   文言.Add(CStr(fi.GetValue(box)))
                                    box.DialogResult = If(文言.Count <= 答え.Length, 答え(文言.Count - 1), DialogResult.OK)
                                End Sub
             t.Start()
@@ -45,6 +47,18 @@ Public MustInherit Class 杭試験
         画面.Add(f)
         f.Show()
         Return f
+    End Function
+
+    ''' <summary>
+    ''' メイン画面を出す。起動時の DB の版の検査を通るよう、DB の版を試験を動かす実行ファイル（プログラムが自分の版とするもの）の版にする。
+    ''' </summary>
+    Protected Function メイン画面() As MainForm
+        Dim vds As VirtualDatabaseServer = VirtualDatabaseServer.GetObject()
+        vds.Open()
+        Array.ForEach(vds.CreateVersionUpSql(Reflection.Assembly.GetEntryAssembly().GetName().Version.ToString()), AddressOf vds.Exec)
+        vds.Close()
+        UserSetting.GetObject(True).更新通知 = False
+        Return 開く(New MainForm())
     End Function
 
     ''' <summary>フォームの部品を名前で取る（WithEvents の Friend プロパティ）</summary>

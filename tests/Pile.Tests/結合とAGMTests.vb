@@ -49,12 +49,27 @@ Public Class 結合とAGMTests
     End Sub
 
     <Fact>
-    Public Sub AGM帳票のxlsは編集用の杭の値を持つ()
+    Public Sub 杭一覧の既定の表示から出すAGM帳票のxlsも編集用の杭の値を持つ()
         Dim fi As Field = 二版の現場()
-        Dim f As ExcelAGMForm = 開く(New ExcelAGMForm(fi, dm.LoadPiles(fi)))
+        ' メイン画面で現場を探して開き、杭一覧（既定の未編集優先の表示）の高度な操作のアライブExcelで出す
+        Dim m As MainForm = メイン画面()
+        押す(m, "btn_現場検索_検索")
+        押す(m, "mnu_現場検索_現場データを開く")
         Dim xls As String = Path.Combine(作業, "agm.xls")
-        部品(Of TextBox)(f, "txt_出力ファイル名").Text = xls
-        Assert.Equal("完了しました。", 答えて(Sub() 押す(f, "btn_出力")).First())
+        Dim msgs As List(Of String) = Nothing
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim f As ExcelAGMForm = Application.OpenForms.OfType(Of ExcelAGMForm)().FirstOrDefault()
+                                   If f Is Nothing Then Return
+                                   t.Stop()
+                                   部品(Of TextBox)(f, "txt_出力ファイル名").Text = xls
+                                   msgs = 答えて(Sub() 押す(f, "btn_出力"))
+                                   f.Close()
+                               End Sub
+            t.Start()
+            押す(m, "mnu_杭一覧_アライブExcel")
+        End Using
+        Assert.Equal({"完了しました。"}, msgs)
         Using fs As New FileStream(xls, FileMode.Open, FileAccess.Read)
             Dim wb As IWorkbook = WorkbookFactory.Create(fs)
             Dim list As ISheet = wb.GetSheet("杭一覧表")
