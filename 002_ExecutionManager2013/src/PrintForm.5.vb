@@ -35,9 +35,9 @@ Partial Public Class PrintForm
   Public Enum OpenModeT
     施工データとグラフ = 0
     全部 = 1
+    電流データのみ = 2
     'パイル画面から開いた一本分の印刷（施工データとグラフと同じ）
     パイル画面データ = 0
-    電流データのみ = 0
   End Enum
 
   Public Class 号棟杭番

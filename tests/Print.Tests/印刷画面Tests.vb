@@ -18,10 +18,14 @@ Public Class 印刷画面Tests
             Assert.False(部品(Of Button)(f, "btn_印刷").Enabled OrElse 部品(Of Button)(f, "btn_プレビュー").Enabled)
         End Sub)
         設定.ClassDataEnabled = False
-        印刷画面(PrintForm.OpenModeT.パイル画面データ, New PrintForm.OpenParamT With {.多層データ有り = True}, Sub(f)
+        ' 1本は杭の画面から開くときと同じく日付の候補は空
+        印刷画面(PrintForm.OpenModeT.パイル画面データ, New PrintForm.OpenParamT With {.多層データ有り = True, .日付リスト = New List(Of Date)}, Sub(f)
             Assert.Equal({"施工データ", "施工グラフ", "区間グラフ", "杭打設結果表"}, 部品(Of TabControl)(f, "tbc_Main").TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
-            Assert.Equal("データ,グラフ,多層_グラフ", 印刷する(f))
+            Assert.Equal("データ,グラフ", 印刷する(f))
             Assert.False(部品(Of CheckBox)(f, "chk_区間_印刷する").Enabled)
+            ' 区間のタブも印刷する杭の選び方を出す
+            部品(Of TabControl)(f, "tbc_Main").SelectedTab = 部品(Of TabPage)(f, "tab_区間グラフ")
+            Assert.True(部品(Of GroupBox)(f, "grp_区間_印刷対象").Visible)
         End Sub)
     End Sub
 
@@ -50,7 +54,7 @@ Public Class 印刷画面Tests
     Public Sub 印刷とプレビューは帳票作りを呼び失敗は知らせる_表示深度間隔とグラフの方法は画面から取る()
         Dim calls As New List(Of Boolean)
         Dim msgs As List(Of String) = Nothing
-        印刷画面(PrintForm.OpenModeT.施工データとグラフ, New PrintForm.OpenParamT, Sub(f)
+        印刷画面(PrintForm.OpenModeT.施工データとグラフ, New PrintForm.OpenParamT With {.日付リスト = New List(Of Date)}, Sub(f)
             f.OnPrintDocument = Sub(frm, print) calls.Add(print)
             部品(Of Button)(f, "btn_プレビュー").PerformClick()
             部品(Of Button)(f, "btn_印刷").PerformClick()
