@@ -594,7 +594,14 @@ Partial Public Class MainForm
     ''' メイン画面の色（設定のリボンテーマ）
     ''' </summary>
     Public Sub RibonForm_ColorSet()
-        Select Case CType(UserSetting.GetObject(True).オプション_リボンテーマ, リボンテーマ)
+        RibonForm_ColorSet(UserSetting.GetObject(True).オプション_リボンテーマ)
+    End Sub
+
+    ''' <summary>
+    ''' メイン画面の色（テーマは設定画面のリボンテーマの並び）
+    ''' </summary>
+    Public Sub RibonForm_ColorSet(ByVal テーマ As Integer)
+        Select Case CType(テーマ, リボンテーマ)
             Case リボンテーマ.Black
                 Me.VisualStyleHolder = C1.Win.C1Ribbon.VisualStyle.Office2010Black
                 dtbc_Main.VisualStyle = C1.Win.C1Command.VisualStyle.Office2010Black

@@ -130,11 +130,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' 自動運転ツールを起動する（有無は initializeMainFrame で見ているのと同じ場所）
+    ''' 自動運転ツールの場所：起動フォルダの親の親の OBTAVAN\OBTAVAN 自動運転ツール\GITouchPanel.Monitor.exe
+    ''' （起動フォルダが C:\A\B\C（/A/B/C）なら C:\A（/A）の下）。有無は initializeMainFrame で見る。
     ''' </summary>
+    Private Function autoOperationToolPath() As String
+        Return Path.Combine(Path.GetDirectoryName(Application.StartupPath), "..", "OBTAVAN", "OBTAVAN 自動運転ツール", "GITouchPanel.Monitor.exe")
+    End Function
+
     Private Sub rbtn_自動運転ツール_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtn_自動運転ツール.Click
-        Dim dirPath As String = Path.GetDirectoryName(Application.StartupPath)
-        startProcess(Path.Combine(dirPath, "..", "OBTAVAN", "OBTAVAN 自動運転ツール", "GITouchPanel.Monitor.exe"))
+        startProcess(autoOperationToolPath())
     End Sub
 
     Private Sub rbtn_最新版のダウンロード_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtn_最新版のダウンロード.Click

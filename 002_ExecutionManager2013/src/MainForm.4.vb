@@ -61,10 +61,7 @@ Partial Public Class MainForm
             dtbc_Main.TabPages.Remove(dtbc_鋼管_RS232メモリーカード読込)
         End If
 
-        ' The tool is OBTAVAN\OBTAVAN 自動運転ツール\GITouchPanel.Monitor.exe under the parent of the
-        ' startup folder's parent: for a startup path of C:\A\B\C (or /A/B/C) under C:\A (or /A).
-        Dim dirPath As String = Path.GetDirectoryName(Application.StartupPath)
-        If System.IO.File.Exists(Path.Combine(dirPath, "..", "OBTAVAN", "OBTAVAN 自動運転ツール", "GITouchPanel.Monitor.exe")) Then
+        If System.IO.File.Exists(autoOperationToolPath()) Then
             rgrp_自動運転ツール.Visible = True
         Else
             rgrp_自動運転ツール.Visible = False

@@ -365,12 +365,7 @@ Partial Public Class SettingsForm
     ''' </summary>
     Private Sub cbo_リボンテーマ_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo_リボンテーマ.SelectedIndexChanged
         Dim main As MainForm = Application.OpenForms.OfType(Of MainForm)().FirstOrDefault()
-        If main Is Nothing Then Return
-        Dim s As UserSetting = UserSetting.GetObject(True)
-        Dim saved As Integer = s.オプション_リボンテーマ
-        s.オプション_リボンテーマ = cbo_リボンテーマ.SelectedIndex
-        main.RibonForm_ColorSet()
-        s.オプション_リボンテーマ = saved
+        If main IsNot Nothing Then main.RibonForm_ColorSet(cbo_リボンテーマ.SelectedIndex)
     End Sub
 
 #End Region
