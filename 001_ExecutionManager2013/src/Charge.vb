@@ -69,5 +69,9 @@ Public NotInheritable Class Charge
     Public Overrides Sub FromXml(owner As System.Xml.XmlNode)
 
         MyBase.FromXml(owner)
+        Dim child As System.Xml.XmlNode = owner.Item("担当者ID")
+        If child IsNot Nothing Then 担当者ID = Integer.Parse(child.InnerText)
+        child = owner.Item("名前")
+        If child IsNot Nothing Then 名前 = child.InnerText
     End Sub
 End Class
