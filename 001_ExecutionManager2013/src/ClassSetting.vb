@@ -80,35 +80,50 @@ Public Class ClassSetting
         Dim node As Xml.XmlNode
 
         node = doc.CreateNode(Xml.XmlNodeType.Element, "改良長", "")
-        node.InnerText = 改良長.ToString()
+        node.InnerText = EncodeItems(改良長)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "改良長累計", "")
-        node.InnerText = 改良長累計.ToString()
+        node.InnerText = EncodeItems(改良長累計)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "貫入速度", "")
-        node.InnerText = 貫入速度.ToString()
+        node.InnerText = EncodeItems(貫入速度)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "引抜速度", "")
-        node.InnerText = 引抜速度.ToString()
+        node.InnerText = EncodeItems(引抜速度)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "貫入流量", "")
-        node.InnerText = 貫入流量.ToString()
+        node.InnerText = EncodeItems(貫入流量)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "引抜流量", "")
-        node.InnerText = 引抜流量.ToString()
+        node.InnerText = EncodeItems(引抜流量)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "貫入回転", "")
-        node.InnerText = 貫入回転.ToString()
+        node.InnerText = EncodeItems(貫入回転)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "引抜回転", "")
-        node.InnerText = 改良長.ToString()
+        node.InnerText = EncodeItems(引抜回転)
         ret.Add(node)
         node = doc.CreateNode(Xml.XmlNodeType.Element, "添加量", "")
-        node.InnerText = 添加量.ToString()
+        node.InnerText = EncodeItems(添加量)
         ret.Add(node)
 
         Return ret
     End Function
+
+
+    Private Shared Function EncodeItems(ByVal items() As Decimal) As String
+        Dim ls As New List(Of String)
+        For Each v As Decimal In items
+            ls.Add(v.ToString())
+        Next
+        Return CSVEncoder.Encode(ls)
+    End Function
+
+
+    Private Shared Sub DecodeItem(ByVal text As String, ByVal n As Integer, ByRef value As Decimal)
+        Dim ls As List(Of String) = CSVEncoder.Decode(text)
+        If n < ls.Count Then Decimal.TryParse(ls(n).Trim(), value)
+    End Sub
 
 
     ''' <summary>
@@ -134,39 +149,39 @@ Public Class ClassSetting
         For n As Integer = 0 To ITEMS_NUM
             nd = owner.SelectSingleNode("改良長")
             If nd IsNot Nothing Then
-                改良長(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 改良長(n))
             End If
             nd = owner.SelectSingleNode("改良長累計")
             If nd IsNot Nothing Then
-                改良長累計(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 改良長累計(n))
             End If
             nd = owner.SelectSingleNode("貫入速度")
             If nd IsNot Nothing Then
-                貫入速度(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 貫入速度(n))
             End If
             nd = owner.SelectSingleNode("引抜速度")
             If nd IsNot Nothing Then
-                引抜速度(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 引抜速度(n))
             End If
             nd = owner.SelectSingleNode("貫入流量")
             If nd IsNot Nothing Then
-                貫入流量(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 貫入流量(n))
             End If
             nd = owner.SelectSingleNode("引抜流量")
             If nd IsNot Nothing Then
-                引抜流量(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 引抜流量(n))
             End If
             nd = owner.SelectSingleNode("貫入回転")
             If nd IsNot Nothing Then
-                貫入回転(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 貫入回転(n))
             End If
             nd = owner.SelectSingleNode("引抜回転")
             If nd IsNot Nothing Then
-                引抜回転(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 引抜回転(n))
             End If
             nd = owner.SelectSingleNode("添加量")
             If nd IsNot Nothing Then
-                添加量(n) = nd.InnerText.Trim()
+                DecodeItem(nd.InnerText, n, 添加量(n))
             End If
         Next
     End Sub
