@@ -230,8 +230,8 @@ Partial Public NotInheritable Class DataMediator
         Dim iTotal As Integer = 0
 
         ' Progress total: one step for the site, one per old pile, one per pile and
-        ' SectionData, one per ClassData, ClassSetting and ExecutionResult, and one each for
-        ' AutoOperationColumnar and MultilayerDatas. For example, 1 site, 2 old piles and one
+        ' SectionData, one per ClassData, ClassSetting, MultilayerData and ExecutionResult,
+        ' and one for AutoOperationColumnar. For example, 1 site, 2 old piles and one
         ' pile with SectionData and 3 results give 1+2+1+1+3+1+1 = 10.
         iTotal += 1 'Field
 
@@ -262,7 +262,7 @@ Partial Public NotInheritable Class DataMediator
             End If
 
             If Not par.MultilayerDatas Is Nothing Then
-                iTotal += 1
+                iTotal += par.MultilayerDatas.Count
             End If
 
             If Not par.ExecutionResults Is Nothing Then
@@ -704,7 +704,7 @@ Partial Public NotInheritable Class DataMediator
         End If
 
         If Not newMultilayerDs Is Nothing Then
-            iTotal += 1
+            iTotal += newMultilayerDs.Count
         End If
 
         ' newResults must not be Nothing. This loop runs outside the Try, so the exception
