@@ -255,8 +255,8 @@ Public Class DBUpdate
             If ret = True AndAlso DBVersion < "1.4.0.0" Then
                 ret = v_1_4_0_0(onDoing)
             End If
-            ' Every step shown returns True, even when some of its statements fail, so ret
-            ' never stops the chain here.
+            ' Only v_1_4_0_0 can return False (its PILE rebuild failed), and it runs last, so
+            ' ret never stops the chain here.
             Update = ret
         Else
             ' A name that matches no case runs nothing, and Update returns False.
@@ -610,7 +610,6 @@ Public Class DBUpdate
 
         ''# バージョンアップお作法
         Dim newVersion() As String = dbserver.CreateVersionUpSql("1.4.0.0")
-        sqls.AddRange(newVersion)
 
         ''# PILE（杭）に対してのテーブル処理
         Dim PILElTempCreateSQLs() As String = {
@@ -623,6 +622,7 @@ Public Class DBUpdate
         ' columns in the new table's order and copies by position, so both lists must change
         ' together.
         sqls.AddRange(PILElTempCreateSQLs)
+        sqls.AddRange(newVersion)
 
 
         For Each sql As String In sqls
@@ -635,6 +635,7 @@ Public Class DBUpdate
                 End If
             Catch ex As Exception
                 add_log("Error", ex.Message)
+                If Array.IndexOf(PILElTempCreateSQLs, sql) >= 0 Then Return False
             Finally
                 dbserver.Close()
             End Try
