@@ -46,7 +46,7 @@ Public NotInheritable Class Field
         For Each c As Char In 現場名.Trim
             ' One invalid character is enough to drop the name, so the search stops at the first
             ' hit.
-            If Array.BinarySearch(invalidChars, c) >= 0 Then
+            If Array.IndexOf(invalidChars, c) >= 0 Then
                 containsInvalidChar = True
                 Exit For
             End If
@@ -56,9 +56,9 @@ Public NotInheritable Class Field
 
             '現場名.ext
             Dim path As String = IO.Path.Combine(root, 現場名.Trim)
-            ' ChangeExtension replaces anything after the last dot in the name, so 現場名 "A.B" with
-            ' suffix "xml" gives "A.xml", not "A.B.xml".
-            path = System.IO.Path.ChangeExtension(path, suffix)
+            ' A dot is appended before ChangeExtension so the whole name is kept, so 現場名 "A.B" with
+            ' suffix "xml" gives "A.B.xml".
+            path = System.IO.Path.ChangeExtension(path & ".", suffix)
             If WindowsFilePath.IsLimitOver(path) = False Then
                 Return path
             End If
