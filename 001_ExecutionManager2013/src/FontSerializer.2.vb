@@ -6,7 +6,7 @@ Public Class FontSerializer
     ''' StringToFont expects exactly this order: name, size, style, unit.
     ''' </summary>
     Public Shared Function FontToString(ByVal font As Font) As String
-        Return String.Format("{0},{1},{2},{3}", font.Name, font.Size, font.Style, font.Unit)
+        Return String.Format("{0},{1},{2},{3}", font.Name, font.Size, CInt(font.Style), font.Unit)
     End Function
 
     Public Shared Function StringToFont(ByVal serial As String) As Font
