@@ -305,7 +305,7 @@ Label_End:
             End If
 
             ' Written only when the run finishes without cancel, abort or exception.
-            logger.Add("Start:" + Date.Now.ToString("yyyy/MM/dd HH:mm:ss"))
+            logger.Add("End:" + Date.Now.ToString("yyyy/MM/dd HH:mm:ss"))
 
             If actCount > 0 Then
                 bRet = True
