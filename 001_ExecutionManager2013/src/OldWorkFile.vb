@@ -82,7 +82,7 @@ Public NotInheritable Class OldWorkFile
         If m_records.Count > 0 Then
             With m_summary
                 Dim t0 As Integer = UnitConverter.TimeToSeconds(m_records(0).時刻)
-                Dim t1 As Integer = UnitConverter.TimeToSeconds(m_records(m_records.Count - 1).時刻)
+                Dim t1 As Integer = If(m_records.Count > 1, UnitConverter.TimeToSeconds(m_records(m_records.Count - 1).時刻), 0)
                 .開始日 = m_records(0).日付
                 .開始時間 = m_records(0).時刻
                 .終了日 = m_records(m_records.Count - 1).日付
