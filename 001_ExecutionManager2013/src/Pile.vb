@@ -804,9 +804,9 @@ Public NotInheritable Class Pile
         Dim bDepth As Boolean = False
         Dim bFr As Boolean = False
 
-        ' The depth test passes when the given depth does not exceed the target, equality
+        ' The depth test passes when the given depth reaches or exceeds the target, equality
         ' included.
-        If 目標深度 >= 深度 Then
+        If 目標深度 <= 深度 Then
             bDepth = True
         End If
 
