@@ -28,7 +28,7 @@ Public NotInheritable Class StringProcessor
         ' becomes "1,234,567".
         For i As Integer = sv.Length - 1 To 0 Step -1
             point += 1
-            If point > 3 Then
+            If point > 3 AndAlso sv(i) <> "-"c Then
                 point = 1
                 sb.Insert(0, ",")
             End If
@@ -50,7 +50,7 @@ Public NotInheritable Class StringProcessor
             If sv(0) = Char.Parse("""") Then
                 sv = sv.Remove(0, 1)
             End If
-            If sv(sv.Length - 1) = Char.Parse("""") Then
+            If sv.Length > 0 AndAlso sv(sv.Length - 1) = Char.Parse("""") Then
                 sv = sv.Remove(sv.Length - 1, 1)
             End If
         End If
