@@ -87,10 +87,10 @@ Public NotInheritable Class UnitConverter
     ''' <param name="s">秒数</param>
     ''' <returns>HH:MM:SS文字列</returns>
     Public Shared Function SecondsToTime(ByVal s As Decimal) As String
-        ' Convert.ToInt64 rounds to the nearest whole number before the integer division; 3725
+        ' Math.Floor drops the fraction before the integer division, so it stays in sec; 3725
         ' gives hour 1, min 2 and sec 5.
-        Dim hour As Decimal = Convert.ToInt64(s) \ 3600L
-        Dim min As Decimal = Convert.ToInt64(s - (hour * 3600)) \ 60L
+        Dim hour As Decimal = Convert.ToInt64(Math.Floor(s)) \ 3600L
+        Dim min As Decimal = Convert.ToInt64(Math.Floor(s - (hour * 3600))) \ 60L
         Dim sec As Decimal = s - (hour * 3600) - (min * 60)
 
         ' Each part is padded to two digits but never cut, so 100 hours prints as "100".
