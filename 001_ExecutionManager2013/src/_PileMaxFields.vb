@@ -26,6 +26,7 @@ Public NotInheritable Class _PileMaxFields
         Dim dm As DataMediator = DataMediator.GetObject()
         If env.杭最大値_着点 Then
             Dim ers As List(Of ExecutionResult) = dm.LoadExecutionResults(Me._pile)
+            If ers.Count = 0 Then Exit Sub
             ' Starting at Decimal.MinValue lets the first real value always win. A field that no
             ' row updates stays at Decimal.MinValue.
             Me.最大深度 = Decimal.MinValue
