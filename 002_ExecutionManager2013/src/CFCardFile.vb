@@ -171,8 +171,10 @@ Public NotInheritable Class CFCardFile
       圧入力 = m_records(pos).圧入力
       If m_withElectricCurrent Then
         電流 = m_records(pos).回転トルク_電流_nocoeff
+        回転トルク = 0
       Else
         回転トルク = m_records(pos).回転トルク_電流
+        電流 = 0
       End If
     Else
       ' Here each field is its own maximum, so the values may come from different rows.
@@ -248,6 +250,7 @@ Public NotInheritable Class CFCardFile
 
     'エラーを無視するか？
     If ret <> ReadResult.問題なし _
+       AndAlso m_records IsNot Nothing _
        AndAlso m_records.Count > 0 _
        AndAlso UserSetting.GetObject(True).IgnoreError Then
       '同じ号棟・杭番で、前回の時刻より後か同じ場合のみ有効とみなして
