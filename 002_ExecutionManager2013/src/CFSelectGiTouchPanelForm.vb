@@ -7,6 +7,8 @@ Imports TELVOTOR.LanriVik.Control.Grid
 
 Public Class CFSelectGiTouchPanelForm
 
+    Private _folderRejected As Boolean = False
+
 #Region "Private Event"
 
     Private Sub CFSelectGiTouchPanelForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load
@@ -23,8 +25,12 @@ Public Class CFSelectGiTouchPanelForm
     Private Sub btn_OK_Click(sender As System.Object, e As System.EventArgs) Handles btn_OK.Click
 
         'UserSettingに設定値を登録
+        ' A path rejected by Leave2 keeps the dialog open and is not saved.
+        If (_folderRejected) Then
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         Dim setteign = UserSetting.GetObject(True)
-        ' Leave2 only shows a message and does not block OK, so the text is saved as shown.
         setteign.CF新タッチパネル読込先 = txt_施工_選択中のフォルダ.Text
 
     End Sub
@@ -48,6 +54,7 @@ Public Class CFSelectGiTouchPanelForm
         Me.Cursor = Cursors.WaitCursor
 
         Try
+            _folderRejected = False
             Dim resMessage = ExecutionManager2013.ResMessage.GetObject
 
             '前後に空白があるならダメ
@@ -64,6 +71,7 @@ Public Class CFSelectGiTouchPanelForm
             End If
 
         Catch ex As Exception
+            _folderRejected = True
             '表示
             ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
