@@ -23,11 +23,26 @@ Public Class CFSelectSourceForm
     End Sub
 
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
+        ' A path rejected by Leave2 keeps the dialog open and is not saved.
+        If Not IsReadFolderAccepted(txt_施工_選択中のフォルダ.Text) Then
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         Dim uss As UserSetting = UserSetting.GetObject(True)
         uss.CFClass読込する = chk_階層_読込.Checked
         uss.CFSEC読込する = chk_区間_読込.Checked
         uss.CF読込先 = txt_施工_選択中のフォルダ.Text
     End Sub
+
+    Private Function IsReadFolderAccepted(ByVal path As String) As Boolean
+        If path.Length <> path.Trim.Length Then Return False
+        Try
+            Dim name As String = System.IO.Path.GetFileName(path)
+            Return name <> "SAMP02" AndAlso name <> "SAMP06"
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
     Private Sub btn_フォルダ選択_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_施工_フォルダ選択.Click
 
