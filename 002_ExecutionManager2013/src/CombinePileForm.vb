@@ -64,10 +64,10 @@ Public Class CombinePileForm
 
 
         Dim idxFound As Boolean = False
-        ' Matches on trimmed building and pile numbers, whatever the revision.
+        ' Matches on trimmed building and pile numbers in the Revision 100 record.
         For idx As Integer = 0 To m_杭.Count - 1
             Application.DoEvents()
-            If (txt_号棟1.Text.Trim = m_杭(idx).号棟.Trim AndAlso txt_杭番1.Text.Trim = m_杭(idx).杭番.Trim) Then
+            If (m_杭(idx).Revision = 100 AndAlso txt_号棟1.Text.Trim = m_杭(idx).号棟.Trim AndAlso txt_杭番1.Text.Trim = m_杭(idx).杭番.Trim) Then
                 idxFound = True
                 Exit For
             End If
@@ -82,7 +82,7 @@ Public Class CombinePileForm
         idxFound = False
         For idx As Integer = 0 To m_杭.Count - 1
             Application.DoEvents()
-            If (txt_号棟2.Text.Trim = m_杭(idx).号棟.Trim AndAlso txt_杭番2.Text.Trim = m_杭(idx).杭番.Trim) Then
+            If (m_杭(idx).Revision = 100 AndAlso txt_号棟2.Text.Trim = m_杭(idx).号棟.Trim AndAlso txt_杭番2.Text.Trim = m_杭(idx).杭番.Trim) Then
                 idxFound = True
                 Exit For
             End If
@@ -167,6 +167,11 @@ Public Class CombinePileForm
         ' ===================================================================================================
         ' 削除される杭のデータを移送
         Dim removedResults As List(Of ExecutionResult) = dm.LoadExecutionResults(removedPile2)
+
+        If results.Count = 0 OrElse removedResults.Count = 0 Then
+            ExtMessageBox.Show(mgr.GetMessage("柱状_保存失敗"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Return False
+        End If
 
         ' 再構成
         Dim removedFirstData As ExecutionResult = results(0)
