@@ -45,6 +45,7 @@ Public Class DownloaderForm
         ' This is Nothing if the form closes before Load runs.
         If _downloader IsNot Nothing Then
             '後処理
+            _downloader.CancelAsync()
             _downloader.Dispose()
         End If
     End Sub
