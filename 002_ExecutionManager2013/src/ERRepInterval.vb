@@ -317,6 +317,14 @@ Public NotInheritable Class ERRepInterval
             End If
         End If
 
+        '各種フラグ　bit2（無効データ）をチェックする
+        For i As Integer = 0 To ers.Count - 1
+            Application.DoEvents()
+            If (ers(i).各種フラグ And 4) = 4 Then
+                r(i) = True
+            End If
+        Next
+
         Return r
     End Function
 
