@@ -110,9 +110,9 @@ Public Class ExportEM2013Form
                                    Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
-            ' This check runs even when the range checkbox is off, so an inverted range blocks
-            ' every export.
-            If Val(Me.txt_現場No_開始.Text) > Val(Me.txt_現場No_終了.Text) Then
+            ' This check runs only when the range checkbox is on, so an unused range does not
+            ' block the export.
+            If Me.chk_指定の現場Noのみ.Checked AndAlso Val(Me.txt_現場No_開始.Text) > Val(Me.txt_現場No_終了.Text) Then
                 ExtMessageBox.Show(resMessage.GetMessage("ExportEM2007_現場No指定異常"), _
                                    Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
