@@ -447,7 +447,7 @@ Public NotInheritable Class GiTouchPanelFile
         ' Records are cleaned only when the reader reported an error and IgnoreError is on.
         ' Otherwise they stay exactly as read.
         If (result <> ReadResult.問題なし) Then
-            If (m_records.Count > 0) Then
+            If ((m_records IsNot Nothing) AndAlso (m_records.Count > 0)) Then
                 If (UserSetting.GetObject(True).IgnoreError = True) Then
 
                     '重複データを削除
