@@ -468,18 +468,16 @@ Public NotInheritable Class GiTouchPanelRecord
         '**********************************
         'データ時刻
         '**********************************
-        Dim dat As String = s.日付 & " " & s.時間
-        Dim datFormat As String = "yyyy/MM/dd HH:mm:ss"
-        Dim ds As DateTime = DateTime.ParseExact(dat, datFormat, Nothing)
+        Dim ds As DateTime
+        Dim tm As DateTime
 
-        ' LastError is cleared only after the combined date and time has been parsed, so a
-        ' leftover message can remain if ParseExact throws.
+        ' LastError is cleared before the date and time are read.
         m_lastError = ""
 
         '日付文字列のトリミング
         Dim tmpStr As String = StringProcessor.RemoveQuote(s.日付).Trim
 
-        If (DataTypeChecker.yy_MM_dd(tmpStr, m_日付) = False) Then
+        If (DataTypeChecker.yy_MM_dd(tmpStr, m_日付) = False) OrElse DateTime.TryParseExact(tmpStr, "yyyy/MM/dd", Nothing, System.Globalization.DateTimeStyles.None, ds) = False Then
             m_lastError = rm.GetMessage("CF_日付_不正")
             Return False
         Else
@@ -489,11 +487,12 @@ Public NotInheritable Class GiTouchPanelRecord
         '時刻文字列のトリミング
         tmpStr = StringProcessor.RemoveQuote(s.時間).Trim
 
-        If (DataTypeChecker.HH_mm_ss(tmpStr, m_時刻) = False) Then
+        If (DataTypeChecker.HH_mm_ss(tmpStr, m_時刻) = False) OrElse DateTime.TryParseExact(tmpStr, "HH:mm:ss", Nothing, System.Globalization.DateTimeStyles.None, tm) = False Then
             m_lastError = rm.GetMessage("CF_時刻_不正")
             Return False
         Else
             m_時刻 = tmpStr
+            ds = ds.Date.Add(tm.TimeOfDay)
         End If
 
         '号棟文字列のトリミング
@@ -657,7 +656,7 @@ Public NotInheritable Class GiTouchPanelRecord
         tmpStr = StringProcessor.RemoveQuote(s.瞬時流量2).Trim
 
         If Decimal.TryParse(tmpStr, m_瞬時流量2) = False Then
-            m_lastError = rm.GetMessage("CF_瞬時流量_不正")
+            m_lastError = rm.GetMessage("CF_瞬時流量2_不正")
             Return False
         Else
             m_瞬時流量2 = Calculate.CutDecimalPoint(m_瞬時流量2, RNDPLACE_瞬時流量2)
@@ -667,7 +666,7 @@ Public NotInheritable Class GiTouchPanelRecord
         tmpStr = StringProcessor.RemoveQuote(s.積算流量2).Trim
 
         If Decimal.TryParse(tmpStr, m_積算流量2) = False Then
-            m_lastError = rm.GetMessage("CF_積算流量_不正")
+            m_lastError = rm.GetMessage("CF_積算流量2_不正")
             Return False
         Else
             m_積算流量2 = Calculate.CutDecimalPoint(m_積算流量2, RNDPLACE_積算流量2)

@@ -74,7 +74,7 @@ Public Class タッチパネルTests
     Public Sub 誤りは施工データの何行目かとともに報告され_フィルタが重複時刻を除く()
         Dim cf As GiTouchPanelFile = 読む(現場ファイル("1.emdat", "2013/09/05 09:00:00", "2013/13/45 09:00:10", "2013/09/05 09:00:20"), GiTouchPanelFile.ReadResult.問題あり)
         Assert.Equal(2, cf.LastErrorRow)
-        Assert.StartsWith(文言("CF_異常データ", "").TrimEnd("（）".ToCharArray()), cf.LastError)
+        Assert.Equal(文言("CF_日付_不正"), cf.LastError)
         Assert.Equal(2, cf.Records.Count)
         cf = 読む(現場ファイル("2.emdat", "2013/09/05 09:00:10", "2013/09/05 09:00:00"), GiTouchPanelFile.ReadResult.問題あり)
         Assert.Equal(文言("CF_時刻順_不正"), cf.LastError)
