@@ -206,6 +206,7 @@ Namespace Graph
                     rp.Target.DrawString(rp.Data.RightStringBuffer(1).ToString(), rp.Data.Font, FontBrush, CR_Left, rp.Region.Top + sz.Height + 2)
                 End If
             End If
+            FontBrush.Dispose()
         End Sub
 
     End Class
