@@ -80,12 +80,12 @@ Namespace Graph
             ' 右上部の高さを計算します。
             RightRegionHeight = 0
             If data.RightStringBuffer.Count > 0 Then
-                ' Right lines are measured within the column width, so long text wraps and grows
-                ' taller.
-                sz = g.MeasureString(data.RightStringBuffer(0).ToString, data.Font, New SizeF(RightRegionWidth, baseRegion.Height), SF)
+                ' Right lines are measured without a layout box, as Render draws them, so they
+                ' never wrap.
+                sz = g.MeasureString(data.RightStringBuffer(0).ToString, data.Font)
                 RightRegionHeight += sz.Height
                 If data.RightStringBuffer.Count > 1 Then
-                    sz = g.MeasureString(data.RightStringBuffer(1).ToString, data.Font, New SizeF(RightRegionWidth, baseRegion.Height), SF)
+                    sz = g.MeasureString(data.RightStringBuffer(1).ToString, data.Font)
                     RightRegionHeight += (2 + sz.Height)
                 End If
             End If
@@ -206,6 +206,8 @@ Namespace Graph
                     rp.Target.DrawString(rp.Data.RightStringBuffer(1).ToString(), rp.Data.Font, FontBrush, CR_Left, rp.Region.Top + sz.Height + 2)
                 End If
             End If
+            FontBrush.Dispose()
+            SF.Dispose()
         End Sub
 
     End Class
