@@ -79,10 +79,12 @@ Namespace Graph.Multilayer
 
             ' This title font is not multiplied by _size_unscale, so its size follows the page
             ' scale, unlike the job fields below.
-            g.DrawString("杭 打 設 結 果 表", _
-               New Font("ＭＳ 明朝", 8, GraphicsUnit.Point), _
-               Brushes.Black, _
-               95, 1)
+            Using tf As New Font("ＭＳ 明朝", 8, GraphicsUnit.Point)
+                g.DrawString("杭 打 設 結 果 表", _
+                   tf, _
+                   Brushes.Black, _
+                   95, 1)
+            End Using
 
             g.DrawString(dataset.Header.現場, f, b, 0, 15)
             g.DrawString(dataset.Header.杭No_号棟_杭番, f, b, 0, 20)
@@ -90,6 +92,7 @@ Namespace Graph.Multilayer
             g.DrawString(dataset.Header.機械名, f, b, 150, 20)
             g.DrawString(dataset.Header.施工日時, f, b, 235, 15)
             g.DrawString(dataset.Header.施工時間, f, b, 235, 20)
+            f.Dispose()
 
         End Sub
 
@@ -322,6 +325,14 @@ Namespace Graph.Multilayer
             rectF = New RectangleF(着底判定_left, 着底判定_top, 44, 4)
             g.DrawString("** : 先端処理部", ft, Brushes.Black, rectF, fsNC)
 
+            ft.Dispose()
+            fn.Dispose()
+            bX.Dispose()
+            pn.Dispose()
+            fsCC.Dispose()
+            fsNC.Dispose()
+            fsFC.Dispose()
+
         End Sub
 
         ''' <summary>
@@ -354,10 +365,11 @@ Namespace Graph.Multilayer
             fsFC.LineAlignment = StringAlignment.Center
             fsFC.FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.LineLimit Or StringFormatFlags.FitBlackBox Or StringFormatFlags.NoClip
 
-            ' This counter is not reset per part, so a later part's columns carry on from where
-            ' the previous part stopped.
+            ' This counter is reset per part, so each part's columns start from the first
+            ' column.
             Dim i As Integer = 0
             For Each part As MultilayerDataSetPart In dataset.Parts
+                i = 0
                 '空掘部
 
                 ' ヘッダー
@@ -434,6 +446,10 @@ Namespace Graph.Multilayer
 
 
             Next
+            ft.Dispose()
+            fn.Dispose()
+            pn.Dispose()
+            bX.Dispose()
         End Sub
 
         ''' <summary>
@@ -895,6 +911,13 @@ Namespace Graph.Multilayer
             g.DrawRectangle(p, rectF.Left, rectF.Top, rectF.Width, rectF.Height)
             g.DrawString("-", ft, b, rectF, fsCC)
             bw_left += 22.0
+
+            ft.Dispose()
+            fn.Dispose()
+            p.Dispose()
+            bX.Dispose()
+            fsCC.Dispose()
+            fsFC.Dispose()
 
         End Sub
 
