@@ -165,13 +165,13 @@ Public Class MultilayerDataSetPart
         ElseIf 工程 = 2 Then
             Return classsd.貫入流量(7) <= スラリー
         ElseIf 工程 = 3 Then
-            ' Scans from layer 4 upward, skips layers with cumulative length 0, and takes the
-            ' first boundary shallower than the depth. With 2.0, 5.0, 8.0, 0, 0 at depth 6.0 that
-            ' is layer 1. A depth not below any nonzero boundary falls back to layer 0.
+            ' Scans from layer 4 upward, skips layers with cumulative length 0, finds the
+            ' first boundary shallower than the depth and uses the layer below it. With 2.0, 5.0,
+            ' 8.0, 0, 0 at depth 6.0 that is layer 2. A depth not below any nonzero boundary falls back to layer 0.
             For i As Integer = 4 To 0 Step -1
                 If classsd.改良長累計(i) > 0 AndAlso _
                     classsd.改良長累計(i) < 深度 Then
-                    Return classsd.引抜流量(i) <= スラリー
+                    Return classsd.引抜流量(i + 1) <= スラリー
                 End If
             Next
             Return classsd.引抜流量(0) <= スラリー
@@ -191,7 +191,7 @@ Public Class MultilayerDataSetPart
             For i As Integer = 4 To 0 Step -1
                 If classsd.改良長累計(i) > 0 AndAlso _
                     classsd.改良長累計(i) < 深度 Then
-                    Return classsd.引抜回転(i) + classsd.貫入回転(i) <= 羽根切回転
+                    Return classsd.引抜回転(i + 1) + classsd.貫入回転(i + 1) <= 羽根切回転
                 End If
             Next
             Return classsd.引抜回転(0) + classsd.貫入回転(0) <= 羽根切回転
@@ -217,14 +217,16 @@ Public Class MultilayerDataSetPart
         ' last_depth is kept across parts. A part with no penetration rows reuses the previous
         ' part's depth, or 0 for the first part.
         Dim last_depth As Decimal = 0D
-        ' These flags also live outside the loop. Once a row fails, the check is no longer called
-        ' and NG carries into every later part.
+        ' These flags also live outside the loop and are reset at the start of each part. Once a
+        ' row fails, the check is no longer called for the rest of that part.
         Dim tmp_tanto = True '貫入・・・ダブリング・引抜の単独担当
         Dim tmp_hane = True  '引抜・・・ダブリング・貫入の単独羽根
         If multids Is Nothing Then Return reps
         Dim pre_multid As New MultilayerData()   '1つ前の深度のデータ
         For Each multid In multids
             Dim temp As New MultilayerDataSetPart
+            tmp_tanto = True
+            tmp_hane = True
 
             temp.Data_FLAG_空掘の有無 = multid.FLAG_空掘の有無.ToString()
             temp.Data_FLAG_ダブリングの有無 = multid.FLAG_ダブリングの有無.ToString()
