@@ -701,6 +701,13 @@ Namespace Graph.MultilayerAll
 
             x += W_GRID_備考
 
+            label_font.Dispose()
+            font_data.Dispose()
+            grid_pen.Dispose()
+            brush_bg.Dispose()
+            Center_format.Dispose()
+            Far_format.Dispose()
+
         End Sub
 
         ''' <summary>
