@@ -300,6 +300,7 @@ Public Class MultilayerFooterDataSetDays
                     area = RenderUtil.repFix4Decimal((radius / 2) * (radius / 2) * 3.14, user.印刷_総括表_断面積_小数点処理)
                 End If
                 断面積 += RenderUtil.repFix4Decimal(area * (par.Pile.改良長), 0)
+                Dim 前スラリー吐出量 As Decimal = スラリー吐出量
                 'スラリー吐出量	
                 For Each Multilayer As MultilayerData In par.MultilayerDatas
                     For i = 0 To 149
@@ -307,7 +308,7 @@ Public Class MultilayerFooterDataSetDays
                     Next
                 Next
                 'セメント	
-                セメント = RenderUtil.repFix1Decimal(Calculate.固化材使用量(スラリー吐出量, par.Pile.セメント比重, par.Pile.配合比))
+                セメント += RenderUtil.repFix1Decimal(Calculate.固化材使用量(スラリー吐出量 - 前スラリー吐出量, par.Pile.セメント比重, par.Pile.配合比))
                 '添加材1	 
                 添加材1回数 = 0
                 '添加材2	
@@ -342,6 +343,7 @@ Public Class MultilayerFooterDataSetDays
                 改良長1 += RenderUtil.repFix2Decimal(par.Pile.改良長)
                 Dim radius As Decimal = par.Pile.杭径 / 1000
                 断面積1 += RenderUtil.repFix4Decimal((radius / 2) * (radius / 2) * 3.14 * par.Pile.改良長, 0)
+                Dim 前スラリー吐出量1 As Decimal = スラリー吐出量1
                 'スラリー吐出量	
                 For Each Multilayer As MultilayerData In par.MultilayerDatas
                     For i = 0 To 149
@@ -349,7 +351,7 @@ Public Class MultilayerFooterDataSetDays
                     Next
                 Next
                 'セメント	
-                セメント1 = RenderUtil.repFix1Decimal(Calculate.固化材使用量(スラリー吐出量1, par.Pile.セメント比重, par.Pile.配合比))
+                セメント1 += RenderUtil.repFix1Decimal(Calculate.固化材使用量(スラリー吐出量1 - 前スラリー吐出量1, par.Pile.セメント比重, par.Pile.配合比))
                 '添加材1	
                 添加材1回数1 = 0
                 '添加材2	
@@ -384,9 +386,11 @@ Public Class MultilayerHeaderDataSetDays
         Dim r_mes As ResMessage = ResMessage.GetObject()
         Dim user As UserSetting = UserSetting.GetObject(True)
         Dim dt As DateTime
-        ' The TryParse result is not checked; if 開始日 does not parse, dt keeps DateTime.MinValue
-        ' and that date is what gets formatted.
-        DateTime.TryParse(p.開始日, dt)
+        ' If 開始日 does not parse, the stored text is returned as it is instead of a formatted
+        ' date.
+        If Not DateTime.TryParse(p.開始日, dt) Then
+            Return p.開始日
+        End If
         ' The format string comes from the グラフ_日付 resource and is applied in the current culture,
         ' so the printed date follows the machine's locale.
         Return (dt.ToString(r_mes.GetMessage("グラフ_日付"), System.Globalization.CultureInfo.CurrentCulture))
