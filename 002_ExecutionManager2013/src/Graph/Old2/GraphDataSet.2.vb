@@ -192,7 +192,7 @@ Public NotInheritable Class DetailPartRenderer
         ' is the divisor.
         Dim one As Integer = rd.Height \ rp.Data.Details.Count
         For Each dp As DetailPartData.DetailPart In rp.Data.Details
-            Dim sb As New SolidBrush(dp.ラベル色)
+            Using sb As New SolidBrush(dp.ラベル色)
             rd = rp.Region
             ' The sample line is centred vertically in its slot and the label beside it is centred
             ' on the same slot.
@@ -206,6 +206,7 @@ Public NotInheritable Class DetailPartRenderer
             Dim ty As Integer = CType(current_y + (one - sz.Height) / 2.0F, Integer)
             rp.Target.DrawString(dp.ラベル, dp.ラベルフォント, sb, tx, ty)
             current_y += one
+            End Using
         Next
     End Sub
 
