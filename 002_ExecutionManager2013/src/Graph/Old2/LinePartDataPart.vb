@@ -436,6 +436,14 @@ Namespace Graph.Old2
                 m_minValueSet.X_index = 0
                 m_minValueSet.Y = Decimal.MaxValue
                 m_minValueSet.Y_index = 0
+                m_maxValueSet.X_filter = 0D
+                m_maxValueSet.X_index_filter = 0
+                m_maxValueSet.Y_filter = 0D
+                m_maxValueSet.Y_index_filter = 0
+                m_minValueSet.X_filter = Decimal.MaxValue
+                m_minValueSet.X_index_filter = 0
+                m_minValueSet.Y_filter = Decimal.MaxValue
+                m_minValueSet.Y_index_filter = 0
                 ' Counts captures in the 杭最大値_着点 branch; only mode 1 reads it, to stop after the
                 ' first capture.
                 Dim filterFirstResetIdx As Integer = 0
@@ -667,8 +675,8 @@ Namespace Graph.Old2
                 Case ColumnT.回転トルク
                     If uss.グラフ_最大値表示_回転トルク Then
                         ' With either the exclusion range or 杭最大値_着点 on, the caption uses the
-                        ' filtered maximum. If nothing was captured, that is whatever Y_filter max
-                        ' held before this load.
+                        ' filtered maximum. If nothing was captured, that is 0, the value Y_filter max
+                        ' was reset to at the top of this load.
                         If uss.読込_除外深度_有効 OrElse uss.杭最大値_着点 Then
                             m_maxValueRep = String.Format(rm.GetMessage("グラフ_最大値_回転トルク"), m_maxValueSet.Y_filter)
                         Else
