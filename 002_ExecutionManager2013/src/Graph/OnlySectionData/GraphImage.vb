@@ -8,6 +8,7 @@ Namespace Graph.OnlySectionData
         Public Overloads Shared Function CreateBitmap(ByVal w As Integer, ByVal h As Integer, gds As GraphDataSet) As Bitmap
             Dim bmp As New Bitmap(w, h)
             Dim g As Graphics = Graphics.FromImage(bmp)
+            Try
             Dim r As New Rectangle(0, 0, w, h)
 
             Dim setting As UserSetting = UserSetting.GetObject(True)
@@ -46,6 +47,10 @@ Namespace Graph.OnlySectionData
                     GoTo lastprocess
                 End If
             End If
+
+            Finally
+                g.Dispose()
+            End Try
 
 lastprocess:
             Return bmp
