@@ -14,6 +14,7 @@ Public NotInheritable Class GraphImage
 
         Dim bmp As New Bitmap(w, h)
         Dim g As Graphics = Graphics.FromImage(bmp)
+        Try
         Dim rect As Rectangle = New Rectangle(0, 0, w, h)
         Dim us As UserSetting = UserSetting.GetObject(True)
 
@@ -53,6 +54,10 @@ Public NotInheritable Class GraphImage
                 lpr.Render(param2)
             Next
         End If
+
+        Finally
+            g.Dispose()
+        End Try
 
         Return bmp
     End Function
