@@ -422,6 +422,15 @@ Namespace Graph.Piece
                 m_minValueSet.X_index = 0
                 m_minValueSet.Y = Decimal.MaxValue
                 m_minValueSet.Y_index = 0
+                Dim initialSet As New ValueSet
+                m_maxValueSet.X_filter = initialSet.X_filter
+                m_maxValueSet.X_index_filter = 0
+                m_maxValueSet.Y_filter = initialSet.Y_filter
+                m_maxValueSet.Y_index_filter = 0
+                m_minValueSet.X_filter = Decimal.MaxValue
+                m_minValueSet.X_index_filter = 0
+                m_minValueSet.Y_filter = Decimal.MaxValue
+                m_minValueSet.Y_index_filter = 0
                 Dim maxCount = 0
                 For i = 0 To ers.Count - 1
                     Dim vs As New ValueSet
