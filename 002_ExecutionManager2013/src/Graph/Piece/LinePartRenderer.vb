@@ -33,9 +33,14 @@ Public NotInheritable Class LinePartRenderer
 
     Public Function QueryWidthOfYCoodLabel(ByVal g As Graphics, ByVal data As LinePartData) As Integer()
         ' Element 0 is the caption height, which becomes a width because the caption is drawn
-        ' rotated 90°. Element 1 is the width of the maximum Y rounded down. Both include
-        ' HORZ_GAP.
-        Return {CInt(g.MeasureString(data.YCoordLabel, data.YCoordLabelFont).Height + HORZ_GAP), CInt(g.MeasureString(RenderUtil.repDecimal(Math.Floor(data.MaxValueSet.Y)), data.YCoordLabelFont).Width + HORZ_GAP)}
+        ' rotated 90°. Element 1 is the width of the top Y tick value, the maximum Y rounded up
+        ' to a whole interval as in renderGraphPart. Both include HORZ_GAP.
+        Dim labelYCount As Integer = CInt(CLng(data.MaxValueSet.Y) \ data.YCoordInterval)
+        If CDec(data.YCoordInterval * labelYCount) < data.MaxValueSet.Y Then
+            labelYCount += 1
+        End If
+        If labelYCount = 0 Then labelYCount = 1
+        Return {CInt(g.MeasureString(data.YCoordLabel, data.YCoordLabelFont).Height + HORZ_GAP), CInt(g.MeasureString(RenderUtil.repDecimal(New Decimal(labelYCount * data.YCoordInterval)), data.YCoordLabelFont).Width + HORZ_GAP)}
     End Function
 
     Public Class RenderParam
@@ -207,6 +212,8 @@ Public NotInheritable Class LinePartRenderer
             rp.Target.DrawLine(penGrid, left, baseOrigin.Y, right, rp.GraphPartRegion.Bottom)
         End If
         rp.Target.DrawLine(penX, left, top, right, bottom)
+        penX.Dispose()
+        brushX.Dispose()
 
         '１列目
         Dim penY As New Pen(rp.Data.YCoordColor, rp.Data.YCoordWidth)
@@ -273,12 +280,16 @@ Public NotInheritable Class LinePartRenderer
             rp.Target.DrawLine(penGrid, baseOrigin.X, top, rp.GraphPartRegion.Right, bottom)
         End If
         rp.Target.DrawLine(penY, left, top, right, bottom)
+        penY.Dispose()
+        brushY.Dispose()
+        penGrid.Dispose()
 
         '描画
         Dim rect As Rectangle = rp.GraphPartRegion
         ' The clip applies to everything below until ResetClip, including the maximum-value text.
         rect.Inflate(5, 5) 'アイコンがかかるので、少し大きめの領域を指定する
-        rp.Target.Clip = New Region(rect)
+        Dim clipRegion As New Region(rect)
+        rp.Target.Clip = clipRegion
         Dim pen As Pen = SuperPen.Create(rp.Data.LineWidth, rp.Data.LineColor, rp.Data.LineStyle)
         Dim brush As New SolidBrush(rp.Data.LineColor)
         ' Pixels per value unit. E.g. baseWidth 400, interval 5 and 5 intervals give 400/25 = 16
@@ -350,6 +361,9 @@ Public NotInheritable Class LinePartRenderer
         End If
         ' Clears the clip entirely rather than restoring a previous one.
         rp.Target.ResetClip()
+        clipRegion.Dispose()
+        pen.Dispose()
+        brush.Dispose()
     End Sub
 
     ''' <summary>
