@@ -34,6 +34,8 @@ Namespace Graph
                                                              LinearGradientMode.Horizontal)
                 g.FillRectangle(w_br, w_rect)
                 g.FillRectangle(w_br2, w_rect2)
+                w_br.Dispose()
+                w_br2.Dispose()
                 ' The seam line marks the boundary between the two fills.
                 g.DrawLine(Pens.Gray, w_rect.Right, w_rect.Top, w_rect.Right, w_rect.Bottom)
             End If
