@@ -58,13 +58,19 @@ Partial Public Class MainForm
         End Try
 
         Dim real_path As String = path
-        If (IsZipped) Then
-            real_path = System.IO.Path.GetTempFileName()
-            GZip.Decompress(path, real_path)
-        End If
+        Dim d As StoreDataEntry = Nothing
+        Try
+            If (IsZipped) Then
+                real_path = System.IO.Path.GetTempFileName()
+                GZip.Decompress(path, real_path)
+            End If
 
-
-        Dim d As StoreDataEntry = StoreDataEntry.FromEM2007and2013File(real_path)
+            d = StoreDataEntry.FromEM2007and2013File(real_path)
+        Finally
+            If (real_path <> path) Then
+                File.Delete(real_path)
+            End If
+        End Try
         ' When the file cannot be parsed, the UI state set above is restored and an empty list is
         ' returned. The site fields below then keep their previous values.
         If (d Is Nothing) Then
