@@ -564,7 +564,7 @@ throughEnd:
             Dim rs As Range() = sht_担当者M.GetBlocks
             ' Only a single whole-column block shows the option dialog, which decides the second
             ' argument. Any other selection always passes True.
-            If rs.Length = 1 And rs(0).RangeStyle = RangeStyle.ColumnReference Then
+            If rs.Length = 1 AndAlso rs(0).RangeStyle = RangeStyle.ColumnReference Then
                 If CopyOptionForm.ShowDialog = DialogResult.OK Then
                     TELVOTOR.LanriVik.Common.ElTabelle.SpreadEmulate.Copy(sht_担当者M, Not CopyOptionForm.chk_withHeader.Checked, False)
                 End If
@@ -572,6 +572,7 @@ throughEnd:
                 TELVOTOR.LanriVik.Common.ElTabelle.SpreadEmulate.Copy(sht_担当者M, True, False)
             End If
         Catch ex As Exception
+            ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
         Cursor = Cursors.Default
@@ -642,8 +643,10 @@ throughEnd:
                         If DataMediator.GetObject.UsedCharge(sht_担当者M.Rows(r).Tag) Then
                             ExtMessageBox.Show(res.GetMessage("担当者M_既に使われている"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             ' Stopping here leaves rows already removed in this pass removed and
-                            ' still listed for deletion, while the save and clear buttons are not
+                            ' still listed for deletion, and the save and clear buttons are
                             ' enabled.
+                            btn_担当者M_保存.Enabled = True
+                            btn_担当者M_クリア.Enabled = True
                             Exit Sub
                         Else
                             m_担当者M.削除した担当者.Add(sht_担当者M.Rows(r).Tag)
