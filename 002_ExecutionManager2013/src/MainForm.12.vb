@@ -150,13 +150,13 @@ Partial Public Class MainForm
 	''' <summary>CFカード読込_読込先右クリックメニュー：項目コピー</summary>
 	Private Sub mnu_CF柱状_読込先_コピー_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_CF柱状_読込先_コピー.Click
 		Cursor = Cursors.WaitCursor
-		' Any exception from the copy is discarded, so the cursor reset after the block still
-		' runs.
+		' Any exception from the copy is shown in a message, and the cursor reset after the block
+		' still runs.
 		Try
 			' 複数選択されているブロック範囲を取得
 			Dim myRanges As Range() = sht_CF柱状_読込.GetBlocks()
 			' 行全体が選択されている場合
-			If myRanges.Length = 1 And myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
 				' オプションフォームを表示
 				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -170,6 +170,10 @@ Partial Public Class MainForm
 				SpreadEmulate.Copy(sht_CF柱状_読込, True, False)
 			End If
 		Catch ex As Exception
+			ExtMessageBox.Show(ex.Message,
+							   Nothing,
+							   MessageBoxButtons.OK,
+							   MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
