@@ -78,6 +78,9 @@ Partial Public Class MainForm
         txt_CF鋼管_住所.Enabled = True
         txt_CF鋼管_施工開始日.Enabled = True
         txt_CF鋼管_施工終了日.Enabled = True
+        txt_CF鋼管_セメント比重.Enabled = True
+        txt_CF鋼管_配合比.Enabled = True
+        nud_CF鋼管_羽根枚数.Enabled = True
         txt_CF鋼管_備考.Enabled = True
         btn_CF鋼管_住所.Enabled = True
         ' Saving stays off until there is something to save.
