@@ -112,6 +112,7 @@ Partial Public Class MainForm
                         savePar.Pile = currentPile
                         savePar.ExecutionResults = results
                         savePar.SectionData = section
+                        savePar.ClassDatas = classes
                         add = False
                     ElseIf dresult = Windows.Forms.DialogResult.No Then
                         '次の行へ
