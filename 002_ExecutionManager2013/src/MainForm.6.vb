@@ -22,6 +22,8 @@ Partial Public Class MainForm
         ' The form, cursor, progress bar, message and sheet redraw are put back at the end of the
         ' function.
         Me.Enabled = False
+        Dim ret As Boolean = False
+        Try
         Me.Cursor = Cursors.WaitCursor
 
         stprg_進捗.Visible = True
@@ -35,7 +37,6 @@ Partial Public Class MainForm
         '' 読込シートの並び順を保存前用に上書きする
         sort_読込シート_保存前_EMDAT(sht保存)
 
-        Dim ret As Boolean = False
         Dim dMe As DataMediator = DataMediator.GetObject
         Dim psEntry As StoreDataEntry = New StoreDataEntry
         Dim isCancel As Boolean = False
@@ -582,6 +583,7 @@ Partial Public Class MainForm
 
             ret = False
         End If
+        Finally
         '' 読込シートの並び順を戻す
         sort_読込シート(sht保存)
         ' The sheet order is put back before redraw is turned on again.
@@ -592,6 +594,7 @@ Partial Public Class MainForm
 
         Me.Cursor = Cursors.Default
         Me.Enabled = True
+        End Try
 
         Return ret
 
