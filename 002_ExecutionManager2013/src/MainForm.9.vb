@@ -537,6 +537,7 @@ Partial Public Class MainForm
                                 m_杭一覧.削除した杭.Add(src)
                                 sht_杭一覧.RemoveRow(i, 1)
                                 sht_杭一覧.MaxRows -= 1
+                                Exit For
                             End If
                         Next
                     Next
