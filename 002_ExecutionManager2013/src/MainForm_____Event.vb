@@ -18,7 +18,7 @@ Partial Public Class MainForm
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim rngs() As GrapeCity.Win.ElTabelleSheet.Range = sht_杭一覧.GetBlocks(GrapeCity.Win.ElTabelleSheet.BlocksType.Cell)
-            If rngs.Length = 1 And rngs(0).RangeStyle = GrapeCity.Win.ElTabelleSheet.RangeStyle.Row Then
+            If rngs.Length = 1 AndAlso rngs(0).RangeStyle = GrapeCity.Win.ElTabelleSheet.RangeStyle.Row Then
                 If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     SpreadEmulate.Copy(sht_杭一覧, Not CopyOptionForm.chk_withHeader.Checked, False)
                 End If
@@ -26,9 +26,9 @@ Partial Public Class MainForm
                 SpreadEmulate.Copy(sht_杭一覧, True, False)
             End If
         Catch ex As Exception
-
+            ExtMessageBox.Show(ex.Message, , , MessageBoxIcon.Error)
         End Try
-        ' Runs even when copying throws, because the Catch above swallows the exception.
+        ' Runs even when copying throws, because the Catch above handles the exception.
         Me.Cursor = Cursors.Default
     End Sub
 
