@@ -107,6 +107,7 @@ Partial Public Class MainForm
                 stprg_進捗.Maximum = sht保存.MaxRows
                 stprg_進捗.Value = 0
                 stlbl_メッセージ.Text = resMsg.GetMessage("メモリ_データ読み込み中")
+                Dim cardLocked As Boolean = False
                 Try
 
                     ' Open, card detection, power-on and lock must succeed in this order. Any
@@ -116,6 +117,7 @@ Partial Public Class MainForm
                         If NC2IO.NC2Command.CheckCardInserted(dev) Then
                             If NC2IO.NC2Command.CardPowerOn(dev) Then
                                 If NC2IO.NC2Command.CardLock(dev) Then
+                                    cardLocked = True
 
                                     ' A low battery only warns, and reading continues.
                                     If NC2IO.NC2Command.CheckBattery(dev) = False Then
@@ -186,6 +188,14 @@ LABEL2:
                     ' An exception is shown to the user and result stays False.
                     ExtMessageBox.Show(ex.Message, , , MessageBoxIcon.Error)
                     If dev.IsOpen Then
+                        If cardLocked Then
+                            Try
+                                NC2IO.NC2Command.LEDOff(dev)
+                                NC2IO.NC2Command.CardPowerOff(dev)
+                                NC2IO.NC2Command.CardUnlock(dev)
+                            Catch
+                            End Try
+                        End If
                         dev.Close()
                     End If
                 End Try
