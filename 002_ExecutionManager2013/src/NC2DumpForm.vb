@@ -62,6 +62,12 @@ Public Class NC2DumpForm
             ' The save button only appears after a scan finishes without an exception.
             btn_結果を保存.Visible = True
         Catch ex As Exception
+            txt_最終アドレス.Text = ""
+            txt_杭本数.Text = ""
+            lvi_杭.Items.Clear()
+            lbl_診断結果.Visible = False
+            btn_結果を保存.Visible = False
+            MsgBox(ex.Message)
         End Try
 
         Me.Cursor = Cursors.Default
