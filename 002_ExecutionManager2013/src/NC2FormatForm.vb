@@ -26,6 +26,7 @@ Public Class NC2FormatForm
 
                     If NC2Command.CheckCardInserted(dev) Then                                       '■カード挿*mを確認
                         If NC2Command.CardPowerOn(dev) Then                                    '■カードにパワーを供給します
+                            Try
                             If NC2Command.CardLock(dev) Then                                    '■カードロック
                                 ' A low battery only warns; formatting still goes ahead.
                                 If NC2Command.CheckBattery(dev) = False Then
@@ -67,8 +68,10 @@ Public Class NC2FormatForm
                                 TELVOTOR.LanriVik.Control.ExtMessageBox.Show(rm.GetMessage("メモリ_初期化完了"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
 
+                            Finally
                             NC2Command.CardPowerOff(dev)                                        'カードの電源を切る
                             NC2Command.CardUnlock(dev)                                          'カードロック解除
+                            End Try
                         End If
 
                     Else
