@@ -308,6 +308,7 @@ Public NotInheritable Class NC2MemoryCard
                 If NC2Command.CheckCardInserted(m_device) Then
 
                     If CardPowerOn(m_device) Then
+                        Try
                         '電源投入を試みる
                         If CardLock(m_device) Then
                             'メモリカードロックに成功すれば、データを読み込む
@@ -391,8 +392,10 @@ Public NotInheritable Class NC2MemoryCard
                             System.Threading.Thread.Sleep(200)
                             LEDOff(m_device)
                         End If
-                        CardPowerOff(m_device)
-                        CardUnlock(m_device)
+                        Finally
+                            CardPowerOff(m_device)
+                            CardUnlock(m_device)
+                        End Try
                     End If
                 End If
             End If
@@ -527,11 +530,12 @@ Public NotInheritable Class NC2MemoryCard
                 Next
             End If
         Catch ex As Exception
-            ' Errors are only logged, and are dropped silently when the debug log is off.
+            ' Errors are logged when the debug log is on, and always shown to the user.
             ' Corrections made before the error remain.
             If Not Me.m_log Is Nothing Then
                 Me.m_log.Add(ex.Message)
             End If
+            ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
