@@ -243,9 +243,10 @@ Namespace Print
 
 
             Catch ex As Exception
-                ' The error is only shown. Create returns normally and the book keeps whatever
+                ' The error is shown and then passed on to the caller. The book keeps whatever
                 ' sheets were added before the failure.
                 Call ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Throw
             Finally
                 ' Runs on success and on failure alike.
                 vDBServer.Close()
