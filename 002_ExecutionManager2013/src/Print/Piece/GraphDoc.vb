@@ -155,9 +155,12 @@ Namespace Print.Piece
             Dim setting As UserSetting = UserSetting.GetObject(True)
 
             'ページ番号の設定
-            Me.m_divNum = (gdss.Item(0).LinePartDatas.Count + MAX_NUM - 1) \ MAX_NUM
+            Me.m_divNum = 0
+            For Each g As GraphDataSet In gdss
+                Me.m_divNum = Math.Max(Me.m_divNum, (g.LinePartDatas.Count + MAX_NUM - 1) \ MAX_NUM)
+            Next
             ' Pages per graph, rounded up: 10 line parts give 3 pages. The count comes from the
-            ' first graph only and is applied to every graph.
+            ' graph with the most line parts and is applied to every graph.
             MyBase.MaxPage = Me.m_divNum * gdss.Count
 
             MyBase.SetPageNoStyle(gdss.Item(0).HeaderPartData.Font, Color.Black, HeaderAlign.Right, _
@@ -177,7 +180,7 @@ Namespace Print.Piece
                 Return
             End If
 
-            ' When the first graph has no line parts, the count is zero. The page is cancelled
+            ' When no graph has line parts, the count is zero. The page is cancelled
             ' here, which also avoids dividing by zero below.
             If (Me.m_divNum = 0) Then
                 e.Cancel = True
@@ -198,7 +201,7 @@ Namespace Print.Piece
             Dim lines As List(Of LinePartData) = New List(Of LinePartData)
             For i As Integer = divIndex * MAX_NUM To (divIndex + 1) * MAX_NUM - 1
                 ' The last division of a graph may hold fewer than four line parts. A graph with
-                ' fewer parts than the first graph gets shorter or empty pages.
+                ' fewer parts than the largest graph gets shorter or empty pages.
                 If (i >= gds.LinePartDatas.Count) Then
                     Exit For
                 End If
