@@ -81,9 +81,10 @@ Public Class PrintPreviewFormSetting
             For Each ps As System.Drawing.Printing.PaperSize In pss
                 Dim cbi As New ComboBoxItem(Of System.Drawing.Printing.PaperSize)(ps.PaperName, ps)
                 cbo_用紙サイズ.Items.Add(cbi)
-                ' Matching is by Kind only, so if several sizes share a Kind, the last one in the
-                ' printer's list stays selected.
-                If ps.Kind = defPs.Kind Then
+                ' Custom sizes all share one Kind, so they are also matched by width and height.
+                If ps.Kind = defPs.Kind AndAlso _
+                (ps.Kind <> System.Drawing.Printing.PaperKind.Custom OrElse _
+                (ps.Width = defPs.Width AndAlso ps.Height = defPs.Height)) Then
                     cbo_用紙サイズ.SelectedItem = cbi
                 End If
             Next
