@@ -6,11 +6,13 @@ Public Class TextEditorForErrorForm
 
     Private _filename As String = ""
     Private _errorRow As Integer = -1
+    Private _loadFailed As Boolean = False
 
 
     Sub SetFile(ByVal filename As String, ByVal errorRow As Integer)
         _filename = filename
         _errorRow = errorRow
+        _loadFailed = False
         txt_a.Text = ""
         Dim sb As StringBuilder = New StringBuilder
         Try
@@ -26,12 +28,17 @@ Public Class TextEditorForErrorForm
             End Using
 
         Catch ex As Exception
+            _loadFailed = True
+            ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         txt_a.Text = sb.ToString
         txt_a.Markers(0).BackColor = Color.LightPink
         txt_a.Markers(0).Symbol = ScintillaNet.MarkerSymbol.Background
         ' _errorRow is 1-based and Lines is 0-based, so an errorRow of 5 marks line index 4.
-        txt_a.Lines(_errorRow - 1).AddMarker(0)
+        Try
+            txt_a.Lines(_errorRow - 1).AddMarker(0)
+        Catch ex As Exception
+        End Try
         ' The undo buffer and Modified are cleared after loading, so the load itself can't be
         ' undone and doesn't enable saving.
         txt_a.UndoRedo.EmptyUndoBuffer()
@@ -129,13 +136,16 @@ Public Class TextEditorForErrorForm
     Private Sub txt_a_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_a.TextChanged
         ' btn_save.Enabled follows Modified and is also the unsaved-changes flag that FormClosing
         ' checks.
-        btn_save.Enabled = txt_a.Modified
+        btn_save.Enabled = txt_a.Modified AndAlso Not _loadFailed
     End Sub
 
     Private Sub btn_gotoError_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_gotoError.Click
         ' 行移動
-        txt_a.Caret.LineNumber = _errorRow - 1
-        txt_a.Scrolling.ScrollToCaret()
+        Try
+            txt_a.Caret.LineNumber = _errorRow - 1
+            txt_a.Scrolling.ScrollToCaret()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub btn_openFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_openFolder.Click
