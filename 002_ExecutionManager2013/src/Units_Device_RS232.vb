@@ -50,12 +50,15 @@ Public Class RS232AutoPortSearchForm
                         End If
                     End If
                 End If
-                dev.Close()
             Catch ex As Exception
                 ' An error on one port is shown, and the search then moves on to the next port.
                 ExtMessageBox.Show(ex.Message, Nothing, _
                                     MessageBoxButtons.OK, _
                                     MessageBoxIcon.Error)
+            Finally
+                If dev.IsOpen() Then
+                    dev.Close()
+                End If
             End Try
             ' DoEvents lets a stop-button click run and clear m_polling. A successful match clears
             ' it too, so either one ends the loop.
