@@ -433,6 +433,18 @@ Partial Public Class MainForm
 #End Region
 
 #Region " データをエディタで閲覧 "
+    Private m_閲覧用一時ファイル As New List(Of String)
+
+    Private Sub deleteViewTempFiles(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        For Each f As String In m_閲覧用一時ファイル
+            Try
+                If File.Exists(f) Then File.Delete(f)
+            Catch ex As Exception
+            End Try
+        Next
+        m_閲覧用一時ファイル.Clear()
+    End Sub
+
     Private Sub viewExecutionResultsWithNotepad(ByVal s As Sheet)
         Dim pos As GrapeCity.Win.ElTabelleSheet.Position = s.ActivePosition
         If Not (pos.Row < 0) Then
@@ -442,7 +454,9 @@ Partial Public Class MainForm
                 ' The .xml suffix makes a new path next to the temp file. Process.Start then opens
                 ' the saved document with the program associated with .xml.
                 Dim tempPath As String = Path.GetTempFileName()
+                m_閲覧用一時ファイル.Add(tempPath)
                 tempPath &= ".xml"
+                m_閲覧用一時ファイル.Add(tempPath)
                 Dim p As Pile = dp.Original.GenPile(Nothing)
                 Dim execs As List(Of ExecutionResult) = dp.Original.GenExecutionResults(Nothing)
                 ' Nothing is shown if either the pile or its execution results cannot be
@@ -676,6 +690,8 @@ Partial Public Class MainForm
             Dim p As Pile = CType(sht_杭一覧.Rows(i).Tag, Pile)
             If p Is Nothing Then
                 MsgBox("ソフトのバグ")
+                Me.Cursor = Cursors.Default
+                Me.Enabled = True
                 Exit Sub
             End If
             piles.Add(p)
