@@ -126,6 +126,10 @@ Public Class frm_Main
                             .Item(sht_CF_Col.項目名, iCnt).Text = "種別"
                         Case ITEM_CF_現場名
                             .Item(sht_CF_Col.項目名, iCnt).Text = "現場名"
+                        Case 18
+                            .Item(sht_CF_Col.項目名, iCnt).Text = mnu_CF_現場名2.Text
+                        Case 19
+                            .Item(sht_CF_Col.項目名, iCnt).Text = mnu_CF_現場名3.Text
                     End Select
                     .Rows(iCnt).Tag = cfSetting.Items(iCnt)
                 Next
@@ -209,6 +213,7 @@ Public Class frm_Main
                 If cbItem.Data.有効 Then iEnabledCnt += 1
             End If
         Next
+        If cbo_プロファイル名.SelectedItem Is Nothing AndAlso chk_プロファイル使用.Checked Then iEnabledCnt += 1
         If iEnabledCnt = 0 Then
             ExtMessageBox.Show("最低一個は有効なプロファイルが必要です。", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -248,12 +253,12 @@ Public Class frm_Main
         ' Storage receives a list that holds this one profile.
         If oDm.SaveProfiles(prfList, Nothing) Then
             ExtMessageBox.Show("保存成功。", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            btn_保存.Enabled = False
         Else
             ExtMessageBox.Show("保存失敗。。", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
-        ' Save is disabled whether storing succeeded or failed. btn_保存_Click then reloads the
+        ' Save is disabled only when storing succeeded. btn_保存_Click then reloads the
         ' list.
-        btn_保存.Enabled = False
     End Sub
     Private Sub frm_Main_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Call initializeMainFrame()
@@ -305,7 +310,7 @@ Public Class frm_Main
 
     Private Sub btn_保存_Click(sender As System.Object, e As System.EventArgs) Handles btn_保存.Click
         Call save()
-        Call initializeMainFrame()
+        If Not btn_保存.Enabled Then Call initializeMainFrame()
     End Sub
 
     Private Sub chk_プロファイル使用_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_プロファイル使用.CheckedChanged
@@ -384,6 +389,7 @@ Public Class frm_Main
     Private Sub btn_CF_Del_Click(sender As System.Object, e As System.EventArgs) Handles btn_CF_Del.Click
         ' Every selected block is removed.
         Dim rngList As Range() = sht_CF.GetBlocks(BlocksType.Normal)
+        Array.Sort(rngList, Function(a As Range, b As Range) a.TopRow.CompareTo(b.TopRow))
         If rngList.Length > 0 Then
             With Me.sht_CF
                 .Redraw = False
@@ -404,6 +410,7 @@ Public Class frm_Main
 
     Private Sub btn_メモリ_Del_Click(sender As System.Object, e As System.EventArgs) Handles btn_メモリ_Del.Click
         Dim rngList As Range() = sht_メモリ.GetBlocks(BlocksType.Normal)
+        Array.Sort(rngList, Function(a As Range, b As Range) a.TopRow.CompareTo(b.TopRow))
         If rngList.Length > 0 Then
             With Me.sht_メモリ
                 .Redraw = False
