@@ -41,9 +41,11 @@ Public NotInheritable Class Clickonce
         logonUserAppPaths.Add(Application.UserAppDataPath)
 
         'ログオン中のユーザー一覧を取得
-        Dim usersDir As String = Microsoft.Win32.Registry.LocalMachine _
-                    .OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\ProfileList") _
-                    .GetValue("ProfilesDirectory").ToString
+        Dim usersDir As String
+        Using profileListKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine _
+                    .OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\ProfileList")
+            usersDir = profileListKey.GetValue("ProfilesDirectory").ToString
+        End Using
 
 
         For Each logonUserAppPath As String In logonUserAppPaths
