@@ -392,7 +392,7 @@ Namespace GIS.ESRI
         Public Shared Function FromFile(ByVal filename As String, Optional ByVal headerOnly As Boolean = False) As Shapefile
             Dim this As New Shapefile
 
-            Using fs As New System.IO.FileStream(filename, IO.FileMode.Open)
+            Using fs As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                 Using br As New System.IO.BinaryReader(fs)
                     this._header = HeaderClass.CreateFromStream(br)
 
