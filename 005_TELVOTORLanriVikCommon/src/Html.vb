@@ -182,12 +182,15 @@ Public Class HtmlParser
             ' Children are parsed for as long as another opening tag follows.
             Do While stream.GetCurChar = "<" AndAlso stream.GetCurChar(1) <> "/"
                 now.Children.Add(_parse_rec(stream))
+                Do While stream.Eof = False AndAlso stream.GetCurChar <> "<"
+                    stream.Proceed()
+                Loop
             Loop
             ' The closing tag's name is skipped, not compared with the opening one.
             If stream.GetCurChar = "<" AndAlso stream.GetCurChar(1) = "/" Then
                 stream.Proceed()
                 stream.Proceed()
-                Do While stream.GetCurChar <> ">"
+                Do While stream.Eof = False AndAlso stream.GetCurChar <> ">"
                     stream.Proceed()
                 Loop
                 stream.Proceed()
