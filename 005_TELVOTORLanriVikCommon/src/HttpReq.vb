@@ -40,7 +40,7 @@ Public Class HttpReq
         Private m_filesize As Integer = 0
         ''' <summary>
         ''' The size is taken when the name is set, and stays 0 if the file is missing or
-        ''' FileInfo fails. PostMethod counts this size into ContentLength.
+        ''' FileInfo fails. PostMethod reads the size again for ContentLength.
         ''' </summary>
         Public Property filename() As String
             Get
@@ -196,11 +196,11 @@ Public Class HttpReq
 
 
     ''' <summary>
-    ''' The boundary separates parts, so its digits must not occur inside any field or file
+    ''' The boundary separates parts, so it must not occur inside any field or file
     ''' content.
     ''' </summary>
     Private Function _gen_boundary() As String
-        Return System.Environment.TickCount.ToString()
+        Return "----" + Guid.NewGuid().ToString("N")
     End Function
 
     ''' <summary>
@@ -224,8 +224,8 @@ Public Class HttpReq
         requ.ContentType = "multipart/form-data; boundary=" + boundary
 
         ' ContentLength must equal exactly the bytes written below, so this count follows the
-        ' writes piece by piece. Each file counts with the size taken when it was added.
-        Dim content_length As Integer = 0
+        ' writes piece by piece. Each file counts with its size on disk at this point.
+        Dim content_length As Long = 0
         Dim sb As New System.Text.StringBuilder
         For Each de As data_entry_t In m_data_entries
             sb.Append(de.ToMultipartString(boundary))
@@ -237,7 +237,7 @@ Public Class HttpReq
             Dim body1 As String = fe.ToMultipartStringStart(boundary)
             Dim body2 As String = fe.ToMultipartStringEnd()
             content_length += enc.GetByteCount(body1)
-            content_length += fe.filesize
+            content_length += New IO.FileInfo(fe.filename).Length
             content_length += enc.GetByteCount(body2)
         Next
 
@@ -248,6 +248,7 @@ Public Class HttpReq
 
         ' ContentLength must be set before the request stream is opened.
         Dim st As IO.Stream = requ.GetRequestStream()
+        Try
 
         st.Write(bytes, 0, bytes.Length)
 
@@ -286,7 +287,7 @@ Public Class HttpReq
 
         st.Close()
 
-        Dim resp As HttpWebResponse = requ.GetResponse()
+        Using resp As HttpWebResponse = requ.GetResponse()
 
         Dim rst As System.IO.Stream = resp.GetResponseStream()
 
@@ -297,6 +298,11 @@ Public Class HttpReq
         End Using
         rst.Close()
         resp.Close()
+        End Using
+        Catch
+            requ.Abort()
+            Throw
+        End Try
 
         If _benchmark Then
             _benchmark_nexttick = System.Environment.TickCount
