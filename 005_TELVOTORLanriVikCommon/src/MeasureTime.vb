@@ -19,7 +19,7 @@ Public Class MeasureTime
         Dim t As Integer = Environment.TickCount
         ' Remaining milliseconds are the average time per task times the tasks left. For example,
         ' 4000 ms after 2 of 10 tasks gives 16000.
-        m_restTime = CType(CType(((t - m_startTime) * (m_maxCount - m_count)), Double) / m_count, Integer)
+        m_restTime = CType(CType((t - m_startTime), Double) * (m_maxCount - m_count) / m_count, Integer)
     End Sub
 
     Public Function getRest() As Integer
