@@ -64,9 +64,13 @@ Public Class OBTAVANRegistry
                     If Not softwareRegistryKey Is Nothing Then
                         softwareRegistryKey.SetValue(key, value)
                         res = True
+                        softwareRegistryKey.Close()
                     End If
+                    divisionRegistryKey.Close()
                 End If
+                obtavanRegistryKey.Close()
             End If
+            baseRegistryKey.Close()
         End If
         Return res
     End Function
@@ -86,9 +90,13 @@ Public Class OBTAVANRegistry
                     Dim softwareRegistryKey As RegistryKey = divisionRegistryKey.OpenSubKey(m_softwareName, False)
                     If Not softwareRegistryKey Is Nothing Then
                         res = softwareRegistryKey.GetValue(key)
+                        softwareRegistryKey.Close()
                     End If
+                    divisionRegistryKey.Close()
                 End If
+                obtavanRegistryKey.Close()
             End If
+            baseRegistryKey.Close()
         End If
         Return res
     End Function
