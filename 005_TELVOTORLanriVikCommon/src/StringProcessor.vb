@@ -36,7 +36,7 @@ Public NotInheritable Class StringProcessor
 
             ' c counts digits in the current group; at the fourth digit a comma is inserted and
             ' the count restarts at 1.
-            If c > 3 Then
+            If c > 3 AndAlso Char.IsDigit(str(i)) Then
                 c = 1
                 result = ","c + result
             End If
