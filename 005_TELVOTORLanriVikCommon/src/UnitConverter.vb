@@ -132,11 +132,11 @@ Public NotInheritable Class UnitConverter
     ''' <returns>hh:mm:ssの文字列を返す。</returns>
     Public Shared Function SecondsToTime(ByVal s As Decimal) As String
 
-        ' CLng rounds before the integer division, while sec keeps any fraction unpadded. For
+        ' Seconds are floored before the integer division, while sec keeps any fraction unpadded. For
         ' example, 3725 gives "01:02:05" and 3725.5 gives "01:02:5.5". Hours above 99 print in
         ' full.
-        Dim hour As Decimal = New Decimal(CLng(s) \ 3600)
-        Dim min As Decimal = New Decimal(CLng(s - hour * 3600) \ 60)
+        Dim hour As Decimal = New Decimal(CLng(Math.Floor(s)) \ 3600)
+        Dim min As Decimal = New Decimal(CLng(Math.Floor(s - hour * 3600)) \ 60)
         Dim sec As Decimal = s - hour * 3600 - min * 60
 
         Return StringProcessor.FillChar(hour.ToString(), 2, "0"c, True) + ":" + _
@@ -155,8 +155,8 @@ Public NotInheritable Class UnitConverter
 
         ' Same arithmetic as SecondsToTime; hours are not wrapped at 24, so 216000 gives
         ' "60:00:00".
-        Dim hour As Decimal = New Decimal(CLng(s) \ 3600)
-        Dim min As Decimal = New Decimal(CLng(s - hour * 3600) \ 60)
+        Dim hour As Decimal = New Decimal(CLng(Math.Floor(s)) \ 3600)
+        Dim min As Decimal = New Decimal(CLng(Math.Floor(s - hour * 3600)) \ 60)
         Dim sec As Decimal = s - hour * 3600 - min * 60
 
         Return StringProcessor.FillChar(hour.ToString(), 2, "0"c, True) + ":" + _
