@@ -24,7 +24,10 @@ Public NotInheritable Class User
     Private Sub New()
         Dim sb As New StringBuilder(256)
 
-        Win32.WNetGetUser(Nothing, sb, sb.Capacity)
+        Dim result As Integer = CInt(Win32.WNetGetUser(Nothing, sb, sb.Capacity))
+        If result <> 0 Then
+            Throw New System.ComponentModel.Win32Exception(result)
+        End If
 
         ' Pads on the left with zeros to at least 5 characters, so "123" becomes "00123"; longer
         ' names are unchanged.
