@@ -99,8 +99,8 @@ Public NotInheritable Class VB2
     Public Shared Function InStrB(ByVal str As String, ByVal ss As String) As String
         ' Not found gives "0". The result is a number as a string: ("あb", "b") gives "3".
         Dim tmp As Integer = InStr(str, ss)
-        Dim tmp2 As String = str.Substring(0, tmp)
-        Return CType(Encoding.GetEncoding(932).GetByteCount(tmp2), String)
+        Dim tmp2 As String = str.Substring(0, Math.Max(tmp - 1, 0))
+        Return CType(If(tmp = 0, 0, Encoding.GetEncoding(932).GetByteCount(tmp2) + 1), String)
     End Function
 
     ''' <summary>
@@ -229,7 +229,7 @@ Public NotInheritable Class VB2
                 ' reentrantly here.
                 Application.DoEvents()
             Loop
-        Catch ex As Win32Exception
+        Catch ex As Win32Exception When ex.NativeErrorCode = 1223
             '起動するために動作をキャンセルしました: ユーザーが起動を許可しませんでした。
         End Try
     End Sub
