@@ -10,10 +10,10 @@ Public Class VersionNumber
     Public Shared Function TryParse(ByVal versionStr As String, ByVal versionNum As VersionNumber)
         Try
             Dim versionNumberParts As String() = versionStr.Split(New Char() {"."c})
-            Int32.TryParse(versionNumberParts(0), versionNum.Major)
-            Int32.TryParse(versionNumberParts(1), versionNum.Minor)
-            Int32.TryParse(versionNumberParts(2), versionNum.Build)
-            Int32.TryParse(versionNumberParts(3), versionNum.Revision)
+            If Not Int32.TryParse(versionNumberParts(0), versionNum.Major) Then Return False
+            If Not Int32.TryParse(versionNumberParts(1), versionNum.Minor) Then Return False
+            If Not Int32.TryParse(versionNumberParts(2), versionNum.Build) Then Return False
+            If Not Int32.TryParse(versionNumberParts(3), versionNum.Revision) Then Return False
         Catch ex As Exception
             Return False
         End Try
