@@ -288,7 +288,7 @@ Public NotInheritable Class Win32
     ''' <param name="nIndex">変更するオフセット</param>
     ''' <param name="dwNewLong">オフセットに設定する値</param>
     ''' <returns>正常終了の場合、nIndex の、以前の 32bit の値が返ります。</returns>
-    Declare Function SetWindowLong Lib "user32.dll" Alias "SetWindowLong" ( _
+    Declare Function SetWindowLong Lib "user32.dll" Alias "SetWindowLongW" ( _
                     ByVal hWnd As IntPtr, _
                 ByVal nIndex As WindowLongFlags, _
             ByVal dwNewLong As IntPtr) _
@@ -302,7 +302,7 @@ Public NotInheritable Class Win32
     ''' <param name="hWnd">ウィンドウハンドル</param>
     ''' <param name="nIndex">取得するオフセット</param>
     ''' <returns>正常終了の場合、nIndex の 32bit の値が返ります。</returns>
-    Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLong" ( _
+    Declare Function GetWindowLong Lib "user32.dll" Alias "GetWindowLongW" ( _
                     ByVal hWnd As IntPtr, _
                     ByVal nIndex As WindowLongFlags) _
         As Integer
@@ -312,7 +312,7 @@ Public NotInheritable Class Win32
     ''' success. timeout is in milliseconds.
     ''' </summary>
     Declare Function SendMessageTimeout Lib "user32.dll" Alias _
-                    "SendMessageTimeout" (ByVal windowHandle As IntPtr, _
+                    "SendMessageTimeoutW" (ByVal windowHandle As IntPtr, _
                     ByVal Msg As Int32, ByVal wParam As IntPtr, _
                     ByVal lParam As IntPtr, ByVal flags As _
                     SendMessageTimeoutFlags, ByVal timeout As Int32, _
