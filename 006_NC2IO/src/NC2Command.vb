@@ -382,7 +382,7 @@ Public Class NC2Command
 
   ''' <summary>
   ''' Same address and count ranges as WriteData. Returns the payload without framing, or Nothing
-  ''' when the reply is missing or does not start with STX.
+  ''' when the reply is missing, does not start with STX or does not end with CR LF.
   ''' </summary>
   Public Shared Function ReadDataAsByte(ByVal device As NC2Device, ByVal adr As Integer, ByVal size As Integer) As Byte()
     Dim cmd(13) As Byte
@@ -408,7 +408,7 @@ Public Class NC2Command
     '実行
     Dim result() As Byte = sendCommand(device, cmd)
     If result IsNot Nothing Then
-      If result(0) = NC2Command.STX Then
+      If result(0) = NC2Command.STX AndAlso result.Length >= 3 AndAlso result(result.Length - 2) = NC2Command.CR AndAlso result(result.Length - 1) = NC2Command.LF Then
         ' Drops the leading STX and the trailing CR LF. A 5-byte reply STX 'A' 'B' CR LF yields
         ' the 2 bytes "AB".
         Dim buffer(result.Length - 4) As Byte
