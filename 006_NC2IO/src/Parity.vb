@@ -21,7 +21,7 @@ Public Class Parity
     For Each bin As Byte In data
       For i = 0 To 7
         b = BitUtil.GetBit(bin, i)
-        s(i) += b
+        s(i) = s(i) Xor b
       Next
     Next
     For x = 0 To 7
