@@ -236,10 +236,10 @@ Public NotInheritable Class CellUtil
 		s.MaxRows = 0
 		If r.HasRows = True Then
 			While r.Read
+				' One row is added for each record read.
+				s.MaxRows = p + 1
 				If p = 0 Then
-					' Rows and columns are sized once, on the first record, using
-					' RecordsAffected as the row count.
-					s.InsertRow(0, r.RecordsAffected)
+					' Columns are sized once, on the first record.
 					s.MaxColumns = r.FieldCount
 				Else
 				End If
@@ -334,7 +334,7 @@ Public NotInheritable Class CellUtil
 							If r.IsDBNull(i) = True Then
 								s(i, p).Value = 0
 							Else
-								s(i, p).Value = r.GetDecimal(i)
+								s(i, p).Value = Convert.ToDecimal(r.GetValue(i))
 							End If
 						' Columns of any other type are left empty.
 						Case Else
@@ -640,14 +640,10 @@ Friend Class Geometry
 	''' <param name="pos">座標</param>
 	Public Shared Function PieContainsAPoint(r As Single, startAngle As Single, endAngle As Single, pos As Point) As Boolean
 		Dim ret As Boolean = False
-		' Atan gives -π/2 to π/2, so the next steps move the angle by quadrant. For example,
-		' (-1, 1) gives -π/4 + π = 3π/4, and (1, -1) gives -π/4 + 2π = 7π/4.
-		Dim angle As Single = Math.Atan(pos.Y / pos.X)
-		If pos.X <= 0 AndAlso pos.Y >= 0 Then
-			angle += Math.PI
-		ElseIf pos.X <= 0 AndAlso pos.Y <= 0 Then
-			angle += Math.PI
-		ElseIf pos.X >= 0 AndAlso pos.Y <= 0 Then
+		' Atan2 gives -π to π, so a negative angle is moved up by 2π. For example,
+		' (-1, 1) gives 3π/4, and (1, -1) gives -π/4 + 2π = 7π/4.
+		Dim angle As Single = Math.Atan2(pos.Y, pos.X)
+		If angle < 0 Then
 			angle += 2 * Math.PI
 		End If
 		Dim distance As Single = Math.Sqrt((pos.X * pos.X) + (pos.Y * pos.Y))
