@@ -329,14 +329,18 @@ Public Class ExtChartEditor
             Dim titleSize As SizeF = New SizeF(0.0F, 0.0F)
             If m_drawTitle Then
                 titleSize = g.MeasureString(m_title, font)
-                g.DrawString(m_title, font, New SolidBrush(foreColor), rectangle.Left + (rectangle.Width - titleSize.Width) / 2, rectangle.Top)
+                Using titleBrush As New SolidBrush(foreColor)
+                    g.DrawString(m_title, font, titleBrush, rectangle.Left + (rectangle.Width - titleSize.Width) / 2, rectangle.Top)
+                End Using
             End If
             rectangle = New Rectangle(rectangle.X, CInt(rectangle.Y + titleSize.Height), rectangle.Width, CInt(rectangle.Height - titleSize.Height))
             Dim totalSize As SizeF = New SizeF(0.0F, 0.0F)
             If m_drawTotal Then
                 Dim str As String = [String].Format(m_total, sum)
                 totalSize = g.MeasureString(str, font)
-                g.DrawString(str, font, New SolidBrush(foreColor), rectangle.Left + (rectangle.Width - totalSize.Width) / 2, rectangle.Bottom - totalSize.Height)
+                Using totalBrush As New SolidBrush(foreColor)
+                    g.DrawString(str, font, totalBrush, rectangle.Left + (rectangle.Width - totalSize.Width) / 2, rectangle.Bottom - totalSize.Height)
+                End Using
             End If
             rectangle = New Rectangle(rectangle.X, rectangle.Y, rectangle.Width, CInt(rectangle.Height - totalSize.Height))
 
@@ -364,6 +368,7 @@ Public Class ExtChartEditor
                         Else
                             g.FillPie(brush, dataRect, start, delta)
                         End If
+                        brush.Dispose()
 
                         start += delta
                     Next
@@ -417,6 +422,7 @@ Public Class ExtChartEditor
                         Dim rect As Rectangle = New Rectangle(dataRect.X, firstRectY + k * rectHeigth, Convert.ToInt32(m_data(k).ValuePart.Value * dataRect.Width / maxVal), rectHeigth)
                         Dim brush As SolidBrush = New SolidBrush(m_data(k).DivisionPart.Color)
                         g.FillRectangle(brush, rect)
+                        brush.Dispose()
 
                     Next
                     ' Bar labels follow the same OnPie switch as pie labels.
