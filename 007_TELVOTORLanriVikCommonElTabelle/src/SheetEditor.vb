@@ -45,6 +45,7 @@ Public Class SheetEditor
         t.ReadOnly = ro
         t.LengthAsByte = True
         ss.CellEditor = t
+        If Not backColor.IsEmpty Then ss.Item(col, row).BackColor = backColor
     End Sub
 
   ''' <summary>
