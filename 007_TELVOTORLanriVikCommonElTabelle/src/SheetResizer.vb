@@ -62,6 +62,7 @@ Public Class SheetResizer
         Dim layoutArea As SizeF = New SizeF(s.ColumnHeaders(c, r).Size.Width, 1000)
         Dim txtSz As SizeF = g.MeasureString(s.ColumnHeaders.Item(c, r).Caption, _
                                 s.ColumnHeaders.Item(c, r).Font, layoutArea, sf)
+        sf.Dispose()
         maxHeight = Math.Max(maxHeight, txtSz.Height)
       Next
       s.ColumnHeaders.GetRow(r).Height = maxHeight + 5
