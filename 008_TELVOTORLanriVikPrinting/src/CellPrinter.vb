@@ -403,7 +403,7 @@ Public Class CellPrinter
             For r As Integer = 0 To Me.m_cellAreaBuffer.RowsCounts.Count - 1
                 ' RowsCounts holds absolute row indices, so Referer is an absolute row. The stored
                 ' page number is 1-based and excludes index pages, and 0 means no page qualified.
-                If markRow.Referer < Me.m_cellAreaBuffer.RowsCounts(r) Then
+                If markRow.Referer <= Me.m_cellAreaBuffer.RowsCounts(r) Then
                     Me.m_indexAreaBuffer.indexies.Add(r + 1)
                     created = True
                     Exit For
@@ -537,6 +537,7 @@ Public Class CellPrinter
 
             currentY = CInt(currentY + render1.Height)
             If currentY >= marginBounds.Bottom Then
+                i += 1
                 Exit For
             End If
         Next i
@@ -544,7 +545,7 @@ Public Class CellPrinter
         ' The stop position is kept so the next PrintPage call continues from it. After a full
         ' pass i equals indexies.Count, so the result is False.
         Me.m_indexAreaBuffer.currentIndex = i
-        Return Me.m_indexAreaBuffer.currentIndex < Me.m_indexAreaBuffer.indexies.Count - 1
+        Return Me.m_indexAreaBuffer.currentIndex < Me.m_indexAreaBuffer.indexies.Count
     End Function
 
 
@@ -575,19 +576,25 @@ Public Class CellPrinter
                     Select Case header.HorzAlign
                         Case CellPrinterHorzAlign.Left
                             currentX = marginBounds.Left
-                            g.DrawString(outputString, header.Font, New SolidBrush(header.ForeColor), CType(currentX, Single), CType(currentYLeft, Single))
+                            Using brush As New SolidBrush(header.ForeColor)
+                                g.DrawString(outputString, header.Font, brush, CType(currentX, Single), CType(currentYLeft, Single))
+                            End Using
                             currentYLeft = CInt(currentYLeft + renderSize.Height)
                             Exit Select
                         Case CellPrinterHorzAlign.Center
                             ' Centering example: a width of 800 and text 200 wide starts at Left +
                             ' 300.
                             currentX = CInt(marginBounds.Left + (marginBounds.Width - renderSize.Width) / 2)
-                            g.DrawString(outputString, header.Font, New SolidBrush(header.ForeColor), CType(currentX, Single), CType(currentYCenter, Single))
+                            Using brush As New SolidBrush(header.ForeColor)
+                                g.DrawString(outputString, header.Font, brush, CType(currentX, Single), CType(currentYCenter, Single))
+                            End Using
                             currentYCenter = CInt(currentYCenter + renderSize.Height)
                             Exit Select
                         Case CellPrinterHorzAlign.Right
                             currentX = CType(marginBounds.Right - renderSize.Width, Integer)
-                            g.DrawString(outputString, header.Font, New SolidBrush(header.ForeColor), CType(currentX, Single), CType(currentYRight, Single))
+                            Using brush As New SolidBrush(header.ForeColor)
+                                g.DrawString(outputString, header.Font, brush, CType(currentX, Single), CType(currentYRight, Single))
+                            End Using
                             currentYRight = CInt(currentYRight + renderSize.Height)
                             Exit Select
                     End Select
@@ -609,21 +616,27 @@ Public Class CellPrinter
                     Case CellPrinterHorzAlign.Left
                         footerX = marginBounds.Left
 
-                        g.DrawString(outputString, footer.Font, New SolidBrush(footer.ForeColor), CType(footerX, Single), CType(footerYLeft, Single))
+                        Using brush As New SolidBrush(footer.ForeColor)
+                            g.DrawString(outputString, footer.Font, brush, CType(footerX, Single), CType(footerYLeft, Single))
+                        End Using
 
                         footerYLeft = CInt(footerYLeft + renderSize.Height)
                         Exit Select
                     Case CellPrinterHorzAlign.Center
                         footerX = CInt(marginBounds.Left + (marginBounds.Width - renderSize.Width) / 2)
 
-                        g.DrawString(outputString, footer.Font, New SolidBrush(footer.ForeColor), CType(footerX, Single), CType(footerYCenter, Single))
+                        Using brush As New SolidBrush(footer.ForeColor)
+                            g.DrawString(outputString, footer.Font, brush, CType(footerX, Single), CType(footerYCenter, Single))
+                        End Using
 
                         footerYCenter = CInt(footerYCenter + renderSize.Height)
                         Exit Select
                     Case CellPrinterHorzAlign.Right
                         footerX = CType(marginBounds.Right - renderSize.Width, Integer)
 
-                        g.DrawString(outputString, footer.Font, New SolidBrush(footer.ForeColor), CType(footerX, Single), CType(footerYRight, Single))
+                        Using brush As New SolidBrush(footer.ForeColor)
+                            g.DrawString(outputString, footer.Font, brush, CType(footerX, Single), CType(footerYRight, Single))
+                        End Using
 
                         footerYRight = CInt(footerYRight + renderSize.Height)
                         Exit Select
@@ -791,8 +804,8 @@ Public Class CellPrinter
                 Me.renderOnePage(e.Graphics, e.MarginBounds, Me.m_currentPageIndex)
             End If
 
-            If Me.m_drawGridFrame Then
-                Dim cellArea As Rectangle = Me.getCellArea(Me.m_amountPageCount - 1, e.MarginBounds)
+            If Me.m_drawGridFrame AndAlso Me.m_currentPageIndex < Me.m_cellAreaBuffer.RowsCounts.Count Then
+                Dim cellArea As Rectangle = Me.getCellArea(Me.m_amountPageCount, e.MarginBounds)
 
                 Dim row As Integer
                 Dim renderHeight As Integer
@@ -825,6 +838,7 @@ Public Class CellPrinter
                 ' width. Its height is the bottom position minus the top.
                 renderRect = New Rectangle(cellArea.Left, cellArea.Top, renderWidth, renderHeight - cellArea.Top)
                 e.Graphics.DrawRectangle(pen, renderRect)
+                pen.Dispose()
             End If
 
             Me.m_currentPageIndex += 1
