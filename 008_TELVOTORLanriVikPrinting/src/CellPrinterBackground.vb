@@ -77,6 +77,7 @@ Public Class CellPrinterBackground
             sf.LineAlignment = StringAlignment.Center
             g.DrawString(Text, Font, brush, area.Left + (area.Width - sz.Width) / 2, area.Top + (area.Height - sz.Height) / 2)
         End If
+        brush.Dispose()
     End Sub
 
 End Class
