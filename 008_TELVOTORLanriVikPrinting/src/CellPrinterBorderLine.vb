@@ -41,7 +41,7 @@ Public Class CellPrinterBorderLine
     ''' Any style value not listed below draws nothing.
     ''' </summary>
     Public Overridable Sub Render(ByVal g As Graphics, ByVal startPoint As Point, ByVal endPoint As Point)
-        Dim p As Pen = New Pen(m_color, m_width)
+        Using p As Pen = New Pen(m_color, m_width)
         Select Case m_style
             Case CellPrinterBorderLineStyle.DashDot
                 p.DashStyle = DashStyle.DashDot
@@ -68,6 +68,7 @@ Public Class CellPrinterBorderLine
                 endPoint.Offset(0, CInt(Math.Max(Math.Round(m_width * 2), 2)))
                 g.DrawLine(p, startPoint, endPoint)
         End Select
+        End Using
     End Sub
 
     Public Sub New()
