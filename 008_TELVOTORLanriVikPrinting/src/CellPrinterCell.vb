@@ -190,12 +190,16 @@ Public Class CellPrinterCell
     ''' </summary>
     Protected Sub renderFrame(ByVal g As Graphics, ByVal area As Rectangle)
         If m_fillBackground Then
-            g.FillRectangle(New SolidBrush(BackColor), area)
+            Using backBrush As New SolidBrush(BackColor)
+                g.FillRectangle(backBrush, area)
+            End Using
         End If
         If m_patternColor <> Color.Transparent Then
             ' The hatch background is Transparent, so the BackColor fill still shows between the
             ' hatch lines.
-            g.FillRectangle(New HatchBrush(m_patternStyle, m_patternColor, Color.Transparent), area)
+            Using hatch As New HatchBrush(m_patternStyle, m_patternColor, Color.Transparent)
+                g.FillRectangle(hatch, area)
+            End Using
         End If
         If m_borderLeft IsNot Nothing Then
             ' Area.Right and area.Bottom lie one pixel past the inside of the rectangle, so the
@@ -261,6 +265,7 @@ Public Class CellPrinterCell
         ' Measuring from a point gives no width limit, so multiline text breaks only at explicit
         ' line breaks here.
         Dim sz As SizeF = g.MeasureString(Text, Font, New Point(0, 0), sf)
+        sf.Dispose()
         sz.Width += (m_margin.Left + m_margin.Right)
         sz.Height += (m_margin.Top + m_margin.Bottom)
         Return sz
@@ -271,8 +276,11 @@ Public Class CellPrinterCell
         Dim sf As StringFormat = getStringFormat()
         ' The text rectangle is the area less the margins. For example, a 100x30 area with default
         ' margins gives 98x28, offset by 1 on each side.
-        g.DrawString(Text, Font, New SolidBrush(ForeColor), New Rectangle(area.Left + m_margin.Left, area.Top + m_margin.Top, _
-        area.Width - m_margin.Left - m_margin.Right, area.Height - m_margin.Top - m_margin.Bottom), sf)
+        Using textBrush As New SolidBrush(ForeColor)
+            g.DrawString(Text, Font, textBrush, New Rectangle(area.Left + m_margin.Left, area.Top + m_margin.Top, _
+            area.Width - m_margin.Left - m_margin.Right, area.Height - m_margin.Top - m_margin.Bottom), sf)
+        End Using
+        sf.Dispose()
     End Sub
 
 End Class
