@@ -226,6 +226,7 @@ Partial Public Class ElTabellePrint
                 e.Graphics.DrawString(ptext, pfont, pbrush, px, py)
             End If
             py = py + psize.Height
+            If (m_colorPrint) Then pbrush.Dispose()
         Next
         ph2 = Math.Max(py, ph2)
         py = pTop
@@ -244,6 +245,7 @@ Partial Public Class ElTabellePrint
                 e.Graphics.DrawString(ptext, pfont, pbrush, px, py)
             End If
             py = py + psize.Height
+            If (m_colorPrint) Then pbrush.Dispose()
         Next
         ph2 = Math.Max(py, ph2)
         py = pTop
@@ -262,6 +264,7 @@ Partial Public Class ElTabellePrint
                 e.Graphics.DrawString(ptext, pfont, pbrush, px, py)
             End If
             py = py + psize.Height
+            If (m_colorPrint) Then pbrush.Dispose()
         Next
         ph2 = Math.Max(py, ph2)
         ph = Math.Max(ph, ph2)
@@ -340,6 +343,7 @@ Partial Public Class ElTabellePrint
             End Select
         End If
         'right
+        p.Dispose()
         b = cell.GetBorder(Borders.Right)
         p = createPenForBorder(b)
         x1 = r.Right
@@ -356,6 +360,7 @@ Partial Public Class ElTabellePrint
             End Select
         End If
         'top
+        p.Dispose()
         b = cell.GetBorder(Borders.Top)
         p = createPenForBorder(b)
         x1 = r.Left
@@ -374,6 +379,7 @@ Partial Public Class ElTabellePrint
             End Select
         End If
         'bottom
+        p.Dispose()
         b = cell.GetBorder(Borders.Bottom)
         p = createPenForBorder(b)
         x1 = r.Left
@@ -389,6 +395,7 @@ Partial Public Class ElTabellePrint
                     e.Graphics.DrawLine(p, x1, y1, x2, y2)
             End Select
         End If
+        p.Dispose()
 
     End Sub
 
@@ -424,6 +431,7 @@ Partial Public Class ElTabellePrint
             ' The record area gets one outer frame in the fat pen, drawn after the rows.
             e.Graphics.DrawRectangle(p, m_recordFrame)
         End If
+        p.Dispose()
     End Sub
 
 #Region "OnPrint関連ハンドラ"
