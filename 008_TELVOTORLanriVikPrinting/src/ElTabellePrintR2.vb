@@ -186,6 +186,12 @@ Public Class ElTabellePrintR2
     Private m_fontPointUp As Integer = 0
 
     ''' <summary>
+    ''' 変換済みフォント
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private m_convFonts As New Dictionary(Of Font, Font)
+
+    ''' <summary>
     ''' 自動列幅
     ''' </summary>
     ''' <remarks></remarks>
@@ -492,7 +498,13 @@ Public Class ElTabellePrintR2
         ' The size is scaled first, then the point-up is added, both in the font's own unit.
         ' Example: a 10 pt font with FontZoom 1.2 and FontPointup 2 becomes 14 pt. The Font
         ' constructor rejects a resulting size of zero or less.
-        Return New Font(f.FontFamily, Me.m_fontZoom * f.Size + Me.m_fontPointUp, f.Style, f.Unit)
+        Dim converted As Font = Nothing
+        If Me.m_convFonts.TryGetValue(f, converted) Then
+            Return converted
+        End If
+        converted = New Font(f.FontFamily, Me.m_fontZoom * f.Size + Me.m_fontPointUp, f.Style, f.Unit)
+        Me.m_convFonts.Add(f, converted)
+        Return converted
     End Function
 
     ''' <summary>
@@ -1442,6 +1454,10 @@ NEXT_CELL:
         m_headers.Clear()
         m_footers.Clear()
         m_cells.Clear()
+        For Each convertedFont As Font In m_convFonts.Values
+            convertedFont.Dispose()
+        Next
+        m_convFonts.Clear()
 
         'ヘッダ、フッダ、行列の大きさを設定します。
         build()
