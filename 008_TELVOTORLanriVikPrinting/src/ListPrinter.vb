@@ -322,11 +322,14 @@ Public Class ListPrinter
         For r As Integer = 1 To rowCount - 1
             g.DrawLine(gridPen, frame.Left, frame.Top + m_renderInfo.カラムヘッダ高さ + m_renderInfo.セル高さ * r, frame.Right, frame.Top + m_renderInfo.カラムヘッダ高さ + m_renderInfo.セル高さ * r)
         Next
+        gridPen.Dispose()
 
         x = origin.X
         For c As Integer = 0 To m_columnHeader.Cells.Count - 1
             Dim headerRect As New Rectangle(x, top, m_renderInfo.カラムサイズ(c), m_renderInfo.カラムヘッダ高さ)
-            g.DrawString(m_columnHeader.Cells(c).Text, m_columnHeaderFont, Brushes.Black, headerRect, getCellStringFormat(m_columnHeader.Cells(c).Align))
+            Using headerFormat As StringFormat = getCellStringFormat(m_columnHeader.Cells(c).Align)
+                g.DrawString(m_columnHeader.Cells(c).Text, m_columnHeaderFont, Brushes.Black, headerRect, headerFormat)
+            End Using
             x += m_renderInfo.カラムサイズ(c)
         Next
         top += m_renderInfo.カラムヘッダ高さ
@@ -345,31 +348,45 @@ Public Class ListPrinter
                 If m_rows(r).Cells(c).Color.HasValue Then
                     textBrush = New SolidBrush(m_rows(r).Cells(c).Color.Value)
                 End If
-                If m_rows(r).Cells(c).Bold Then
-                    g.DrawString(m_rows(r).Cells(c).Text, boldFont, textBrush, rect, getCellStringFormat(m_rows(r).Cells(c).Align))
-                Else
-                    g.DrawString(m_rows(r).Cells(c).Text, normalFont, textBrush, rect, getCellStringFormat(m_rows(r).Cells(c).Align))
+                Using cellFormat As StringFormat = getCellStringFormat(m_rows(r).Cells(c).Align)
+                    If m_rows(r).Cells(c).Bold Then
+                        g.DrawString(m_rows(r).Cells(c).Text, boldFont, textBrush, rect, cellFormat)
+                    Else
+                        g.DrawString(m_rows(r).Cells(c).Text, normalFont, textBrush, rect, cellFormat)
+                    End If
+                End Using
+                If m_rows(r).Cells(c).Color.HasValue Then
+                    textBrush.Dispose()
                 End If
                 ' Per-cell borders are drawn over the black grid, and only on the sides that
                 ' have a colour set.
                 If m_rows(r).Cells(c).DrawBorderLine Then
                     If m_rows(r).Cells(c).BorderLineTop.HasValue Then
-                        g.DrawLine(New Pen(m_rows(r).Cells(c).BorderLineTop.Value), New Point(rect.Left, rect.Top), New Point(rect.Right, rect.Top))
+                        Using borderPen As New Pen(m_rows(r).Cells(c).BorderLineTop.Value)
+                            g.DrawLine(borderPen, New Point(rect.Left, rect.Top), New Point(rect.Right, rect.Top))
+                        End Using
                     End If
                     If m_rows(r).Cells(c).BorderLineLeft.HasValue Then
-                        g.DrawLine(New Pen(m_rows(r).Cells(c).BorderLineLeft.Value), New Point(rect.Left, rect.Top), New Point(rect.Left, rect.Bottom))
+                        Using borderPen As New Pen(m_rows(r).Cells(c).BorderLineLeft.Value)
+                            g.DrawLine(borderPen, New Point(rect.Left, rect.Top), New Point(rect.Left, rect.Bottom))
+                        End Using
                     End If
                     If m_rows(r).Cells(c).BorderLineRight.HasValue Then
-                        g.DrawLine(New Pen(m_rows(r).Cells(c).BorderLineRight.Value), New Point(rect.Right, rect.Top), New Point(rect.Right, rect.Bottom))
+                        Using borderPen As New Pen(m_rows(r).Cells(c).BorderLineRight.Value)
+                            g.DrawLine(borderPen, New Point(rect.Right, rect.Top), New Point(rect.Right, rect.Bottom))
+                        End Using
                     End If
                     If m_rows(r).Cells(c).BorderLineBottom.HasValue Then
-                        g.DrawLine(New Pen(m_rows(r).Cells(c).BorderLineBottom.Value), New Point(rect.Left, rect.Bottom), New Point(rect.Right, rect.Bottom))
+                        Using borderPen As New Pen(m_rows(r).Cells(c).BorderLineBottom.Value)
+                            g.DrawLine(borderPen, New Point(rect.Left, rect.Bottom), New Point(rect.Right, rect.Bottom))
+                        End Using
                     End If
                 End If
                 x += m_renderInfo.カラムサイズ(c)
             Next
             top += m_renderInfo.セル高さ
         Next
+        boldFont.Dispose()
     End Sub
 
     ''' <summary>
