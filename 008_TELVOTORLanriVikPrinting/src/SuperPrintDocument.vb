@@ -105,6 +105,7 @@ Public Class SuperPrintDocument
 
         'プロパティ初期化
         m_currentPage = 0
+        m_lastPage = m_maxPage - 1
 
         m_pageNo = 0
         m_pageTotalNo = 0
@@ -170,7 +171,9 @@ Public Class SuperPrintDocument
             Else
                 y = CInt(e.MarginBounds.Top - sz.Height)
             End If
-            e.Graphics.DrawString(str, m_pageNoFont, New SolidBrush(m_pageNoColor), x, y)
+            Using br As New SolidBrush(m_pageNoColor)
+                e.Graphics.DrawString(str, m_pageNoFont, br, x, y)
+            End Using
         End If
 
         m_currentPage += 1
