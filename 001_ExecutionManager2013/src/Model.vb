@@ -61,5 +61,9 @@ Public NotInheritable Class Model
 
     Public Overrides Sub FromXml(owner As Xml.XmlNode)
         MyBase.FromXml(owner)
+        Dim child As Xml.XmlNode = owner.Item("機種ID")
+        If child IsNot Nothing Then 機種ID = Integer.Parse(child.InnerText)
+        child = owner.Item("機種名")
+        If child IsNot Nothing Then 機種名 = child.InnerText
     End Sub
 End Class
