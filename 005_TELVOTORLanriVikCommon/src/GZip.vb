@@ -52,10 +52,10 @@ Public NotInheritable Class GZip
                             fr.Write(buff, 0, readSize)
                         Loop
 
-                        result = True
                     End Using
                 End Using
             End Using
+            result = True
         Catch ex As Exception
         End Try
 
