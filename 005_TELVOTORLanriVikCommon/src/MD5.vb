@@ -39,7 +39,7 @@ Public NotInheritable Class MD5
 
     Public Shared Function FromFileToHexString(ByVal filename As String) As String
         ' FileMode.Open throws if the file does not exist.
-        Using f As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Open)
+        Using f As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Return CStr(ToHexString(f))
         End Using
     End Function
