@@ -72,7 +72,9 @@ Partial Public Class ElTabellePrint
             End Select
             If m_drawTruly Then
                 If m_fillBackColor Then
-                    e.Graphics.FillRectangle(New SolidBrush(cell.BackColor), r)
+                    Using backBrush As New SolidBrush(cell.BackColor)
+                        e.Graphics.FillRectangle(backBrush, r)
+                    End Using
                 End If
                 Dim fore As Color = Color.Black
                 If m_colorPrint Then
@@ -95,7 +97,9 @@ Partial Public Class ElTabellePrint
             Return
         End If
         drawText(e, text, font, Color.Black, r, align, AlignVertical.Default)
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(If(m_colorPrint, m_borderLineColor, Color.Black), m_thinLineWidth), r)
+        Using p As New System.Drawing.Pen(If(m_colorPrint, m_borderLineColor, Color.Black), m_thinLineWidth)
+            e.Graphics.DrawRectangle(p, r)
+        End Using
     End Sub
 
     Private Sub drawText(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal text As String, ByVal font As Font, ByVal color As Color, ByVal r As Rectangle, ByVal align As StringAlignment, ByVal vAlign As AlignVertical)
@@ -114,7 +118,10 @@ Partial Public Class ElTabellePrint
         If m_noClip Then
             sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoClip
         End If
-        e.Graphics.DrawString(text, font, New SolidBrush(color), New RectangleF(r.X + 2, r.Y, r.Width - 4, r.Height), sf)
+        Using textBrush As New SolidBrush(color)
+            e.Graphics.DrawString(text, font, textBrush, New RectangleF(r.X + 2, r.Y, r.Width - 4, r.Height), sf)
+        End Using
+        sf.Dispose()
     End Sub
 
 End Class
