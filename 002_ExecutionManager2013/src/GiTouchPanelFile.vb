@@ -220,12 +220,13 @@ Public NotInheritable Class GiTouchPanelFile
                 先端羽根枚数 = (m_records.Item(id)).先端羽根枚数
 
                 ' Only one of 電流 and 回転トルク is filled, depending on whether the file carried
-                ' current. The other keeps its -1 from above, because this branch has no -1 to
-                ' 0 rewrite.
+                ' current. The other is set to 0, as in the peak branch.
                 If (m_withElectricCurrent = True) Then
                     電流 = (m_records.Item(id)).回転トルク_電流_nocoeff
+                    回転トルク = CDec(0)
                 Else
                     回転トルク = (m_records.Item(id)).回転トルク_電流
+                    電流 = CDec(0)
                 End If
             Else
                 ' In peak mode each field is its own maximum over all records, so the values
