@@ -89,8 +89,8 @@ Public Class ExportEM2007Form
                 Return
             End If
 
-            ' Val of empty text is 0. This check runs even when the range is turned off.
-            If Val(txt_現場No_開始.Text) > Val(txt_現場No_終了.Text) Then
+            ' Val of empty text is 0. This check runs only when the range is turned on.
+            If chk_指定の現場Noのみ.Checked AndAlso Val(txt_現場No_開始.Text) > Val(txt_現場No_終了.Text) Then
                 ExtMessageBox.Show(rm.GetMessage("ExportEM2007_現場No指定異常"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
