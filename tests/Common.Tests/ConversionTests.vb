@@ -13,6 +13,7 @@ Public Class ConversionTests
         Assert.Equal(3723, UnitConverter.TimeToSeconds("01:02:03"))
         Assert.Equal(0, UnitConverter.TimeToSeconds("01:02"))
         Assert.Equal("01:02:05", UnitConverter.SecondsToTime(3725))
+        Assert.Equal("00:59:59.6", UnitConverter.SecondsToTime(3599.6D))
         Assert.Equal("60:00:00", UnitConverter.SecondsToLocalizeTime(216000))
         Assert.Equal("2020/01/02", UnitConverter.yyyyMMddAddSlash(UnitConverter.yyMMddToyyyyMMdd("200102")))
         Assert.Equal("", UnitConverter.yyyyMMddAddSlash("2020"))

@@ -24,6 +24,31 @@ Public Class 保存読込Tests
     End Sub
 
     <Fact>
+    Public Sub 多層データが複数あっても保存の進み具合は総数を超えない()
+        Dim sde As StoreDataEntry = 現場("8", "1")
+        sde.PilesAndResults(0).MultilayerDatas.Add(New MultilayerData)
+        Dim 超過 As Boolean = False
+        Assert.True(dm.StoreToDatabase(sde, Sub(c, m) 超過 = 超過 OrElse c > m))
+        Assert.False(超過)
+    End Sub
+
+    <Fact>
+    Public Sub 施工データのない杭も着点の最大値を求められる()
+        UserSetting.GetObject(True).杭最大値_着点 = True
+        Dim sde As StoreDataEntry = 現場("9", "1")
+        sde.PilesAndResults(0).ExecutionResults.Clear()
+        Assert.True(dm.StoreToDatabase(sde))
+        Dim p As Pile = dm.LoadPiles(現場を読む("9")).Single()
+        Assert.Equal({0D, 0D}, {p.MaxFields.最大深度, p.MaxFields.積算流量})
+    End Sub
+
+    <Fact>
+    Public Sub 目標深度に届いた杭は目標判定を通る()
+        Assert.True(Pile.check目標判定(9.25D, 9.5D, 345.5D, 346D))
+        Assert.False(Pile.check目標判定(9.25D, 8D, 345.5D, 346D))
+    End Sub
+
+    <Fact>
     Public Sub 現場と杭を編集すると更新と杭の削除が残る()
         Dim sde As StoreDataEntry = 現場("7", "1", "2")
         dm.StoreToDatabase(sde)

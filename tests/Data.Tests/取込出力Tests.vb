@@ -34,6 +34,16 @@ Public Class 取込出力Tests
     End Sub
 
     <Fact>
+    Public Sub EM2000の一行だけの作業ファイルは終了時間が開始時間になる()
+        Dim root As String = Path.Combine(作業, "em2000one")
+        EM2000作業ファイル(Path.Combine(root, "00000001", "00000001", "00000012.csv"),
+            """B"",""12"",""2010/05/06"",""08:30:00"",""0.50"",""40"",""60"",""10"",""21"",""0"",""11.5"",""2.25""")
+
+        Assert.True(ImportEM2000.DoIt(New ImportEM2000.Param With {.読込先 = root, .診断 = False}))
+        Assert.All(dm.LoadPiles(dm.LoadFields().Single()), Sub(pl) Assert.Equal({"08:30:00", "08:30:00"}, {pl.開始時間, pl.終了時間}))
+    End Sub
+
+    <Fact>
     Public Sub EM2007形式の手書きファイルを取り込む()
         Dim dir As String = Path.Combine(作業, "em2007")
         Directory.CreateDirectory(dir)

@@ -52,6 +52,20 @@ Public Class 取込出力Tests
         Assert.Equal("1:D-1", 一覧())
     End Sub
 
+    ''' <summary>番号指定を外していれば、逆の範囲が残っていても出力する</summary>
+    <Theory>
+    <InlineData("2013")>
+    <InlineData("2007")>
+    Public Sub 番号指定なしなら逆の範囲でも出力する(ByVal 形式 As String)
+        現場("1", "A-1")
+        Dim ex As Form = 開く(CType(Activator.CreateInstance(GetType(FieldSearchForm).Assembly.GetType("ExecutionManager2013.ExportEM" & 形式 & "Form")), Form))
+        部品(Of Control)(ex, "txt_現場No_開始").Text = "5"
+        部品(Of Control)(ex, "txt_現場No_終了").Text = "1"
+        部品(Of Control)(ex, "txt_出力先名").Text = 作業
+        部品(Of Control)(ex, "txt_フォルダ名").Text = "em"
+        Assert.Equal({文言("ExportEM2007_完了")}, 答えて(Sub() 押す(ex, "btn_実行")))
+    End Sub
+
     <Fact>
     Public Sub 出力先と読込先が無いと知らせて止める()
         現場("1", "A-1")

@@ -68,6 +68,7 @@ Public Class NC2CommandTests
         Assert.False(ask(line, STX & "L" & vbCrLf, Function() NC2Command.CheckBattery(dev)))
         Assert.Null(ask(line, STX & "S00064" & vbCrLf, Function() NC2Command.GetMemoryInfo(dev)))
         Assert.Null(ask(line, ChrW(&H15), Function() NC2Command.ReadDataAsByte(dev, 0, 6)))
+        Assert.Null(ask(line, STX & "0001", Function() NC2Command.ReadDataAsByte(dev, 0, 6))) ' data cut short: no CR LF
         ' any letter but S is EEPROM; a reply cut short still counts once the timeout ends
         Assert.Equal(NC2MemoryInfo.Kind.EEPROM, ask(line, STX & "E0128" & vbCrLf, Function() NC2Command.GetMemoryInfo(dev)).MemoryKind)
         Assert.True(ask(line, STX & "F", Function() NC2Command.CheckCardInserted(dev)))

@@ -49,6 +49,15 @@ Public Class 結合とAGMTests
     End Sub
 
     <Fact>
+    Public Sub 編集用の版が無い杭や施工データの無い杭は結合せずに知らせる()
+        Dim fi As Field = 現場("2002", 杭("1", Pile.ORIGIN_REVISION), 杭("1", Pile.EDITED_REVISION), 杭("2", Pile.ORIGIN_REVISION),
+                                杭("3", Pile.ORIGIN_REVISION, 0), 杭("3", Pile.EDITED_REVISION, 0))
+        Assert.Equal({文言("杭一覧_号棟杭番存在しない")}, 結合(fi, "2"))
+        Assert.Equal({文言("柱状_保存失敗")}, 結合(fi, "3"))
+        Assert.Equal(5, dm.LoadPiles(fi).Count)
+    End Sub
+
+    <Fact>
     Public Sub 杭一覧の既定の表示から出すAGM帳票のxlsも編集用の杭の値を持つ()
         Dim fi As Field = 二版の現場()
         ' メイン画面で現場を探して開き、杭一覧（既定の未編集優先の表示）の高度な操作のアライブExcelで出す

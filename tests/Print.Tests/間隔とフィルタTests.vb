@@ -30,6 +30,8 @@ Public Class 間隔とフィルタTests
         Dim ers3 = 施工({0.1D, 0.53D, 0.8D, 1.04D, 1.1D})
         Assert.Equal({0.53D, 1.04D, 1.1D}, 残る(ers3, New ERRepInterval.Param With {.間隔 = 50}))
         Assert.Equal({0.53D, 0.8D, 1.04D, 1.1D}, 残る(ers3, New ERRepInterval.Param With {.間隔 = 50, .対象外 = True, .対象外_cm = 30}))
+        ' 鋼管でも無効データ（フラグ bit2）は消える
+        Assert.Equal({1.04D, 1.1D}, 残る(施工({0.1D, 0.53D, 0.8D, 1.04D, 1.1D}, {0, 4, 0, 0, 0}), New ERRepInterval.Param With {.間隔 = 50}))
     End Sub
 
     Private Shared Function メモリ(ParamArray recs() As String) As NC2DataReader

@@ -124,4 +124,24 @@ Public Class 印刷Tests
         Assert.DoesNotContain("0,5", texts)
         Assert.True(描いてある(pages(1), New Rectangle(100, 130, 240, 40)))
     End Sub
+
+    <Fact>
+    Public Sub SuperPrintDocumentは範囲印刷の後の全頁印刷で全頁を出す()
+        Dim d As New 三頁()
+        Assert.Single(印刷(d, 範囲(1, 1)))
+        d.頁.Clear()
+        Assert.Equal(3, 印刷(d).Count)
+        Assert.Equal({0, 1, 2}, d.頁)
+    End Sub
+
+    Private Shared Function 行(ByVal r As Integer) As CellPrinterCell
+        Return New CellPrinterCell() With {.Text = CStr(r), .Range = New CellPrinterRange(New CellPrinterCellPosition(0, r), New CellPrinterCellPosition(0, r))}
+    End Function
+
+    <Fact>
+    Public Sub CellPrinterは枠付きで範囲が頁数を越えても落ちない()
+        Dim d As New CellPrinter() With {.DrawGridFrame = True}
+        d.Cells.Add(行(0))
+        Assert.Equal(2, 印刷(d, 範囲(1, 2)).Count)
+    End Sub
 End Class
