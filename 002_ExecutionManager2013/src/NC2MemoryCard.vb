@@ -229,6 +229,7 @@ Public NotInheritable Class NC2MemoryCard
                 If NC2Command.CheckCardInserted(m_device) Then
 
                     If CardPowerOn(m_device) Then
+                        Try
                         '電源投入を試みる
                         If CardLock(m_device) Then
                             'メモリカードロックに成功すれば、情報を読み込む
@@ -258,8 +259,10 @@ Public NotInheritable Class NC2MemoryCard
                             System.Threading.Thread.Sleep(200)
                             LEDOff(m_device)
                         End If
-                        CardPowerOff(m_device)
-                        CardUnlock(m_device)
+                        Finally
+                            CardPowerOff(m_device)
+                            CardUnlock(m_device)
+                        End Try
                     End If
                 End If
             End If
