@@ -73,6 +73,7 @@ Partial Public Class MainForm
                     dev.Open()
                     If NC2Command.CheckCardInserted(dev) Then
                         If NC2Command.CardPowerOn(dev) Then
+                            Try
                             If NC2Command.CardLock(dev) Then
                                 If Not NC2Command.CheckBattery(dev) Then
                                     ExtMessageBox.Show(res.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -166,10 +167,12 @@ Partial Public Class MainForm
                                 Threading.Thread.Sleep(200)
                                 NC2Command.LEDOff(dev)
                             End If
-                            ' Power off and unlock are only sent after power-on succeeded. An
-                            ' exception jumps to Catch without sending them.
-                            NC2Command.CardPowerOff(dev)
-                            NC2Command.CardUnlock(dev)
+                            ' Power off and unlock are sent whenever power-on succeeded, also
+                            ' when an exception ends the read.
+                            Finally
+                                NC2Command.CardPowerOff(dev)
+                                NC2Command.CardUnlock(dev)
+                            End Try
                         End If
                     End If
                 End If
