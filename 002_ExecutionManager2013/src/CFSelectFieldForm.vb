@@ -287,6 +287,7 @@ Public Class CFSelectFieldForm
                 End Select
             Loop
         End Using
+        If NewPath <> path Then File.Delete(NewPath)
         ここから.Add(c)
 
         Return ここから
