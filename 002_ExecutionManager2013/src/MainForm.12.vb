@@ -185,7 +185,7 @@ Partial Public Class MainForm
 			' 複数選択されているブロック範囲を取得
 			Dim myRanges As Range() = sht_CF柱状_保存.GetBlocks()
 			' 行全体が選択されている場合
-			If myRanges.Length = 1 And myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
 				' オプションフォームを表示
 				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -196,6 +196,7 @@ Partial Public Class MainForm
 				SpreadEmulate.Copy(sht_CF柱状_保存, True, False)
 			End If
 		Catch ex As Exception
+			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -206,7 +207,7 @@ Partial Public Class MainForm
 			' 複数選択されているブロック範囲を取得
 			Dim myRanges As Range() = sht_CF鋼管_読込.GetBlocks()
 			' 行全体が選択されている場合
-			If myRanges.Length = 1 And myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
 				' オプションフォームを表示
 				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -217,6 +218,7 @@ Partial Public Class MainForm
 				SpreadEmulate.Copy(sht_CF鋼管_読込, True, False)
 			End If
 		Catch ex As Exception
+			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -228,7 +230,7 @@ Partial Public Class MainForm
 			' 複数選択されているブロック範囲を取得
 			Dim myRanges As Range() = sht_CF鋼管_保存.GetBlocks()
 			' 行全体が選択されている場合
-			If myRanges.Length = 1 And myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
 				' オプションフォームを表示
 				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -239,6 +241,7 @@ Partial Public Class MainForm
 				SpreadEmulate.Copy(sht_CF鋼管_保存, True, False)
 			End If
 		Catch ex As Exception
+			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -842,7 +845,7 @@ Partial Public Class MainForm
 			' 複数選択されているブロック範囲を取得
 			Dim myRanges As Range() = sht_現場一覧.GetBlocks()
 			' 行全体が選択されている場合
-			If myRanges.Length = 1 And myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
 				' オプションフォームを表示
 				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -853,6 +856,7 @@ Partial Public Class MainForm
 				SpreadEmulate.Copy(sht_現場一覧, True, False)
 			End If
 		Catch ex As Exception
+			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub

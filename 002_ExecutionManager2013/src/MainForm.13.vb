@@ -181,7 +181,7 @@ Partial Public Class MainForm
         Cursor = Cursors.WaitCursor
         Try
             Dim aBk_nc2() As Range = sht_メモリ鋼管_読込.GetBlocks(BlocksType.Selection)
-            If aBk_nc2.Length = 1 And aBk_nc2(0).RangeStyle = RangeStyle.RowRange Then
+            If aBk_nc2.Length = 1 AndAlso aBk_nc2(0).RangeStyle = RangeStyle.RowRange Then
                 If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     SpreadEmulate.Copy(sht_メモリ鋼管_読込, Not CopyOptionForm.chk_withHeader.Checked, False)
                 End If
@@ -189,6 +189,7 @@ Partial Public Class MainForm
                 SpreadEmulate.Copy(sht_メモリ鋼管_読込, True, False)
             End If
         Catch ex As Exception
+            ExtMessageBox.Show(ex.Message, vbNullString, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -196,7 +197,7 @@ Partial Public Class MainForm
         Cursor = Cursors.WaitCursor
         Try
             Dim aBk_nc2() As Range = sht_メモリ柱状_読込.GetBlocks(BlocksType.Selection)
-            If aBk_nc2.Length = 1 And aBk_nc2(0).RangeStyle = RangeStyle.RowRange Then
+            If aBk_nc2.Length = 1 AndAlso aBk_nc2(0).RangeStyle = RangeStyle.RowRange Then
                 If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     SpreadEmulate.Copy(sht_メモリ柱状_読込, Not CopyOptionForm.chk_withHeader.Checked, False)
                 End If
@@ -204,6 +205,7 @@ Partial Public Class MainForm
                 SpreadEmulate.Copy(sht_メモリ柱状_読込, True, False)
             End If
         Catch ex As Exception
+            ExtMessageBox.Show(ex.Message, vbNullString, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -211,7 +213,7 @@ Partial Public Class MainForm
         Cursor = Cursors.WaitCursor
         Try
             Dim aBk_nc2() As Range = sht_メモリ鋼管_保存.GetBlocks(BlocksType.Selection)
-            If aBk_nc2.Length = 1 And aBk_nc2(0).RangeStyle = RangeStyle.RowRange Then
+            If aBk_nc2.Length = 1 AndAlso aBk_nc2(0).RangeStyle = RangeStyle.RowRange Then
                 If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     SpreadEmulate.Copy(sht_メモリ鋼管_保存, Not CopyOptionForm.chk_withHeader.Checked, False)
                 End If
@@ -219,6 +221,7 @@ Partial Public Class MainForm
                 SpreadEmulate.Copy(sht_メモリ鋼管_保存, True, False)
             End If
         Catch ex As Exception
+            ExtMessageBox.Show(ex.Message, vbNullString, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Cursor = Cursors.Default
     End Sub

@@ -475,7 +475,7 @@ Partial Public Class MainForm
         Cursor = Cursors.WaitCursor
         Try
             Dim myRanges As Range() = s.GetBlocks()
-            If myRanges.Length = 1 And myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+            If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
                 If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     SpreadEmulate.Copy(s, CopyOptionForm.chk_withHeader.Checked = False, False)
                 End If
@@ -483,6 +483,7 @@ Partial Public Class MainForm
                 SpreadEmulate.Copy(s, True, False)
             End If
         Catch ex As Exception
+            ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -557,7 +558,7 @@ Partial Public Class MainForm
         Cursor = Cursors.WaitCursor
         Try
             Dim rs As Range() = sht_機種M.GetBlocks
-            If rs.Length = 1 And rs(0).RangeStyle = RangeStyle.ColumnReference Then
+            If rs.Length = 1 AndAlso rs(0).RangeStyle = RangeStyle.ColumnReference Then
                 If CopyOptionForm.ShowDialog = DialogResult.OK Then
                     SpreadEmulate.Copy(sht_機種M, Not CopyOptionForm.chk_withHeader.Checked, False)
                 End If
@@ -565,6 +566,7 @@ Partial Public Class MainForm
                 SpreadEmulate.Copy(sht_機種M, True, False)
             End If
         Catch ex As Exception
+            ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -620,6 +622,8 @@ Partial Public Class MainForm
                 If Not sht_機種M.Rows(r).Tag Is Nothing Then
                     If DataMediator.GetObject.UsedModel(sht_機種M.Rows(r).Tag) Then
                         ExtMessageBox.Show(res.GetMessage("機種M_既に使われている"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        btn_機種M_保存.Enabled = True
+                        btn_機種M_クリア.Enabled = True
                         Exit Sub
                     End If
                     m_機種M.削除した機種.Add(sht_機種M.Rows(r).Tag)
