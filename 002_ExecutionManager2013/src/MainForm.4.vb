@@ -523,6 +523,8 @@ Partial Public Class MainForm
 
         ' The form stays disabled until the end so the sheets cannot change during the save.
         Me.Enabled = False
+        Dim saved As Boolean = False
+        Try
         Me.Cursor = Cursors.WaitCursor
         With Me.stprg_進捗
             .Visible = True
@@ -539,7 +541,6 @@ Partial Public Class MainForm
         ' end.
         sort_読込シート_保存前_ZL(sht保存)
 
-        Dim saved As Boolean = False
 
 
         Dim med As DataMediator = DataMediator.GetObject
@@ -624,11 +625,10 @@ Partial Public Class MainForm
                     Select Case res
                         Case Windows.Forms.DialogResult.Yes
                             newPile.杭ID = p.Pile.杭ID
-                            ' ClassDatas is not reassigned here, so the earlier entry keeps its
-                            ' class data.
                             p.Pile = newPile
                             p.ExecutionResults = newResults
                             p.SectionData = newSection
+                            p.ClassDatas = newClass
                             added = False
                             Exit For
                         Case Windows.Forms.DialogResult.No
@@ -703,6 +703,7 @@ Partial Public Class MainForm
                     p.Pile = newPile
                     p.ExecutionResults = newResults
                     p.SectionData = newSection
+                    p.ClassDatas = newClass
                     added = False
                     Exit For
                 End If
@@ -734,6 +735,7 @@ Partial Public Class MainForm
             ExtMessageBox.Show(rm.GetMessage("柱状_保存中断"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
+        Finally
         sort_読込シート(sht保存)
         sht保存.Redraw = True
 
@@ -741,6 +743,7 @@ Partial Public Class MainForm
         Me.stprg_進捗.Visible = False
         Me.Cursor = Cursors.Default
         Me.Enabled = True
+        End Try
 
         Return saved
     End Function

@@ -24,6 +24,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function save_柱状_追記(現場 As Field, sht保存 As Sheet, saveFromCFCard As Boolean) As Boolean
         Me.Enabled = False
+        Dim saveSuccess As Boolean = False
+        Try
         Me.Cursor = Cursors.WaitCursor
         Me.stprg_進捗.Visible = True
         Me.stprg_進捗.Minimum = 0
@@ -37,7 +39,6 @@ Partial Public Class MainForm
         ' succeeds, fails or is cancelled.
         sort_読込シート_保存前_ZL(sht保存)
 
-        Dim saveSuccess As Boolean = False
         Dim dm = DataMediator.GetObject()
 
         Dim sd As New StoreDataEntry
@@ -284,6 +285,7 @@ SaveEnd:
             ExtMessageBox.Show(res.GetMessage("柱状_保存中断"), Nothing, System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             saveSuccess = False
         End If
+        Finally
         sort_読込シート(sht保存)
         sht保存.Redraw = True
 
@@ -291,6 +293,7 @@ SaveEnd:
         Me.stprg_進捗.Visible = False
         Me.Cursor = Cursors.Default
         Me.Enabled = True
+        End Try
 
         Return saveSuccess
 
@@ -341,6 +344,8 @@ SaveEnd:
                                 , pセメント比重 As Single, p配合比 As Single, p羽根枚数 As Integer _
                                 , txt備考 As TextBox, sht保存 As Sheet) As Boolean
         Me.Enabled = False
+        Dim saveSuccess As Boolean = False
+        Try
         Me.Cursor = Cursors.WaitCursor
         Me.stprg_進捗.Visible = True
         Me.stprg_進捗.Minimum = 0
@@ -351,7 +356,6 @@ SaveEnd:
 
         sort_読込シート_保存前_EMDAT(sht保存)
 
-        Dim saveSuccess As Boolean = False
         Dim dm As DataMediator = DataMediator.GetObject()
 
         Dim sd As New StoreDataEntry
@@ -762,6 +766,7 @@ SaveEnd:
 
         End If
 
+        Finally
         sort_読込シート(sht保存)
         sht保存.Redraw = True
 
@@ -769,6 +774,7 @@ SaveEnd:
         Me.stprg_進捗.Visible = False
         Me.Cursor = Cursors.Default
         Me.Enabled = True
+        End Try
 
         Return saveSuccess
     End Function

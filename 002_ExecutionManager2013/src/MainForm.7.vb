@@ -29,6 +29,8 @@ Partial Public Class MainForm
 
         ' The form stays disabled until the end. The cancel path also reaches the restore below.
         Me.Enabled = False
+        Dim ret As Boolean = False
+        Try
         Cursor = Cursors.WaitCursor
 
         stprg_進捗.Visible = True
@@ -45,7 +47,6 @@ Partial Public Class MainForm
         ' The sheet is re-sorted after saving.
         sort_読込シート_保存前_ZL(sht保存)
 
-        Dim ret As Boolean = False
 
         'データ変換
         Dim dm As DataMediator = DataMediator.GetObject()
@@ -259,11 +260,11 @@ Partial Public Class MainForm
                                 Case DialogResult.Yes
 
 
-                                    ' Yes replaces the pile, results and section data but keeps
-                                    ' the existing entry's ClassDatas.
+                                    ' Yes replaces the pile, results, section and class data.
                                     pAndR.Pile = testPile
                                     pAndR.ExecutionResults = testResult
                                     pAndR.SectionData = testSectionData
+                                    pAndR.ClassDatas = testClassData
                                     newFilteredData = False
                                     Exit For
 
@@ -441,10 +442,10 @@ Partial Public Class MainForm
                             Exit For
 
                         Case Else
-                            ' The existing ClassDatas are kept here too.
                             pAndR.Pile = testPile
                             pAndR.ExecutionResults = testResult
                             pAndR.SectionData = testSectionData
+                            pAndR.ClassDatas = testClassData
                             newFilteredData = False
                             Exit For
 
@@ -508,6 +509,7 @@ m_end:
             ret = False
         End If
 
+        Finally
         ' Runs whether the save succeeded, failed or was cancelled.
         sort_読込シート(sht保存)
 
@@ -522,6 +524,7 @@ m_end:
 
         Cursor = Cursors.Default
         Me.Enabled = True
+        End Try
 
         Return ret
 

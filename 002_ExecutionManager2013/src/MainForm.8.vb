@@ -21,6 +21,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function save_鋼管_追記(現場 As Field, sht保存 As Sheet, saveFromCFCard As Boolean) As Boolean
         Me.Enabled = False
+        Dim ret As Boolean = False
+        Try
         Me.Cursor = Cursors.WaitCursor
 
         Me.stprg_進捗.Visible = True
@@ -37,7 +39,6 @@ Partial Public Class MainForm
         sort_読込シート_保存前_ZL(sht保存)
 
 
-        Dim ret As Boolean = False
 
         Dim dataMed As DataMediator = DataMediator.GetObject()
 
@@ -163,6 +164,7 @@ Partial Public Class MainForm
                             pp.Pile = pile
                             pp.ExecutionResults = execResults
                             pp.SectionData = sdat
+                            pp.ClassDatas = cdats
                             newPile = False
 
                         End If
@@ -179,6 +181,7 @@ Partial Public Class MainForm
                                 pp.Pile = pile
                                 pp.ExecutionResults = execResults
                                 pp.SectionData = sdat
+                                pp.ClassDatas = cdats
                                 newPile = False
 
                             Case DialogResult.No
@@ -413,6 +416,7 @@ Partial Public Class MainForm
                             pp.Pile = pile
                             pp.ExecutionResults = execResults
                             pp.SectionData = sdat
+                            pp.ClassDatas = cdats
                             newPile = False
                         End If
 
@@ -422,6 +426,7 @@ Partial Public Class MainForm
                         pp.Pile = pile
                         pp.ExecutionResults = execResults
                         pp.SectionData = sdat
+                        pp.ClassDatas = cdats
                         newPile = False
                     End If
 
@@ -552,6 +557,7 @@ Partial Public Class MainForm
 
         End If
 
+        Finally
         ' The sheet's normal order is restored whatever the outcome.
         sort_読込シート(sht保存)
         sht保存.Redraw = True
@@ -562,6 +568,7 @@ Partial Public Class MainForm
         Me.Cursor = Cursors.Default
 
         Me.Enabled = True
+        End Try
 
         Return ret
 
