@@ -41,6 +41,23 @@ Public Class プロファイルTests
     End Sub
 
     <Fact>
+    Public Sub 下から選んだ二つの範囲を消すと選んだ行だけが消える()
+        Using f As New frm_Main
+            f.Show()
+            For Each name As String In {"sht_CF", "sht_メモリ"}
+                部品(Of TabControl)(f, "tbc_Main").SelectedIndex = If(name = "sht_CF", 0, 1)
+                Dim s As Sheet = 部品(Of Sheet)(f, name)
+                Dim 残る As List(Of Object) = Enumerable.Range(0, s.MaxRows).Select(Function(r) s.Rows(r).Tag).ToList()
+                残る.RemoveAt(5) : 残る.RemoveAt(1)
+                Dim 範囲 = CType(GetType(Sheet).GetField("m_blocks", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(s), List(Of Range))
+                範囲.Add(New Range(0, 5, 0, 5)) : 範囲.Add(New Range(0, 1, 0, 1))
+                押す(f, name.Replace("sht_", "btn_") & "_Del")
+                Assert.Equal(残る, Enumerable.Range(0, s.MaxRows).Select(Function(r) s.Rows(r).Tag))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub 有効なプロファイルが無くなる削除と保存は断り_違うパスワードは通さない()
         Dim 標準 As String = 一覧()
         Using f As New frm_Main
