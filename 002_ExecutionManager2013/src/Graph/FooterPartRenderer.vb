@@ -80,15 +80,16 @@ Namespace Graph
             ' 右上部の高さを計算します。
             RightRegionHeight = 0
             If data.RightStringBuffer.Count > 0 Then
-                ' Right lines are measured within the column width, so long text wraps and grows
-                ' taller.
-                sz = g.MeasureString(data.RightStringBuffer(0).ToString, data.Font, New SizeF(RightRegionWidth, baseRegion.Height), SF)
+                ' Right lines are measured without a layout box, as Render draws them, so they
+                ' never wrap.
+                sz = g.MeasureString(data.RightStringBuffer(0).ToString, data.Font)
                 RightRegionHeight += sz.Height
                 If data.RightStringBuffer.Count > 1 Then
-                    sz = g.MeasureString(data.RightStringBuffer(1).ToString, data.Font, New SizeF(RightRegionWidth, baseRegion.Height), SF)
+                    sz = g.MeasureString(data.RightStringBuffer(1).ToString, data.Font)
                     RightRegionHeight += (2 + sz.Height)
                 End If
             End If
+            SF.Dispose()
             ' E.g. columns of 30, 34 and 16 pixels give 38.
             Return Max(Max(LeftRegionHeight, CenterRegionMaxHeight), RightRegionHeight) + (3 + 1) ' 下部に罫線をひきます。下の部分に1ピクセル
         End Function
@@ -207,6 +208,7 @@ Namespace Graph
                 End If
             End If
             FontBrush.Dispose()
+            SF.Dispose()
         End Sub
 
     End Class

@@ -89,6 +89,7 @@ Namespace Graph
                     RightRegionHeight += (2 + sz.Height)
                 End If
             End If
+            SF.Dispose()
             ' E.g. columns of 30, 34 and 16 pixels give 38.
             Return Max(Max(LeftRegionHeight, CenterRegionMaxHeight), RightRegionHeight) + (3 + 1) ' 下部に罫線をひきます。下の部分に1ピクセル
         End Function
