@@ -94,13 +94,14 @@ Namespace Graph.MultilayerAll
                         ローカル_日計_改良土量 += RenderUtil.repFix4Decimal(_杭断面積 * par.Pile.改良長, 0)
                         ' Adds indices 0 to 149 of 実施流量毎m for every layer, rounding each value to
                         ' one decimal first. Each array needs at least 150 entries.
+                        Dim 前セメント使用量 As Decimal = ローカル_セメント使用量
                         For Each md In par.MultilayerDatas
                             For i = 0 To 149
                                 ローカル_セメント使用量 += RenderUtil.repFix1Decimal(md.実施流量毎m(i))
 
                             Next
                         Next
-                        ローカル_固化材_kg = RenderUtil.repFix1Decimal(Calculate.固化材使用量(ローカル_セメント使用量, par.Pile.セメント比重, par.Pile.配合比))
+                        ローカル_固化材_kg += RenderUtil.repFix1Decimal(Calculate.固化材使用量(ローカル_セメント使用量 - 前セメント使用量, par.Pile.セメント比重, par.Pile.配合比))
 
                         ローカル_杭本数_累計 += 1
                         ローカル_累計_打設長 += RenderUtil.repFix2Decimal(par.Pile.改良長 + par.Pile.空掘深度)
@@ -108,13 +109,14 @@ Namespace Graph.MultilayerAll
                         ローカル_累計_改良長 += RenderUtil.repFix2Decimal(par.Pile.改良長)
                         ローカル_累計_改良土量 += RenderUtil.repFix4Decimal(_杭断面積 * par.Pile.改良長, 0)
                         ' This is the same flow sum as above, added into the cumulative total.
+                        Dim 前セメント使用量_累計 As Decimal = ローカル_セメント使用量_累計
                         For Each md In par.MultilayerDatas
                             For i = 0 To 149
                                 ローカル_セメント使用量_累計 += RenderUtil.repFix1Decimal(md.実施流量毎m(i))
 
                             Next
                         Next
-                        ローカル_固化材_kg_累計 = RenderUtil.repFix1Decimal(Calculate.固化材使用量(ローカル_セメント使用量_累計, par.Pile.セメント比重, par.Pile.配合比))
+                        ローカル_固化材_kg_累計 += RenderUtil.repFix1Decimal(Calculate.固化材使用量(ローカル_セメント使用量_累計 - 前セメント使用量_累計, par.Pile.セメント比重, par.Pile.配合比))
 
                     End If
 
@@ -133,8 +135,8 @@ Namespace Graph.MultilayerAll
                 data.Data_累計_改良土量 = RenderUtil.repFix4Decimal(ローカル_累計_改良土量, 0)
 
 
-                ' The cement-use columns show 固化材使用量 derived from the summed flow, not the flow
-                ' itself.
+                ' The cement-use columns show the sum of each pile's 固化材使用量, from its own flow and
+                ' ratio, not the flow itself.
                 data.Data_セメント_使用 = RenderUtil.repFix1Decimal(ローカル_固化材_kg)
                 data.Data_セメント_使用累計 = RenderUtil.repFix1Decimal(ローカル_固化材_kg_累計)
 
