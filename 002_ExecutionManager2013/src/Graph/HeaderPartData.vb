@@ -111,8 +111,7 @@ Namespace Graph
             '右：施工日時・施工時間
             If gUs.印刷_グラフ_施工日時 Then
                 Dim dt As Date
-                Date.TryParse(p.開始日, dt)
-                Dim s As String = dt.ToString(gRm.GetMessage("グラフ_日付"), System.Globalization.CultureInfo.CurrentCulture)
+                Dim s As String = If(Date.TryParse(p.開始日, dt), dt.ToString(gRm.GetMessage("グラフ_日付"), System.Globalization.CultureInfo.CurrentCulture), p.開始日)
                 If gUs.グラフ_施工日時 = UserSetting.グラフ施工日時t.時間も Then
                     s &= " " & p.開始時間
                 End If

@@ -41,8 +41,7 @@ Public Class ClassHeaderDataSet
 
         If uset.階層_グラフ_ヘッダー_施工日時 Then
             Dim dt As Date
-            Date.TryParse(pile.開始日, dt)
-            rep.施工日時 = res.GetMessage("グラフ_施工日時") + dt.ToString(res.GetMessage("グラフ_日付"), System.Globalization.CultureInfo.CurrentCulture)
+            rep.施工日時 = res.GetMessage("グラフ_施工日時") + If(Date.TryParse(pile.開始日, dt), dt.ToString(res.GetMessage("グラフ_日付"), System.Globalization.CultureInfo.CurrentCulture), pile.開始日)
             If uset.階層_グラフ_ヘッダー_施工日時種類 = UserSetting.グラフ施工日時t.時間も Then
                 rep.施工日時 &= " " & pile.開始時間
             End If

@@ -516,13 +516,13 @@ Public Class MultilayerHeaderDataSet
     Public 施工時間 As String
 
     ''' <summary>
-    ''' If 開始日 does not parse, TryParse leaves dt as Date.MinValue and that date is formatted.
+    ''' If 開始日 does not parse, the stored text is returned as it is instead of a formatted date.
     ''' </summary>
     Private Shared Function GenDateTimeStr(ByVal p As Pile)
         Dim res_msg As ResMessage = ResMessage.GetObject()
         Dim setting As UserSetting = UserSetting.GetObject(True)
         Dim dt As Date
-        Date.TryParse(p.開始日, dt)
+        If Not Date.TryParse(p.開始日, dt) Then Return p.開始日
         Return dt.ToString(res_msg.GetMessage("グラフ_日付"), CultureInfo.CurrentCulture)
     End Function
 

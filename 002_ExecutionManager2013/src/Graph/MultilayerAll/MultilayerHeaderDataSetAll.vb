@@ -11,14 +11,14 @@ Namespace Graph.MultilayerAll
         End Sub
 
         ''' <summary>
-        ''' If 開始日 does not parse, t stays Date.MinValue and that value is formatted.
+        ''' If 開始日 does not parse, the stored text is returned as it is instead of a formatted date.
         ''' </summary>
         Private Shared Function GenDateTimeStr(ByVal p As Pile) As Object
             Dim gRm As ResMessage = ResMessage.GetObject()
             Dim gUs As UserSetting = UserSetting.GetObject(True)
 
             Dim t As Date
-            Date.TryParse(p.開始日, t)
+            If Not Date.TryParse(p.開始日, t) Then Return p.開始日
             Return t.ToString(gRm.GetMessage("グラフ_日付"), System.Globalization.CultureInfo.CurrentCulture)
         End Function
 
