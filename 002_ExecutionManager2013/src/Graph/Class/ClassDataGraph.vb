@@ -71,6 +71,7 @@ Namespace Graph.Class
             Dim h As ClassHeaderDataSet = ds.Header
             g.DrawString(joinItems(h.現場, h.担当, h.施工日時, h.施工時間), f, Brushes.Black, 10, 3)
             g.DrawString(joinItems(h.号棟, h.杭番, h.改良径, h.WC, h.羽根枚数, h.セメント比重), f, Brushes.Black, 10, 10)
+            f.Dispose()
         End Sub
 
         Private Sub render_footer_part(ByVal g As Graphics, ByVal ds As ClassDataSet)
@@ -78,6 +79,7 @@ Namespace Graph.Class
             Dim f As New Font(us.グラフ_階層_フォント.FontFamily, us.グラフ_階層_フォント.Size * _size_unscale, GraphicsUnit.Point)
             Dim ft As ClassFooterDataSet = ds.Footer
             g.DrawString(joinItems(ft.最大深度, ft.左グラフ, ft.積算流量, ft.積算羽根切), f, Brushes.Black, 10, BOTTOM_MAIN + 4)
+            f.Dispose()
         End Sub
 
         ''' <summary>
@@ -108,7 +110,9 @@ Namespace Graph.Class
                 If part.空掘 Then
                     Dim y0 As Single = yOf(UnitConverter.cm2m(part.Data_階層深度範囲_開始Raw))
                     Dim y1 As Single = yOf(UnitConverter.cm2m(part.Data_階層深度範囲_終了Raw))
-                    g.FillRectangle(New SolidBrush(us.グラフ_階層_空掘背景色), LEFT_GRAPH, y0, width, y1 - y0)
+                    Using bK As New SolidBrush(us.グラフ_階層_空掘背景色)
+                        g.FillRectangle(bK, LEFT_GRAPH, y0, width, y1 - y0)
+                    End Using
                 End If
             Next
 
@@ -153,7 +157,13 @@ Namespace Graph.Class
                     g.DrawLines(lp, pts.ToArray())
                 End If
                 g.ResetClip()
+                lp.Dispose()
             End If
+            f.Dispose()
+            pn.Dispose()
+            sfR.Dispose()
+            sfC.Dispose()
+            pnDash.Dispose()
         End Sub
 
         ''' <summary>
@@ -174,6 +184,7 @@ Namespace Graph.Class
             Dim fh As New Font(us.グラフ_階層_フォント.FontFamily, us.グラフ_階層_フォント.Size * _size_unscale, GraphicsUnit.Point)
             Dim pn As New Pen(Brushes.Black, 1 * _size_unscale)
             Dim bX As New SolidBrush(us.グラフ_階層_ラベル枠背景色)
+            Dim bK As New SolidBrush(us.グラフ_階層_空掘背景色)
             Dim sfC As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip}
             Dim sfF As New StringFormat With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.NoClip}
 
@@ -191,17 +202,21 @@ Namespace Graph.Class
                     Dim n As Integer = Math.Max(part.Records.Count, 1)
                     If col.PartLevel Then
                         r = New RectangleF(x, y, w, rowH * n)
-                        If part.空掘 Then g.FillRectangle(New SolidBrush(us.グラフ_階層_空掘背景色), r)
+                        If part.空掘 Then g.FillRectangle(bK, r)
                         g.DrawRectangle(pn, r.X, r.Y, r.Width, r.Height)
                         g.DrawString(col.PartText(part), f, Brushes.Black, r, sfC)
                     Else
                         For i As Integer = 0 To n - 1
                             r = New RectangleF(x, y + rowH * i, w, rowH)
                             If part.空掘 Then
-                                g.FillRectangle(New SolidBrush(us.グラフ_階層_空掘背景色), r)
+                                g.FillRectangle(bK, r)
                             ElseIf col.RecordBack IsNot Nothing AndAlso i < part.Records.Count Then
                                 Dim c As Color = col.RecordBack(part.Records(i))
-                                If Not c.IsEmpty Then g.FillRectangle(New SolidBrush(c), r)
+                                If Not c.IsEmpty Then
+                                    Using bc As New SolidBrush(c)
+                                        g.FillRectangle(bc, r)
+                                    End Using
+                                End If
                             End If
                             g.DrawRectangle(pn, r.X, r.Y, r.Width, r.Height)
                             If i < part.Records.Count Then
@@ -213,6 +228,13 @@ Namespace Graph.Class
                 Next
                 x += w
             Next
+            f.Dispose()
+            fh.Dispose()
+            pn.Dispose()
+            bX.Dispose()
+            bK.Dispose()
+            sfC.Dispose()
+            sfF.Dispose()
         End Sub
 
         ''' <summary>

@@ -450,6 +450,8 @@ Namespace Graph.Multilayer
             fn.Dispose()
             pn.Dispose()
             bX.Dispose()
+            fsCC.Dispose()
+            fsFC.Dispose()
         End Sub
 
         ''' <summary>

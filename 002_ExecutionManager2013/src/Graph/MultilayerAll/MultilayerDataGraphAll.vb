@@ -88,7 +88,9 @@ Namespace Graph.MultilayerAll
             Dim text_brush As Brush = Brushes.Black
 
             'タイトル
-            g.DrawString("地 盤 改 良 打 設 総 括 表", New Font("ＭＳ 明朝", 8, GraphicsUnit.Point), Brushes.Black, 130, 1)
+            Using tf As New Font("ＭＳ 明朝", 8, GraphicsUnit.Point)
+                g.DrawString("地 盤 改 良 打 設 総 括 表", tf, Brushes.Black, 130, 1)
+            End Using
 
             '現場
             g.DrawString(dataset.Header.現場, header_font, text_brush, 0, 15)
@@ -98,6 +100,7 @@ Namespace Graph.MultilayerAll
 
             '機械名
             g.DrawString(dataset.Header.機械名, header_font, text_brush, 345, 20)
+            header_font.Dispose()
 
         End Sub
 

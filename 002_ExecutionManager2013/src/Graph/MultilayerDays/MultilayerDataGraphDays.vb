@@ -64,10 +64,13 @@ Namespace Graph.MultilayerDays
         Private Sub render_header_part(ByVal g As Graphics, ByVal dataset As MultilayerDataSetDays)
             Dim usr As UserSetting = UserSetting.GetObject(True)
             Dim f As New Font(usr.多層_グラフ_ヘッダー_フォント.FontFamily, usr.多層_グラフ_ヘッダー_フォント.Size * _size_unscale, GraphicsUnit.Point)
-            g.DrawString("杭 打 設 日 報", New Font("ＭＳ 明朝", 8, GraphicsUnit.Point), Brushes.Black, 120, 1)
+            Using tf As New Font("ＭＳ 明朝", 8, GraphicsUnit.Point)
+                g.DrawString("杭 打 設 日 報", tf, Brushes.Black, 120, 1)
+            End Using
             g.DrawString(dataset.Header.現場, f, Brushes.Black, 0, 15)
             g.DrawString(dataset.Header.担当, f, Brushes.Black, 0, 20)
             g.DrawString(dataset.Header.施工日時, f, Brushes.Black, 235, 15)
+            f.Dispose()
         End Sub
 
         Private Sub render_main_part(ByVal g As Graphics, ByVal dataset As MultilayerDataSetDays)
@@ -141,6 +144,12 @@ Namespace Graph.MultilayerDays
             Me.render_main_part(g, dataset)
             Me.render_footer_part(g, dataset)
             g.ResetTransform()
+            m_font.Dispose()
+            m_fontData.Dispose()
+            m_pen.Dispose()
+            m_back.Dispose()
+            m_fsCC.Dispose()
+            m_fsFC.Dispose()
         End Sub
 
     End Class

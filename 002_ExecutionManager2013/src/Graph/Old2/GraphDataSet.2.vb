@@ -192,14 +192,13 @@ Public NotInheritable Class DetailPartRenderer
         ' is the divisor.
         Dim one As Integer = rd.Height \ rp.Data.Details.Count
         For Each dp As DetailPartData.DetailPart In rp.Data.Details
-            Using sb As New SolidBrush(dp.ラベル色)
+            Using sb As New SolidBrush(dp.ラベル色), pn As Pen = TELVOTOR.LanriVik.Control.SuperPen.Create(dp.線幅, dp.線色, dp.線種)
             rd = rp.Region
             ' The sample line is centred vertically in its slot and the label beside it is centred
             ' on the same slot.
             Dim pl As New Point(rd.Left, CType(current_y + one / 2, Integer))
             Dim pa As New Point(pl.X + rp.Data.SampleLineWidth, pl.Y)
-            rp.Target.DrawLine(TELVOTOR.LanriVik.Control.SuperPen.Create(dp.線幅, dp.線色, dp.線種), _
-                pl.X, pl.Y, pa.X, pa.Y)
+            rp.Target.DrawLine(pn, pl.X, pl.Y, pa.X, pa.Y)
 
             Dim sz As SizeF = rp.Target.MeasureString(dp.ラベル, dp.ラベルフォント)
             Dim tx As Integer = pa.X + rp.Data.XGap

@@ -147,6 +147,8 @@ Namespace Graph.Old2
                 g.DrawLine(penX, x, graph.Top - first.XCoordIntervalHeight \ 2, x, graph.Top + first.XCoordIntervalHeight \ 2)
             Next
             Dim unitX As Single = CSng(graph.Width / (intervalX * countX))
+            penX.Dispose()
+            brushX.Dispose()
 
             '--- Y軸（線ごとのラベル帯）
             Dim stripLeft As Integer = rp.Region.Left
@@ -178,7 +180,10 @@ Namespace Graph.Old2
                 Next
                 If n = 0 Then g.DrawLine(penY, graph.Left, graph.Top, graph.Left, graph.Bottom)
                 stripLeft += strips(n)
+                brushY.Dispose()
+                penY.Dispose()
             Next
+            penGrid.Dispose()
 
             '--- 区間（深度目盛を深度の線に合わせる）
             If sec IsNot Nothing Then
@@ -195,11 +200,13 @@ Namespace Graph.Old2
             '--- 線
             Dim clip As Rectangle = graph
             clip.Inflate(5, 5) 'アイコンがかかるので、少し大きめの領域を指定する
-            g.Clip = New Region(clip)
+            Dim clipRegion As New Region(clip)
+            g.Clip = clipRegion
             For Each lp As LinePartDataPart In lines
                 renderLine(g, graph, lp, unitX, rp.SelectedPointIndex, us)
             Next
             g.ResetClip()
+            clipRegion.Dispose()
         End Sub
 
         Private Sub renderLine(ByVal g As Graphics, ByVal graph As Rectangle, ByVal lp As LinePartDataPart, ByVal unitX As Single, ByVal selectedPointIndex As Integer, ByVal us As UserSetting)
@@ -250,6 +257,8 @@ Namespace Graph.Old2
                 If ty + sz.Height > graph.Bottom Then ty = mark.Top - sz.Height - 1
                 g.DrawString(lp.MaxValueRep, lp.YCoordLabelFont, brush, tx, ty)
             End If
+            pen.Dispose()
+            brush.Dispose()
         End Sub
     End Class
 End Namespace

@@ -123,6 +123,8 @@ Namespace Graph.OnlySectionData
             Dim x3 As Integer = x2 + wV
             Dim sfC As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
             Dim sfR As New StringFormat With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Center}
+            Dim b流量 As New SolidBrush(d.流量背景色)
+            Dim b羽根 As New SolidBrush(d.羽根背景色)
 
             '見出し
             Dim head As New RectangleF(x1, rp.Region.Top, wV, body.Top - rp.Region.Top)
@@ -139,8 +141,8 @@ Namespace Graph.OnlySectionData
                 If h <= 0 Then Continue For
                 Dim r1 As New RectangleF(x1, top, wV, h)
                 Dim r2 As New RectangleF(x2, top, wV, h)
-                g.FillRectangle(New SolidBrush(d.流量背景色), r1)
-                g.FillRectangle(New SolidBrush(d.羽根背景色), r2)
+                g.FillRectangle(b流量, r1)
+                g.FillRectangle(b羽根, r2)
                 g.DrawRectangle(pen, r1.X, r1.Y, r1.Width, r1.Height)
                 g.DrawRectangle(pen, r2.X, r2.Y, r2.Width, r2.Height)
                 g.DrawString(sp.区間流量, d.Font_データ, brush, r1, sfC)
@@ -184,6 +186,12 @@ Namespace Graph.OnlySectionData
                 g.DrawString(d.Data_TOTAL_流量, d.Font_TOTALデータ, brush, New RectangleF(x1, y, wV, h), sfC)
                 g.DrawString(d.Data_TOTAL_羽根, d.Font_TOTALデータ, brush, New RectangleF(x2, y, wV, h), sfC)
             End If
+            brush.Dispose()
+            pen.Dispose()
+            sfC.Dispose()
+            sfR.Dispose()
+            b流量.Dispose()
+            b羽根.Dispose()
         End Sub
     End Class
 End Namespace
