@@ -59,6 +59,51 @@ Public Class グラフTests
     End Sub
 
     <Fact>
+    Public Sub 多層の引抜は深度を含む階層の設定で判定し判定は多層データごとに出す()
+        ' 引抜の 3m は第2層（2-4m）にあり、その引抜流量 50 に 45 は届かない
+        Dim pr As PileAndResults = 杭("1", "2024/05/10")
+        pr.ClassSettings(0).引抜流量(1) = 50
+        Assert.Equal("NG", G.Multilayer.MultilayerDataSet.CreateFromMemory(pr.Pile, pr.ExecutionResults, pr.MultilayerDatas, pr.ClassSettings, True).Parts.Single().Data_判定_スラリー吐出量)
+        ' 2つ目の多層データは1つ目の NG を引き継がない
+        pr = 杭("1", "2024/05/10", flow2:=30)
+        pr.MultilayerDatas.Add(杭("1", "2024/05/10").MultilayerDatas(0))
+        Dim parts = G.Multilayer.MultilayerDataSet.CreateFromMemory(pr.Pile, pr.ExecutionResults, pr.MultilayerDatas, pr.ClassSettings, True).Parts
+        Assert.Equal({"NG", "OK"}, parts.Select(Function(p) p.Data_判定_スラリー吐出量))
+    End Sub
+
+    <Fact>
+    Public Sub 多層の結果表は多層データが4つあっても描ける()
+        Dim pr As PileAndResults = 杭("1", "2024/05/10")
+        For n As Integer = 1 To 3
+            pr.MultilayerDatas.Add(杭("1", "2024/05/10").MultilayerDatas(0))
+        Next
+        Dim ds = G.Multilayer.MultilayerDataSet.CreateFromMemory(pr.Pile, pr.ExecutionResults, pr.MultilayerDatas, pr.ClassSettings, True)
+        Using b As New Bitmap(594, 420), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            Call New G.Multilayer.MultilayerDataGraph().Render(g, New Rectangle(0, 0, 594, 420), ds, True)
+            Assert.True(黒点(b) > 0)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub 日報のセメントの日計と累計は杭ごとのセメントの和()
+        Dim pars As New List(Of PileAndResults) From {杭("1", "2024/05/10"), 杭("2", "2024/05/10")}
+        pars(1).Pile.配合比 = 1.4D
+        Dim ds = G.MultilayerDays.MultilayerDataSetDays.CreateFromMemory(pars, pars, True)
+        Dim 和 As Decimal = ds.Parts.Sum(Function(p) CDec(p.Data_セメント))
+        Assert.Equal({和, 和}, {CDec(ds.Footer.Data_セメント_合計), CDec(ds.Footer.Data_セメント_累計)})
+    End Sub
+
+    <Fact>
+    Public Sub 総括表のセメントの使用は杭ごとのセメントの和()
+        Dim pars As New List(Of PileAndResults) From {杭("1", "2024/05/10"), 杭("2", "2024/05/10")}
+        pars(1).Pile.配合比 = 1.4D
+        Dim 和 As Decimal = G.MultilayerDays.MultilayerDataSetDays.CreateFromMemory(pars, pars, True).Parts.Sum(Function(p) CDec(p.Data_セメント))
+        Dim row = G.MultilayerAll.MultilayerDataSetAll.CreateFromMemory(pars, New List(Of Date) From {#5/10/2024#}, True).Parts.Single()
+        Assert.Equal({和, 和}, {CDec(row.Data_セメント_使用), CDec(row.Data_セメント_使用累計)})
+    End Sub
+
+    <Fact>
     Public Sub 日報は杭ごとの行と日計と累計を出す()
         Dim pars As New List(Of PileAndResults) From {杭("1", "2024/05/10"), 杭("2", "2024/05/10"), 杭("3", "2024/05/11")}
         Dim ds = G.MultilayerDays.MultilayerDataSetDays.CreateFromMemory(pars.Take(2).ToList(), pars, True)

@@ -73,6 +73,20 @@ Public Class 帳票Tests
     End Sub
 
     <Fact>
+    Public Sub 個別グラフは線の数が杭で違っても線の多い杭の線まで頁に割る()
+        For Each c As String In {"フィード速度", "回転トルク"}
+            CallByName(設定, "グラフ_" & c, CallType.Let, True)
+        Next
+        ' 電流のある杭はトルクの線が無く4本、無い杭は5本
+        Dim a As PileAndResults = 杭("1", "2024/05/10")
+        Dim b As PileAndResults = 杭("2", "2024/05/10")
+        a.Pile.電流データ有り = Pile.電流.あり
+        Dim gds = {a, b}.Select(Function(x) G.Piece.GraphDataSet.CreateFromMemory(x.Pile, x.ExecutionResults, x.SectionData, G.HeaderPartData.RepType.現場名有り, True)).ToList()
+        Assert.Equal({4, 5}, gds.Select(Function(x) x.LinePartDatas.Count))
+        Assert.Equal(4, 頁(New P.Piece.NormalGraphDoc(gds)).Count)
+    End Sub
+
+    <Fact>
     Public Sub 区間階層多層の帳票は杭ごとに1頁日報は日ごと総括表は1頁()
         Dim pars As New List(Of PileAndResults) From {杭("1", "2024/05/10"), 杭("2", "2024/05/10"), 杭("3", "2024/05/11")}
         Dim sec = pars.Select(Function(x) G.OnlySectionData.GraphDataSet.CreateFromMemory(x.Pile, x.ExecutionResults, x.SectionData, G.HeaderPartData.RepType.現場名有り, True)).ToList()
