@@ -74,104 +74,104 @@ Partial Public Class MainForm
                     If NC2Command.CheckCardInserted(dev) Then
                         If NC2Command.CardPowerOn(dev) Then
                             Try
-                            If NC2Command.CardLock(dev) Then
-                                If Not NC2Command.CheckBattery(dev) Then
-                                    ExtMessageBox.Show(res.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                End If
-                                NC2Command.LEDGreen(dev)
-                                For Each rr As NC2DataReader In dr
-                                    stprg_進捗.Value += 1
-                                    ' Toggling Redraw paints the rows added so far once, then
-                                    ' suspends painting again. DoEvents lets the progress bar
-                                    ' update while the form is disabled.
-                                    s読込.Redraw = True
-                                    s読込.Redraw = False
-                                    Application.DoEvents()
-
-                                    Dim rst As NC2DataReader.ReadResult
-                                    If (m2) Then
-                                        rst = rr.Read(dev)
-                                    Else
-                                        rst = rr.ReadFirstRow(dev)
+                                If NC2Command.CardLock(dev) Then
+                                    If Not NC2Command.CheckBattery(dev) Then
+                                        ExtMessageBox.Show(res.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     End If
+                                    NC2Command.LEDGreen(dev)
+                                    For Each rr As NC2DataReader In dr
+                                        stprg_進捗.Value += 1
+                                        ' Toggling Redraw paints the rows added so far once, then
+                                        ' suspends painting again. DoEvents lets the progress bar
+                                        ' update while the form is disabled.
+                                        s読込.Redraw = True
+                                        s読込.Redraw = False
+                                        Application.DoEvents()
 
-                                    If rst = NC2DataReader.ReadResult.問題あり Then
-                                        Dim ei As New NC2ErrorsList.ErrorItem
-                                        ei.名前 = rr.Representation
-                                        ei.理由 = rr.LastError
-                                        elist.Add(ei)
-                                    End If
+                                        Dim rst As NC2DataReader.ReadResult
+                                        If (m2) Then
+                                            rst = rr.Read(dev)
+                                        Else
+                                            rst = rr.ReadFirstRow(dev)
+                                        End If
 
-                                    ' Rows with an unknown error are dropped entirely. Rows with a
-                                    ' problem are recorded in the error list and still shown.
-                                    If rst = NC2DataReader.ReadResult.不明なエラー Then : Continue For : End If
+                                        If rst = NC2DataReader.ReadResult.問題あり Then
+                                            Dim ei As New NC2ErrorsList.ErrorItem
+                                            ei.名前 = rr.Representation
+                                            ei.理由 = rr.LastError
+                                            elist.Add(ei)
+                                        End If
 
-                                    Dim p As New DataPair
-                                    p.Original = rr
+                                        ' Rows with an unknown error are dropped entirely. Rows with a
+                                        ' problem are recorded in the error list and still shown.
+                                        If rst = NC2DataReader.ReadResult.不明なエラー Then : Continue For : End If
 
-                                    'フィルタ実行
-                                    Dim am As Boolean = False
-                                    Dim fltr As New Filter
-                                    ' A non-Nothing result replaces what is displayed and marks
-                                    ' the row green, while p.Original keeps the unfiltered data.
-                                    p.Filtered = fltr.PassMemData(rr)
-                                    If (Not p.Filtered Is Nothing) Then
-                                        rr = p.Filtered
-                                        am = True
-                                    End If
+                                        Dim p As New DataPair
+                                        p.Original = rr
 
-                                    s読込.MaxRows += 1
-                                    Dim row As Integer = s読込.MaxRows - 1
-                                    s読込.InsertRow(row, 1)
+                                        'フィルタ実行
+                                        Dim am As Boolean = False
+                                        Dim fltr As New Filter
+                                        ' A non-Nothing result replaces what is displayed and marks
+                                        ' the row green, while p.Original keeps the unfiltered data.
+                                        p.Filtered = fltr.PassMemData(rr)
+                                        If (Not p.Filtered Is Nothing) Then
+                                            rr = p.Filtered
+                                            am = True
+                                        End If
 
-                                    s読込(0, row).Text = rr.号棟
-                                    s読込(1, row).Text = rr.杭番
-                                    s読込(4, row).Text = rr.開始日
-                                    s読込(5, row).Text = rr.開始時間
-                                    s読込(6, row).Text = rr.深度
-                                    s読込(7, row).Text = rr.フィード速度
-                                    s読込(8, row).Text = rr.瞬時流量
-                                    s読込(9, row).Text = rr.積算流量
-                                    s読込(10, row).Text = rr.回転数
-                                    s読込(11, row).Text = rr.積算回転数
-                                    s読込(12, row).Text = rr.回転トルク
-                                    s読込(14, row).Text = rr.圧入力
-                                    ' Column 15 keeps the row's position in read order, column 16
-                                    ' the ReadResult as a number, and column 17 is 1 for problem
-                                    ' rows and 0 otherwise.
-                                    s読込(15, row).Text = row
-                                    s読込(16, row).Text = CInt(rst).ToString
-                                    s読込(18, row).Value = 0
-                                    s読込(18, row).Tag = Nothing
-                                    s読込(17, row).Value = 0
+                                        s読込.MaxRows += 1
+                                        Dim row As Integer = s読込.MaxRows - 1
+                                        s読込.InsertRow(row, 1)
 
-                                    If rst = NC2DataReader.ReadResult.問題あり Then
-                                        If us.IgnoreError Then
-                                            ' A problem row carries its DataPair in Tag only when
-                                            ' IgnoreError is set; otherwise its Tag stays Nothing.
+                                        s読込(0, row).Text = rr.号棟
+                                        s読込(1, row).Text = rr.杭番
+                                        s読込(4, row).Text = rr.開始日
+                                        s読込(5, row).Text = rr.開始時間
+                                        s読込(6, row).Text = rr.深度
+                                        s読込(7, row).Text = rr.フィード速度
+                                        s読込(8, row).Text = rr.瞬時流量
+                                        s読込(9, row).Text = rr.積算流量
+                                        s読込(10, row).Text = rr.回転数
+                                        s読込(11, row).Text = rr.積算回転数
+                                        s読込(12, row).Text = rr.回転トルク
+                                        s読込(14, row).Text = rr.圧入力
+                                        ' Column 15 keeps the row's position in read order, column 16
+                                        ' the ReadResult as a number, and column 17 is 1 for problem
+                                        ' rows and 0 otherwise.
+                                        s読込(15, row).Text = row
+                                        s読込(16, row).Text = CInt(rst).ToString
+                                        s読込(18, row).Value = 0
+                                        s読込(18, row).Tag = Nothing
+                                        s読込(17, row).Value = 0
+
+                                        If rst = NC2DataReader.ReadResult.問題あり Then
+                                            If us.IgnoreError Then
+                                                ' A problem row carries its DataPair in Tag only when
+                                                ' IgnoreError is set; otherwise its Tag stays Nothing.
+                                                s読込.Rows(row).Tag = p
+                                            End If
+                                            s読込.Rows(row).ForeColor = Color.Red
+                                            s読込.Rows(row).DisabledForeColor = Color.Red
+                                            s読込(17, row).Value = 1
+                                        Else
                                             s読込.Rows(row).Tag = p
+                                            If am Then
+                                                s読込.Rows(row).ForeColor = Color.Green
+                                                s読込.Rows(row).DisabledForeColor = Color.Green
+                                            End If
                                         End If
-                                        s読込.Rows(row).ForeColor = Color.Red
-                                        s読込.Rows(row).DisabledForeColor = Color.Red
-                                        s読込(17, row).Value = 1
-                                    Else
-                                        s読込.Rows(row).Tag = p
-                                        If am Then
-                                            s読込.Rows(row).ForeColor = Color.Green
-                                            s読込.Rows(row).DisabledForeColor = Color.Green
-                                        End If
-                                    End If
-                                Next
-                                ' This keeps the LED lit for 200 ms after the last record before
-                                ' switching it off.
-                                Threading.Thread.Sleep(200)
-                                NC2Command.LEDOff(dev)
-                            End If
-                            ' Power off and unlock are sent whenever power-on succeeded, also
-                            ' when an exception ends the read.
+                                    Next
+                                    ' This keeps the LED lit for 200 ms after the last record before
+                                    ' switching it off.
+                                    Threading.Thread.Sleep(200)
+                                    NC2Command.LEDOff(dev)
+                                End If
+                                ' Power off and unlock are sent whenever power-on succeeded, also
+                                ' when an exception ends the read.
                             Finally
-                                NC2Command.CardPowerOff(dev)
-                                NC2Command.CardUnlock(dev)
+                                    NC2Command.CardPowerOff(dev)
+                                    NC2Command.CardUnlock(dev)
                             End Try
                         End If
                     End If

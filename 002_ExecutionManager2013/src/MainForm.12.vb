@@ -153,27 +153,27 @@ Partial Public Class MainForm
 		' Any exception from the copy is shown in a message, and the cursor reset after the block
 		' still runs.
 		Try
-			' 複数選択されているブロック範囲を取得
-			Dim myRanges As Range() = sht_CF柱状_読込.GetBlocks()
-			' 行全体が選択されている場合
-			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+    			' 複数選択されているブロック範囲を取得
+    			Dim myRanges As Range() = sht_CF柱状_読込.GetBlocks()
+    			' 行全体が選択されている場合
+    			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
-				' オプションフォームを表示
-				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-					' For whole-row selections the second argument is True unless the header box
-					' is checked. Other selections below always pass True.
-					SpreadEmulate.Copy(sht_CF柱状_読込, CopyOptionForm.chk_withHeader.Checked = False, False)
-				End If
+    				' オプションフォームを表示
+    				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+    					' For whole-row selections the second argument is True unless the header box
+    					' is checked. Other selections below always pass True.
+    					SpreadEmulate.Copy(sht_CF柱状_読込, CopyOptionForm.chk_withHeader.Checked = False, False)
+    				End If
 
-			Else
-				' Without a single whole-row selection no option dialog is shown.
-				SpreadEmulate.Copy(sht_CF柱状_読込, True, False)
-			End If
+    			Else
+    				' Without a single whole-row selection no option dialog is shown.
+    				SpreadEmulate.Copy(sht_CF柱状_読込, True, False)
+    			End If
 		Catch ex As Exception
-			ExtMessageBox.Show(ex.Message,
-							   Nothing,
-							   MessageBoxButtons.OK,
-							   MessageBoxIcon.Error)
+    			ExtMessageBox.Show(ex.Message,
+    							   Nothing,
+    							   MessageBoxButtons.OK,
+    							   MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -182,21 +182,21 @@ Partial Public Class MainForm
 		'コピー
 		Cursor = Cursors.WaitCursor
 		Try
-			' 複数選択されているブロック範囲を取得
-			Dim myRanges As Range() = sht_CF柱状_保存.GetBlocks()
-			' 行全体が選択されている場合
-			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+    			' 複数選択されているブロック範囲を取得
+    			Dim myRanges As Range() = sht_CF柱状_保存.GetBlocks()
+    			' 行全体が選択されている場合
+    			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
-				' オプションフォームを表示
-				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-					SpreadEmulate.Copy(sht_CF柱状_保存, CopyOptionForm.chk_withHeader.Checked = False, False)
-				End If
+    				' オプションフォームを表示
+    				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+    					SpreadEmulate.Copy(sht_CF柱状_保存, CopyOptionForm.chk_withHeader.Checked = False, False)
+    				End If
 
-			Else
-				SpreadEmulate.Copy(sht_CF柱状_保存, True, False)
-			End If
+    			Else
+    				SpreadEmulate.Copy(sht_CF柱状_保存, True, False)
+    			End If
 		Catch ex As Exception
-			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -204,21 +204,21 @@ Partial Public Class MainForm
 	Private Sub mnu_CF鋼管_読込先_コピー_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_CF鋼管_読込先_コピー.Click
 		Cursor = Cursors.WaitCursor
 		Try
-			' 複数選択されているブロック範囲を取得
-			Dim myRanges As Range() = sht_CF鋼管_読込.GetBlocks()
-			' 行全体が選択されている場合
-			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+    			' 複数選択されているブロック範囲を取得
+    			Dim myRanges As Range() = sht_CF鋼管_読込.GetBlocks()
+    			' 行全体が選択されている場合
+    			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
-				' オプションフォームを表示
-				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-					SpreadEmulate.Copy(sht_CF鋼管_読込, CopyOptionForm.chk_withHeader.Checked = False, False)
-				End If
+    				' オプションフォームを表示
+    				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+    					SpreadEmulate.Copy(sht_CF鋼管_読込, CopyOptionForm.chk_withHeader.Checked = False, False)
+    				End If
 
-			Else
-				SpreadEmulate.Copy(sht_CF鋼管_読込, True, False)
-			End If
+    			Else
+    				SpreadEmulate.Copy(sht_CF鋼管_読込, True, False)
+    			End If
 		Catch ex As Exception
-			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -227,21 +227,21 @@ Partial Public Class MainForm
 		'コピー
 		Cursor = Cursors.WaitCursor
 		Try
-			' 複数選択されているブロック範囲を取得
-			Dim myRanges As Range() = sht_CF鋼管_保存.GetBlocks()
-			' 行全体が選択されている場合
-			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+    			' 複数選択されているブロック範囲を取得
+    			Dim myRanges As Range() = sht_CF鋼管_保存.GetBlocks()
+    			' 行全体が選択されている場合
+    			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
-				' オプションフォームを表示
-				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-					SpreadEmulate.Copy(sht_CF鋼管_保存, CopyOptionForm.chk_withHeader.Checked = False, False)
-				End If
+    				' オプションフォームを表示
+    				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+    					SpreadEmulate.Copy(sht_CF鋼管_保存, CopyOptionForm.chk_withHeader.Checked = False, False)
+    				End If
 
-			Else
-				SpreadEmulate.Copy(sht_CF鋼管_保存, True, False)
-			End If
+    			Else
+    				SpreadEmulate.Copy(sht_CF鋼管_保存, True, False)
+    			End If
 		Catch ex As Exception
-			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub
@@ -842,21 +842,21 @@ Partial Public Class MainForm
 		'コピー
 		Cursor = Cursors.WaitCursor
 		Try
-			' 複数選択されているブロック範囲を取得
-			Dim myRanges As Range() = sht_現場一覧.GetBlocks()
-			' 行全体が選択されている場合
-			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
+    			' 複数選択されているブロック範囲を取得
+    			Dim myRanges As Range() = sht_現場一覧.GetBlocks()
+    			' 行全体が選択されている場合
+    			If myRanges.Length = 1 AndAlso myRanges(0).RangeStyle = RangeStyle.RowStyle Then
 
-				' オプションフォームを表示
-				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-					SpreadEmulate.Copy(sht_現場一覧, CopyOptionForm.chk_withHeader.Checked = False, False)
-				End If
+    				' オプションフォームを表示
+    				If CopyOptionForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+    					SpreadEmulate.Copy(sht_現場一覧, CopyOptionForm.chk_withHeader.Checked = False, False)
+    				End If
 
-			Else
-				SpreadEmulate.Copy(sht_現場一覧, True, False)
-			End If
+    			Else
+    				SpreadEmulate.Copy(sht_現場一覧, True, False)
+    			End If
 		Catch ex As Exception
-			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    			ExtMessageBox.Show(ex.Message, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 		Cursor = Cursors.Default
 	End Sub

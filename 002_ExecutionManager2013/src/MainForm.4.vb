@@ -525,160 +525,81 @@ Partial Public Class MainForm
         Me.Enabled = False
         Dim saved As Boolean = False
         Try
-        Me.Cursor = Cursors.WaitCursor
-        With Me.stprg_進捗
-            .Visible = True
-            .Minimum = 0
-            .Value = 0
-        End With
+            Me.Cursor = Cursors.WaitCursor
+            With Me.stprg_進捗
+                .Visible = True
+                .Minimum = 0
+                .Value = 0
+            End With
 
-        Dim rm As ResMessage = ResMessage.GetObject
-        Me.stlbl_メッセージ.Text = rm.GetMessage("柱状_保存中")
+            Dim rm As ResMessage = ResMessage.GetObject
+            Me.stlbl_メッセージ.Text = rm.GetMessage("柱状_保存中")
 
-        sht保存.Redraw = False
+            sht保存.Redraw = False
 
-        ' Rows are saved in 号棟, 杭番 and column 4/5 order. The display order is restored near the
-        ' end.
-        sort_読込シート_保存前_ZL(sht保存)
-
-
-
-        Dim med As DataMediator = DataMediator.GetObject
-        Dim sedata As New StoreDataEntry
-        Dim fld As New Field
-
-        Dim audited As Boolean = False
-
-        ' SelectedItem is Nothing when nothing is picked. 担当者ID and 機種ID then keep the Field
-        ' defaults.
-        Dim cbicharge As ComboBoxItem(Of Charge) = CType(cbo担当者.SelectedItem, ComboBoxItem(Of Charge))
-        Dim cbimodel As ComboBoxItem(Of Model) = CType(cbo機種.SelectedItem, ComboBoxItem(Of Model))
-
-        fld.現場No = txt現場No.Text.Trim
-        fld.現場名 = txt現場名.Text.Trim
-        fld.住所 = txt住所.Text.Trim
-        fld.施工開始日 = txt施工開始日.Text.Trim
-        fld.施工終了日 = txt施工終了日.Text.Trim
-        If cbicharge IsNot Nothing Then
-            fld.担当者ID = cbicharge.Data.担当者ID
-        End If
-        fld.セメント比重 = pセメント比重
-        fld.配合比 = p配合比
-        fld.備考 = txt備考.Text.Trim
-        If saveFromCFCard Then
-            fld.最終保存区分 = Field_LastSaveType.CF柱状
-        Else
-            fld.最終保存区分 = Field_LastSaveType.メモリ柱状
-        End If
-        fld.羽根枚数 = p羽根枚数
-        If cbimodel IsNot Nothing Then
-            fld.機種ID = cbimodel.Data.機種ID
-        End If
-
-        sedata.Field = fld
+            ' Rows are saved in 号棟, 杭番 and column 4/5 order. The display order is restored near the
+            ' end.
+            sort_読込シート_保存前_ZL(sht保存)
 
 
-        For r As Integer = 0 To sht保存.MaxRows - 1
 
-            Dim newPile As Pile
-            Dim newResults As List(Of ExecutionResult)
+            Dim med As DataMediator = DataMediator.GetObject
+            Dim sedata As New StoreDataEntry
+            Dim fld As New Field
 
-            Dim newSection As SectionData = Nothing
-            Dim newClass As List(Of ClassData)
+            Dim audited As Boolean = False
 
-            '柱状の保存
-            Dim dp As DataPair = CType(sht保存.Rows(r).Tag, DataPair)
-            Dim secFnm As CFSECFile = CType(sht保存(18, r).Tag, CFSECFile)
-            Dim clsFnm As CFClassFile = CType(sht保存(19, r).Tag, CFClassFile)
+            ' SelectedItem is Nothing when nothing is picked. 担当者ID and 機種ID then keep the Field
+            ' defaults.
+            Dim cbicharge As ComboBoxItem(Of Charge) = CType(cbo担当者.SelectedItem, ComboBoxItem(Of Charge))
+            Dim cbimodel As ComboBoxItem(Of Model) = CType(cbo機種.SelectedItem, ComboBoxItem(Of Model))
 
-            Dim us As UserSetting = UserSetting.GetObject(True)
-
-
-            '原本区分の柱状を保存する。
-            newPile = dp.Original.GenPile(Nothing)
-            ' Revision 1 holds the original run. Revision 100 below holds the filtered run, and
-            ' duplicate matching tells the two apart by Revision.
-            newPile.施工種別 = 0
-            newPile.Revision = 1
-            newPile.号棟 = sht保存(0, r).Text
-            newPile.杭番 = sht保存(1, r).Text
-
-            newPile.データ区分 = Pile.区分.通常
-
-            'ユーザー編集 0:新データ 1:編集あり 
-            newPile.ユーザー編集 = 0
-            newResults = dp.Original.GenExecutionResults(Nothing)
-            If secFnm IsNot Nothing Then newSection = secFnm.GenSectionData(Nothing) Else newSection = Nothing
-            If clsFnm IsNot Nothing Then newClass = clsFnm.GenClassDatas(Nothing) Else newClass = Nothing
-
-            Dim added As Boolean = True
-            Dim skipped As Boolean = False
-            ' Compares the row against what sedata already holds, which includes rows added
-            ' earlier in this loop. The match is on trimmed 号棟, trimmed 杭番 and Revision.
-            For Each p As PileAndResults In sedata.PilesAndResults
-                If newPile.号棟.Trim = p.Pile.号棟.Trim And newPile.杭番.Trim = p.Pile.杭番.Trim And newPile.Revision = p.Pile.Revision Then
-
-                    ' Yes replaces the earlier entry and keeps its 杭ID. No skips this row,
-                    ' including its Revision 100 record. Cancel stops the whole save. The prompt
-                    ' shows both start dates and times.
-                    Dim res As DialogResult = ExtMessageBox.Show(String.Format(rm.GetMessage("柱状_上書き確認"), newPile.号棟.Trim, newPile.杭番.Trim, p.Pile.開始日 & " " & p.Pile.開始時間, newPile.開始日 & " " & newPile.開始時間), Nothing, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-                    Select Case res
-                        Case Windows.Forms.DialogResult.Yes
-                            newPile.杭ID = p.Pile.杭ID
-                            p.Pile = newPile
-                            p.ExecutionResults = newResults
-                            p.SectionData = newSection
-                            p.ClassDatas = newClass
-                            added = False
-                            Exit For
-                        Case Windows.Forms.DialogResult.No
-                            skipped = True
-                            Exit For
-                        Case Windows.Forms.DialogResult.Cancel
-                            audited = True
-                            Exit For
-                    End Select
-                    ' Any answer ends the scan at the first match.
-                    Exit For
-                End If
-            Next
-            ' After Cancel, no further rows are read and sedata is never stored.
-            If audited Then Exit For
-            If skipped Then Continue For
-            If added = True Then
-                Dim np As PileAndResults
-                np = New PileAndResults()
-                np.Pile = newPile
-                np.ExecutionResults = newResults
-                np.SectionData = newSection
-                np.ClassDatas = newClass
-                sedata.PilesAndResults.Add(np)
+            fld.現場No = txt現場No.Text.Trim
+            fld.現場名 = txt現場名.Text.Trim
+            fld.住所 = txt住所.Text.Trim
+            fld.施工開始日 = txt施工開始日.Text.Trim
+            fld.施工終了日 = txt施工終了日.Text.Trim
+            If cbicharge IsNot Nothing Then
+                fld.担当者ID = cbicharge.Data.担当者ID
+            End If
+            fld.セメント比重 = pセメント比重
+            fld.配合比 = p配合比
+            fld.備考 = txt備考.Text.Trim
+            If saveFromCFCard Then
+                fld.最終保存区分 = Field_LastSaveType.CF柱状
+            Else
+                fld.最終保存区分 = Field_LastSaveType.メモリ柱状
+            End If
+            fld.羽根枚数 = p羽根枚数
+            If cbimodel IsNot Nothing Then
+                fld.機種ID = cbimodel.Data.機種ID
             End If
 
+            sedata.Field = fld
 
-            ' Every saved row gets a Revision 100 record. Without a filtered run it is a copy of
-            ' the original and stays DataType.Original.
-            If dp.Filtered IsNot Nothing Then
 
-                '' 残し/消し変更後の値が入っている。
-                newPile = dp.Filtered.GenPile(Nothing)
+            For r As Integer = 0 To sht保存.MaxRows - 1
 
-                newPile.施工種別 = 0
-                newPile.Revision = 100
-                newPile.号棟 = sht保存(0, r).Text
-                newPile.杭番 = sht保存(1, r).Text
+                Dim newPile As Pile
+                Dim newResults As List(Of ExecutionResult)
 
-                newPile.データ区分 = Pile.区分.フィルタリング
+                Dim newSection As SectionData = Nothing
+                Dim newClass As List(Of ClassData)
 
-                'ユーザー編集 0:新データ 1:編集あり 
-                newPile.ユーザー編集 = 0
-                newResults = dp.Filtered.GenExecutionResults(Nothing)
-            Else 'dp.filtered is nothing
-                ''Filterdがなければ、Originalをコピーする。
+                '柱状の保存
+                Dim dp As DataPair = CType(sht保存.Rows(r).Tag, DataPair)
+                Dim secFnm As CFSECFile = CType(sht保存(18, r).Tag, CFSECFile)
+                Dim clsFnm As CFClassFile = CType(sht保存(19, r).Tag, CFClassFile)
+
+                Dim us As UserSetting = UserSetting.GetObject(True)
+
+
+                '原本区分の柱状を保存する。
                 newPile = dp.Original.GenPile(Nothing)
-
+                ' Revision 1 holds the original run. Revision 100 below holds the filtered run, and
+                ' duplicate matching tells the two apart by Revision.
                 newPile.施工種別 = 0
-                newPile.Revision = 100
+                newPile.Revision = 1
                 newPile.号棟 = sht保存(0, r).Text
                 newPile.杭番 = sht保存(1, r).Text
 
@@ -687,62 +608,141 @@ Partial Public Class MainForm
                 'ユーザー編集 0:新データ 1:編集あり 
                 newPile.ユーザー編集 = 0
                 newResults = dp.Original.GenExecutionResults(Nothing)
+                If secFnm IsNot Nothing Then newSection = secFnm.GenSectionData(Nothing) Else newSection = Nothing
+                If clsFnm IsNot Nothing Then newClass = clsFnm.GenClassDatas(Nothing) Else newClass = Nothing
 
-            End If 'dp.filtered is nothing
-            If secFnm IsNot Nothing Then newSection = secFnm.GenSectionData(Nothing) Else newSection = Nothing
-            If clsFnm IsNot Nothing Then newClass = clsFnm.GenClassDatas(Nothing) Else newClass = Nothing
-            ' データの置き換えに使う
-            newRecipe = Nothing
+                Dim added As Boolean = True
+                Dim skipped As Boolean = False
+                ' Compares the row against what sedata already holds, which includes rows added
+                ' earlier in this loop. The match is on trimmed 号棟, trimmed 杭番 and Revision.
+                For Each p As PileAndResults In sedata.PilesAndResults
+                    If newPile.号棟.Trim = p.Pile.号棟.Trim And newPile.杭番.Trim = p.Pile.杭番.Trim And newPile.Revision = p.Pile.Revision Then
 
-            ' Revision 100 duplicates are replaced without asking, since the Revision 1 prompt
-            ' already settled the row.
-            added = True
-            For Each p As PileAndResults In sedata.PilesAndResults
-                If newPile.号棟.Trim = p.Pile.号棟.Trim And newPile.杭番.Trim = p.Pile.杭番.Trim And newPile.Revision = p.Pile.Revision Then
-                    newPile.杭ID = p.Pile.杭ID
-                    p.Pile = newPile
-                    p.ExecutionResults = newResults
-                    p.SectionData = newSection
-                    p.ClassDatas = newClass
-                    added = False
-                    Exit For
+                        ' Yes replaces the earlier entry and keeps its 杭ID. No skips this row,
+                        ' including its Revision 100 record. Cancel stops the whole save. The prompt
+                        ' shows both start dates and times.
+                        Dim res As DialogResult = ExtMessageBox.Show(String.Format(rm.GetMessage("柱状_上書き確認"), newPile.号棟.Trim, newPile.杭番.Trim, p.Pile.開始日 & " " & p.Pile.開始時間, newPile.開始日 & " " & newPile.開始時間), Nothing, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                        Select Case res
+                            Case Windows.Forms.DialogResult.Yes
+                                newPile.杭ID = p.Pile.杭ID
+                                p.Pile = newPile
+                                p.ExecutionResults = newResults
+                                p.SectionData = newSection
+                                p.ClassDatas = newClass
+                                added = False
+                                Exit For
+                            Case Windows.Forms.DialogResult.No
+                                skipped = True
+                                Exit For
+                            Case Windows.Forms.DialogResult.Cancel
+                                audited = True
+                                Exit For
+                        End Select
+                        ' Any answer ends the scan at the first match.
+                        Exit For
+                    End If
+                Next
+                ' After Cancel, no further rows are read and sedata is never stored.
+                If audited Then Exit For
+                If skipped Then Continue For
+                If added = True Then
+                    Dim np As PileAndResults
+                    np = New PileAndResults()
+                    np.Pile = newPile
+                    np.ExecutionResults = newResults
+                    np.SectionData = newSection
+                    np.ClassDatas = newClass
+                    sedata.PilesAndResults.Add(np)
+                End If
+
+
+                ' Every saved row gets a Revision 100 record. Without a filtered run it is a copy of
+                ' the original and stays DataType.Original.
+                If dp.Filtered IsNot Nothing Then
+
+                    '' 残し/消し変更後の値が入っている。
+                    newPile = dp.Filtered.GenPile(Nothing)
+
+                    newPile.施工種別 = 0
+                    newPile.Revision = 100
+                    newPile.号棟 = sht保存(0, r).Text
+                    newPile.杭番 = sht保存(1, r).Text
+
+                    newPile.データ区分 = Pile.区分.フィルタリング
+
+                    'ユーザー編集 0:新データ 1:編集あり 
+                    newPile.ユーザー編集 = 0
+                    newResults = dp.Filtered.GenExecutionResults(Nothing)
+                Else 'dp.filtered is nothing
+                    ''Filterdがなければ、Originalをコピーする。
+                    newPile = dp.Original.GenPile(Nothing)
+
+                    newPile.施工種別 = 0
+                    newPile.Revision = 100
+                    newPile.号棟 = sht保存(0, r).Text
+                    newPile.杭番 = sht保存(1, r).Text
+
+                    newPile.データ区分 = Pile.区分.通常
+
+                    'ユーザー編集 0:新データ 1:編集あり 
+                    newPile.ユーザー編集 = 0
+                    newResults = dp.Original.GenExecutionResults(Nothing)
+
+                End If 'dp.filtered is nothing
+                If secFnm IsNot Nothing Then newSection = secFnm.GenSectionData(Nothing) Else newSection = Nothing
+                If clsFnm IsNot Nothing Then newClass = clsFnm.GenClassDatas(Nothing) Else newClass = Nothing
+                ' データの置き換えに使う
+                newRecipe = Nothing
+
+                ' Revision 100 duplicates are replaced without asking, since the Revision 1 prompt
+                ' already settled the row.
+                added = True
+                For Each p As PileAndResults In sedata.PilesAndResults
+                    If newPile.号棟.Trim = p.Pile.号棟.Trim And newPile.杭番.Trim = p.Pile.杭番.Trim And newPile.Revision = p.Pile.Revision Then
+                        newPile.杭ID = p.Pile.杭ID
+                        p.Pile = newPile
+                        p.ExecutionResults = newResults
+                        p.SectionData = newSection
+                        p.ClassDatas = newClass
+                        added = False
+                        Exit For
+                    End If
+                Next
+                If added = True Then
+                    Dim np As PileAndResults
+                    np = New PileAndResults()
+                    np.Pile = newPile
+                    np.ExecutionResults = newResults
+                    np.SectionData = newSection
+                    np.ClassDatas = newClass
+                    sedata.PilesAndResults.Add(np)
                 End If
             Next
-            If added = True Then
-                Dim np As PileAndResults
-                np = New PileAndResults()
-                np.Pile = newPile
-                np.ExecutionResults = newResults
-                np.SectionData = newSection
-                np.ClassDatas = newClass
-                sedata.PilesAndResults.Add(np)
-            End If
-        Next
-        If Not audited Then
-            ' On success the pile list is searched by the saved 現場No and its tab is brought to the
-            ' front.
-            If med.StoreToDatabase(sedata, AddressOf onSavingData) Then
-                ExtMessageBox.Show(rm.GetMessage("柱状_保存成功"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.txt_杭一覧_現場No.Text = sedata.Field.現場No
-                Me.btn_杭一覧_検索_Click(Nothing, Nothing)
-                Me.dtbc_Main.SelectedTab = Me.dtab_杭一覧
-                saved = True
+            If Not audited Then
+                ' On success the pile list is searched by the saved 現場No and its tab is brought to the
+                ' front.
+                If med.StoreToDatabase(sedata, AddressOf onSavingData) Then
+                    ExtMessageBox.Show(rm.GetMessage("柱状_保存成功"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Me.txt_杭一覧_現場No.Text = sedata.Field.現場No
+                    Me.btn_杭一覧_検索_Click(Nothing, Nothing)
+                    Me.dtbc_Main.SelectedTab = Me.dtab_杭一覧
+                    saved = True
+                Else
+                    ExtMessageBox.Show(rm.GetMessage("柱状_保存失敗"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    saved = False
+                End If
             Else
-                ExtMessageBox.Show(rm.GetMessage("柱状_保存失敗"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                saved = False
+                ExtMessageBox.Show(rm.GetMessage("柱状_保存中断"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        Else
-            ExtMessageBox.Show(rm.GetMessage("柱状_保存中断"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End If
 
         Finally
-        sort_読込シート(sht保存)
-        sht保存.Redraw = True
+            sort_読込シート(sht保存)
+            sht保存.Redraw = True
 
-        Me.stlbl_メッセージ.Text = ""
-        Me.stprg_進捗.Visible = False
-        Me.Cursor = Cursors.Default
-        Me.Enabled = True
+            Me.stlbl_メッセージ.Text = ""
+            Me.stprg_進捗.Visible = False
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
         End Try
 
         Return saved

@@ -230,38 +230,38 @@ Public NotInheritable Class NC2MemoryCard
 
                     If CardPowerOn(m_device) Then
                         Try
-                        '電源投入を試みる
-                        If CardLock(m_device) Then
-                            'メモリカードロックに成功すれば、情報を読み込む
-                            If Not CheckBattery(m_device) Then
-                                ' A low battery only warns; the read still goes ahead.
-                                ExtMessageBox.Show(resMes.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            End If
-                            LEDGreen(m_device)
-                            Dim adr_res As Integer = 0
-                            Dim resultStr As String
-                            Dim result As Integer = 0
-                            Dim nextDataTopAddress As Integer = GetLastAddress(m_device)
+                            '電源投入を試みる
+                            If CardLock(m_device) Then
+                                'メモリカードロックに成功すれば、情報を読み込む
+                                If Not CheckBattery(m_device) Then
+                                    ' A low battery only warns; the read still goes ahead.
+                                    ExtMessageBox.Show(resMes.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                End If
+                                LEDGreen(m_device)
+                                Dim adr_res As Integer = 0
+                                Dim resultStr As String
+                                Dim result As Integer = 0
+                                Dim nextDataTopAddress As Integer = GetLastAddress(m_device)
 
-                            resultStr = ReadData(m_device, adr_res, LAST_ADDRESS_DIV)
-                            If resultStr Is Nothing Then
-                                Throw New Exception(resMes.GetMessage("メモリ_リードエラー_最終アドレス"))
-                            End If
-                            ' The "&H0" prefix makes the conversion parse the characters as hex,
-                            ' so "00A000" becomes 40960. A string with non-hex characters throws
-                            ' and ends in the catch.
-                            result = CType("&H0" & resultStr, Integer)
-                            ' Remaining count is the gap between the card's top address and the
-                            ' stored last address, less one. For example, top 0x10000 and last
-                            ' 0x4000 give 65536 - 1 - 16384 = 49151.
-                            cnt = nextDataTopAddress - 1 - result
+                                resultStr = ReadData(m_device, adr_res, LAST_ADDRESS_DIV)
+                                If resultStr Is Nothing Then
+                                    Throw New Exception(resMes.GetMessage("メモリ_リードエラー_最終アドレス"))
+                                End If
+                                ' The "&H0" prefix makes the conversion parse the characters as hex,
+                                ' so "00A000" becomes 40960. A string with non-hex characters throws
+                                ' and ends in the catch.
+                                result = CType("&H0" & resultStr, Integer)
+                                ' Remaining count is the gap between the card's top address and the
+                                ' stored last address, less one. For example, top 0x10000 and last
+                                ' 0x4000 give 65536 - 1 - 16384 = 49151.
+                                cnt = nextDataTopAddress - 1 - result
 
-                            System.Threading.Thread.Sleep(200)
-                            LEDOff(m_device)
-                        End If
+                                System.Threading.Thread.Sleep(200)
+                                LEDOff(m_device)
+                            End If
                         Finally
-                            CardPowerOff(m_device)
-                            CardUnlock(m_device)
+                                CardPowerOff(m_device)
+                                CardUnlock(m_device)
                         End Try
                     End If
                 End If
@@ -312,92 +312,92 @@ Public NotInheritable Class NC2MemoryCard
 
                     If CardPowerOn(m_device) Then
                         Try
-                        '電源投入を試みる
-                        If CardLock(m_device) Then
-                            'メモリカードロックに成功すれば、データを読み込む
+                            '電源投入を試みる
+                            If CardLock(m_device) Then
+                                'メモリカードロックに成功すれば、データを読み込む
 
-                            If Not CheckBattery(m_device) Then
-                                ExtMessageBox.Show(resMes.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            End If
-                            LEDGreen(m_device)
-                            If Not m_log Is Nothing Then
-                                m_log.Add("メモリカードスキャン開始...")
-                            End If
-                            m_info = GetMemoryInfo(m_device)
-
-                            Dim adr_res As Integer = 0
-                            Dim resultStr As String
-                            Dim result As Integer = 0
-                            resultStr = ReadData(m_device, adr_res, LAST_ADDRESS_DIV)
-                            If resultStr Is Nothing Then
-                                Throw New Exception(resMes.GetMessage("メモリ_リードエラー_最終アドレス"))
-                            End If
-                            m_lastAddress = CType("&H0" & resultStr, Integer)
-                            ' The header is read as fixed-width fields. The last address is at
-                            ' offset 0 (6 chars) and the data count at 6 (3 chars). Entry i starts
-                            ' at 9 + 10*i: its address (6 chars), then its record count (4 chars).
-                            ' For example, entry index 2 has its address at 29 and its count at
-                            ' 35.
-                            adr_res = adr_res + LAST_ADDRESS_DIV
-
-                            ' A last address of 0 means an empty card. The count is not read,
-                            ' result stays 0, the loop is skipped and DataReaders ends empty.
-                            If LastAddress > 0 Then
-                                resultStr = ReadData(m_device, adr_res, DATA_NUM_DIV)
-                                If resultStr Is Nothing Then
-                                    Throw New Exception(resMes.GetMessage("メモリ_リードエラー_データ本数"))
+                                If Not CheckBattery(m_device) Then
+                                    ExtMessageBox.Show(resMes.GetMessage("メモリ_電池電圧低い"), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 End If
-                                ' The count is read as decimal, unlike the hex addresses. A
-                                ' non-numeric value leaves 0, so no entries are read.
-                                Integer.TryParse(resultStr, result)
-                                adr_res = adr_res + DATA_NUM_DIV
-                            End If
-                            For i As Integer = 0 To result - 1
-                                ' Lets the window process events between the per-entry serial
-                                ' reads, so UI handlers can run during a scan.
-                                Application.DoEvents()
-
-                                Dim resultAddress As Integer = INVALID_ADDRESS
-                                Dim resultNum As Integer = INVALID_NUM
-                                resultStr = ReadData(m_device, adr_res, RESULT_ADDRESS_DIV)
-                                If Not resultStr Is Nothing Then
-                                    resultAddress = CType("&H0" & resultStr, Integer)
-                                End If
-                                ' Offsets advance even when a read fails, so later entries stay
-                                ' aligned with the fixed-width layout. The failed field keeps -1
-                                ' for Correct to repair.
-                                adr_res = adr_res + RESULT_ADDRESS_DIV
-
-                                resultStr = ReadData(m_device, adr_res, RESULT_NUM_DIV)
-                                If Not resultStr Is Nothing Then
-                                    ' Record counts are decimal too. Here a non-numeric string
-                                    ' throws and aborts the rest of the scan, leaving the entries
-                                    ' added so far in DataReaders.
-                                    resultNum = CType(resultStr, Integer)
-                                End If
-                                adr_res = adr_res + RESULT_NUM_DIV
-
+                                LEDGreen(m_device)
                                 If Not m_log Is Nothing Then
-                                    m_log.Add(String.Format("({0}本目) 開始アドレス:{1:X8}H, レコード数:{2}", i + 1, resultAddress, resultNum))
+                                    m_log.Add("メモリカードスキャン開始...")
                                 End If
+                                m_info = GetMemoryInfo(m_device)
 
-
-                                Dim dataZone As New NC2DataReader(resultAddress, resultNum)
-                                m_dataReaders.Add(dataZone)
-
-                                If Not onReadingData Is Nothing Then
-                                    ' count is 1-based, so the last call passes count equal to
-                                    ' maxCount.
-                                    onReadingData(i + 1, result)
+                                Dim adr_res As Integer = 0
+                                Dim resultStr As String
+                                Dim result As Integer = 0
+                                resultStr = ReadData(m_device, adr_res, LAST_ADDRESS_DIV)
+                                If resultStr Is Nothing Then
+                                    Throw New Exception(resMes.GetMessage("メモリ_リードエラー_最終アドレス"))
                                 End If
-                            Next
+                                m_lastAddress = CType("&H0" & resultStr, Integer)
+                                ' The header is read as fixed-width fields. The last address is at
+                                ' offset 0 (6 chars) and the data count at 6 (3 chars). Entry i starts
+                                ' at 9 + 10*i: its address (6 chars), then its record count (4 chars).
+                                ' For example, entry index 2 has its address at 29 and its count at
+                                ' 35.
+                                adr_res = adr_res + LAST_ADDRESS_DIV
 
-                            System.Threading.Thread.Sleep(200)
-                            LEDOff(m_device)
-                        End If
+                                ' A last address of 0 means an empty card. The count is not read,
+                                ' result stays 0, the loop is skipped and DataReaders ends empty.
+                                If LastAddress > 0 Then
+                                    resultStr = ReadData(m_device, adr_res, DATA_NUM_DIV)
+                                    If resultStr Is Nothing Then
+                                        Throw New Exception(resMes.GetMessage("メモリ_リードエラー_データ本数"))
+                                    End If
+                                    ' The count is read as decimal, unlike the hex addresses. A
+                                    ' non-numeric value leaves 0, so no entries are read.
+                                    Integer.TryParse(resultStr, result)
+                                    adr_res = adr_res + DATA_NUM_DIV
+                                End If
+                                For i As Integer = 0 To result - 1
+                                    ' Lets the window process events between the per-entry serial
+                                    ' reads, so UI handlers can run during a scan.
+                                    Application.DoEvents()
+
+                                    Dim resultAddress As Integer = INVALID_ADDRESS
+                                    Dim resultNum As Integer = INVALID_NUM
+                                    resultStr = ReadData(m_device, adr_res, RESULT_ADDRESS_DIV)
+                                    If Not resultStr Is Nothing Then
+                                        resultAddress = CType("&H0" & resultStr, Integer)
+                                    End If
+                                    ' Offsets advance even when a read fails, so later entries stay
+                                    ' aligned with the fixed-width layout. The failed field keeps -1
+                                    ' for Correct to repair.
+                                    adr_res = adr_res + RESULT_ADDRESS_DIV
+
+                                    resultStr = ReadData(m_device, adr_res, RESULT_NUM_DIV)
+                                    If Not resultStr Is Nothing Then
+                                        ' Record counts are decimal too. Here a non-numeric string
+                                        ' throws and aborts the rest of the scan, leaving the entries
+                                        ' added so far in DataReaders.
+                                        resultNum = CType(resultStr, Integer)
+                                    End If
+                                    adr_res = adr_res + RESULT_NUM_DIV
+
+                                    If Not m_log Is Nothing Then
+                                        m_log.Add(String.Format("({0}本目) 開始アドレス:{1:X8}H, レコード数:{2}", i + 1, resultAddress, resultNum))
+                                    End If
+
+
+                                    Dim dataZone As New NC2DataReader(resultAddress, resultNum)
+                                    m_dataReaders.Add(dataZone)
+
+                                    If Not onReadingData Is Nothing Then
+                                        ' count is 1-based, so the last call passes count equal to
+                                        ' maxCount.
+                                        onReadingData(i + 1, result)
+                                    End If
+                                Next
+
+                                System.Threading.Thread.Sleep(200)
+                                LEDOff(m_device)
+                            End If
                         Finally
-                            CardPowerOff(m_device)
-                            CardUnlock(m_device)
+                                CardPowerOff(m_device)
+                                CardUnlock(m_device)
                         End Try
                     End If
                 End If

@@ -250,58 +250,58 @@ Public Class HttpReq
         Dim st As IO.Stream = requ.GetRequestStream()
         Try
 
-        st.Write(bytes, 0, bytes.Length)
+            st.Write(bytes, 0, bytes.Length)
 
-        For Each fe As file_entry_t In m_file_entries
-            Dim body1 As String = fe.ToMultipartStringStart(boundary)
-            Dim bytes1 As Byte() = enc.GetBytes(body1)
+            For Each fe As file_entry_t In m_file_entries
+                Dim body1 As String = fe.ToMultipartStringStart(boundary)
+                Dim bytes1 As Byte() = enc.GetBytes(body1)
 
-            st.Write(bytes1, 0, bytes1.Length)
+                st.Write(bytes1, 0, bytes1.Length)
 
-            Using fs As New FileStream(fe.filename, IO.FileMode.Open, IO.FileAccess.Read)
-                ' 0 To 4096 makes a 4097-byte buffer. Only the slen bytes read each time are
-                ' written.
-                Dim buf(0 To 4096) As Byte
-                Do While True
-                    ' Lets the form process messages during an upload, so other UI handlers
-                    ' can run before this call returns.
-                    System.Windows.Forms.Application.DoEvents()
-                    Dim slen As Integer = fs.Read(buf, 0, buf.Length)
-                    If slen = 0 Then
-                        Exit Do
-                    End If
-                    st.Write(buf, 0, slen)
-                Loop
+                Using fs As New FileStream(fe.filename, IO.FileMode.Open, IO.FileAccess.Read)
+                    ' 0 To 4096 makes a 4097-byte buffer. Only the slen bytes read each time are
+                    ' written.
+                    Dim buf(0 To 4096) As Byte
+                    Do While True
+                        ' Lets the form process messages during an upload, so other UI handlers
+                        ' can run before this call returns.
+                        System.Windows.Forms.Application.DoEvents()
+                        Dim slen As Integer = fs.Read(buf, 0, buf.Length)
+                        If slen = 0 Then
+                            Exit Do
+                        End If
+                        st.Write(buf, 0, slen)
+                    Loop
 
+                End Using
+
+                Dim body2 As String = fe.ToMultipartStringEnd()
+                Dim bytes2 As Byte() = enc.GetBytes(body2)
+
+                st.Write(bytes2, 0, bytes2.Length)
+
+            Next
+
+
+            st.Write(bytes3, 0, bytes3.Length)
+
+            st.Close()
+
+            Using resp As HttpWebResponse = requ.GetResponse()
+
+                Dim rst As System.IO.Stream = resp.GetResponseStream()
+
+                ' StreamReader without an encoding argument decodes as UTF-8 unless a byte-order mark
+                ' says otherwise.
+                Using rstr As System.IO.StreamReader = New System.IO.StreamReader(rst)
+                    result = rstr.ReadToEnd()
+                End Using
+                rst.Close()
+                resp.Close()
             End Using
-
-            Dim body2 As String = fe.ToMultipartStringEnd()
-            Dim bytes2 As Byte() = enc.GetBytes(body2)
-
-            st.Write(bytes2, 0, bytes2.Length)
-
-        Next
-
-
-        st.Write(bytes3, 0, bytes3.Length)
-
-        st.Close()
-
-        Using resp As HttpWebResponse = requ.GetResponse()
-
-        Dim rst As System.IO.Stream = resp.GetResponseStream()
-
-        ' StreamReader without an encoding argument decodes as UTF-8 unless a byte-order mark
-        ' says otherwise.
-        Using rstr As System.IO.StreamReader = New System.IO.StreamReader(rst)
-            result = rstr.ReadToEnd()
-        End Using
-        rst.Close()
-        resp.Close()
-        End Using
         Catch
-            requ.Abort()
-            Throw
+                requ.Abort()
+                Throw
         End Try
 
         If _benchmark Then

@@ -37,59 +37,59 @@ Public NotInheritable Class CellUtil
 			End If
 		ElseIf s.CellEditor.GetType Is GetType(NumberEditor) Then
 			Try
-				' Empty cell text gives an empty caption, with no prefix or suffix.
-				If s.CellText.Trim.Length > 0 Then
-					Dim r As New RegionInfo(RegionInfo.CurrentRegion.Name)
-					Dim e As NumberEditor = CType(s.CellEditor, NumberEditor)
-					If s.CellValue >= 0 Then
-						If e.DisplayFormat.PositivePrefix.Trim.Length > 0 Then
-							' Only the first character of the prefix is kept, and a "$" in it
-							' becomes the editor's currency symbol, or the current region's
-							' symbol when the editor has none.
-							ret = e.DisplayFormat.PositivePrefix(0)
-							If String.IsNullOrEmpty(e.CurrencySymbol) Then
-								ret = ret.Replace("$", r.CurrencySymbol)
-							Else
-								ret = ret.Replace("$", e.CurrencySymbol)
-							End If
-						End If
-					Else
-						If e.DisplayFormat.NegativePrefix.Trim.Length > 0 Then
-							ret = e.DisplayFormat.NegativePrefix(0)
-							If String.IsNullOrEmpty(e.CurrencySymbol) Then
-								ret = ret.Replace("$", r.CurrencySymbol)
-							Else
-								ret = ret.Replace("$", e.CurrencySymbol)
-							End If
-						End If
-					End If
-					' The number is formatted without its sign; the sign can only come from
-					' the negative prefix or suffix.
-					ret += Format(Math.Abs(s.CellValue), e.DisplayFormat.Digit)
-					If s.CellValue >= 0 Then
-						If e.DisplayFormat.PositiveSuffix.Trim.Length > 0 Then
-							Dim suffix As String = e.DisplayFormat.PositiveSuffix(0)
-							If String.IsNullOrEmpty(e.CurrencySymbol) Then
-								suffix = suffix.Replace("$", r.CurrencySymbol)
-							Else
-								suffix = suffix.Replace("$", e.CurrencySymbol)
-							End If
-							ret += suffix
-						End If
-					Else
-						If e.DisplayFormat.NegativeSuffix.Trim.Length > 0 Then
-							Dim suffix As String = e.DisplayFormat.NegativeSuffix(0)
-							If String.IsNullOrEmpty(e.CurrencySymbol) Then
-								suffix = suffix.Replace("$", r.CurrencySymbol)
-							Else
-								suffix = suffix.Replace("$", e.CurrencySymbol)
-							End If
-							ret += suffix
-						End If
-					End If
-				End If
+    				' Empty cell text gives an empty caption, with no prefix or suffix.
+    				If s.CellText.Trim.Length > 0 Then
+    					Dim r As New RegionInfo(RegionInfo.CurrentRegion.Name)
+    					Dim e As NumberEditor = CType(s.CellEditor, NumberEditor)
+    					If s.CellValue >= 0 Then
+    						If e.DisplayFormat.PositivePrefix.Trim.Length > 0 Then
+    							' Only the first character of the prefix is kept, and a "$" in it
+    							' becomes the editor's currency symbol, or the current region's
+    							' symbol when the editor has none.
+    							ret = e.DisplayFormat.PositivePrefix(0)
+    							If String.IsNullOrEmpty(e.CurrencySymbol) Then
+    								ret = ret.Replace("$", r.CurrencySymbol)
+    							Else
+    								ret = ret.Replace("$", e.CurrencySymbol)
+    							End If
+    						End If
+    					Else
+    						If e.DisplayFormat.NegativePrefix.Trim.Length > 0 Then
+    							ret = e.DisplayFormat.NegativePrefix(0)
+    							If String.IsNullOrEmpty(e.CurrencySymbol) Then
+    								ret = ret.Replace("$", r.CurrencySymbol)
+    							Else
+    								ret = ret.Replace("$", e.CurrencySymbol)
+    							End If
+    						End If
+    					End If
+    					' The number is formatted without its sign; the sign can only come from
+    					' the negative prefix or suffix.
+    					ret += Format(Math.Abs(s.CellValue), e.DisplayFormat.Digit)
+    					If s.CellValue >= 0 Then
+    						If e.DisplayFormat.PositiveSuffix.Trim.Length > 0 Then
+    							Dim suffix As String = e.DisplayFormat.PositiveSuffix(0)
+    							If String.IsNullOrEmpty(e.CurrencySymbol) Then
+    								suffix = suffix.Replace("$", r.CurrencySymbol)
+    							Else
+    								suffix = suffix.Replace("$", e.CurrencySymbol)
+    							End If
+    							ret += suffix
+    						End If
+    					Else
+    						If e.DisplayFormat.NegativeSuffix.Trim.Length > 0 Then
+    							Dim suffix As String = e.DisplayFormat.NegativeSuffix(0)
+    							If String.IsNullOrEmpty(e.CurrencySymbol) Then
+    								suffix = suffix.Replace("$", r.CurrencySymbol)
+    							Else
+    								suffix = suffix.Replace("$", e.CurrencySymbol)
+    							End If
+    							ret += suffix
+    						End If
+    					End If
+    				End If
 			Catch ex As Exception
-				ret = s.CellText
+    				ret = s.CellText
 			End Try
 		Else
 			ret = s.CellText

@@ -42,32 +42,32 @@ Public Class CellPrinterBorderLine
     ''' </summary>
     Public Overridable Sub Render(ByVal g As Graphics, ByVal startPoint As Point, ByVal endPoint As Point)
         Using p As Pen = New Pen(m_color, m_width)
-        Select Case m_style
-            Case CellPrinterBorderLineStyle.DashDot
-                p.DashStyle = DashStyle.DashDot
-                g.DrawLine(p, startPoint, endPoint)
-            Case CellPrinterBorderLineStyle.DashDotDot
-                p.DashStyle = DashStyle.DashDotDot
-                g.DrawLine(p, startPoint, endPoint)
-            Case CellPrinterBorderLineStyle.Dashed
-                p.DashStyle = DashStyle.Dash
-                g.DrawLine(p, startPoint, endPoint)
-            Case CellPrinterBorderLineStyle.Dotted
-                p.DashStyle = DashStyle.Dot
-                g.DrawLine(p, startPoint, endPoint)
-            Case CellPrinterBorderLineStyle.Solid
-                p.DashStyle = DashStyle.Solid
-                g.DrawLine(p, startPoint, endPoint)
-            ' The second line is shifted down by twice the width, rounded, but at least 2 pixels.
-            ' For example, width 0.5 gives 2, width 1.5 gives 3, and width 1.25 gives 2, since 2.5
-            ' rounds to even.
-            Case CellPrinterBorderLineStyle._Double
-                p.DashStyle = DashStyle.Solid
-                g.DrawLine(p, startPoint, endPoint)
-                startPoint.Offset(0, CInt(Math.Max(Math.Round(m_width * 2), 2)))
-                endPoint.Offset(0, CInt(Math.Max(Math.Round(m_width * 2), 2)))
-                g.DrawLine(p, startPoint, endPoint)
-        End Select
+            Select Case m_style
+                Case CellPrinterBorderLineStyle.DashDot
+                    p.DashStyle = DashStyle.DashDot
+                    g.DrawLine(p, startPoint, endPoint)
+                Case CellPrinterBorderLineStyle.DashDotDot
+                    p.DashStyle = DashStyle.DashDotDot
+                    g.DrawLine(p, startPoint, endPoint)
+                Case CellPrinterBorderLineStyle.Dashed
+                    p.DashStyle = DashStyle.Dash
+                    g.DrawLine(p, startPoint, endPoint)
+                Case CellPrinterBorderLineStyle.Dotted
+                    p.DashStyle = DashStyle.Dot
+                    g.DrawLine(p, startPoint, endPoint)
+                Case CellPrinterBorderLineStyle.Solid
+                    p.DashStyle = DashStyle.Solid
+                    g.DrawLine(p, startPoint, endPoint)
+                ' The second line is shifted down by twice the width, rounded, but at least 2 pixels.
+                ' For example, width 0.5 gives 2, width 1.5 gives 3, and width 1.25 gives 2, since 2.5
+                ' rounds to even.
+                Case CellPrinterBorderLineStyle._Double
+                    p.DashStyle = DashStyle.Solid
+                    g.DrawLine(p, startPoint, endPoint)
+                    startPoint.Offset(0, CInt(Math.Max(Math.Round(m_width * 2), 2)))
+                    endPoint.Offset(0, CInt(Math.Max(Math.Round(m_width * 2), 2)))
+                    g.DrawLine(p, startPoint, endPoint)
+            End Select
         End Using
     End Sub
 

@@ -193,18 +193,18 @@ Public NotInheritable Class DetailPartRenderer
         Dim one As Integer = rd.Height \ rp.Data.Details.Count
         For Each dp As DetailPartData.DetailPart In rp.Data.Details
             Using sb As New SolidBrush(dp.ラベル色), pn As Pen = TELVOTOR.LanriVik.Control.SuperPen.Create(dp.線幅, dp.線色, dp.線種)
-            rd = rp.Region
-            ' The sample line is centred vertically in its slot and the label beside it is centred
-            ' on the same slot.
-            Dim pl As New Point(rd.Left, CType(current_y + one / 2, Integer))
-            Dim pa As New Point(pl.X + rp.Data.SampleLineWidth, pl.Y)
-            rp.Target.DrawLine(pn, pl.X, pl.Y, pa.X, pa.Y)
+                rd = rp.Region
+                ' The sample line is centred vertically in its slot and the label beside it is centred
+                ' on the same slot.
+                Dim pl As New Point(rd.Left, CType(current_y + one / 2, Integer))
+                Dim pa As New Point(pl.X + rp.Data.SampleLineWidth, pl.Y)
+                rp.Target.DrawLine(pn, pl.X, pl.Y, pa.X, pa.Y)
 
-            Dim sz As SizeF = rp.Target.MeasureString(dp.ラベル, dp.ラベルフォント)
-            Dim tx As Integer = pa.X + rp.Data.XGap
-            Dim ty As Integer = CType(current_y + (one - sz.Height) / 2.0F, Integer)
-            rp.Target.DrawString(dp.ラベル, dp.ラベルフォント, sb, tx, ty)
-            current_y += one
+                Dim sz As SizeF = rp.Target.MeasureString(dp.ラベル, dp.ラベルフォント)
+                Dim tx As Integer = pa.X + rp.Data.XGap
+                Dim ty As Integer = CType(current_y + (one - sz.Height) / 2.0F, Integer)
+                rp.Target.DrawString(dp.ラベル, dp.ラベルフォント, sb, tx, ty)
+                current_y += one
             End Using
         Next
     End Sub
