@@ -16,7 +16,7 @@ Public Class ExtMessageBox
 
 End Class
 
-''' <summary>ExtMessageBox と同じメッセージボックス (007 が使う名前)</summary>
+''' <summary>ExtMessageBox と同じメッセージボックス (TELVOTORLanriVikCommonElTabelle が使う名前)</summary>
 Public Class SuperMessageBox
     Inherits ExtMessageBox
 

@@ -1,5 +1,5 @@
 ' Stand-in for ComponentOne C1Command's docking tabs (C1.Win.C1Command), written from their callers
-' (002 MainForm): a plain TabControl and its pages.
+' (ExecutionManager2013 MainForm): a plain TabControl and its pages.
 Imports System.ComponentModel
 
 Namespace C1.Win.C1Command

@@ -1,4 +1,4 @@
-' Stand-in for ComponentOne C1Excel (C1.C1Excel), written from its callers (002 Print/ExcelAGM.vb,
+' Stand-in for ComponentOne C1Excel (C1.C1Excel), written from its callers (ExecutionManager2013 Print/ExcelAGM.vb,
 ' ExcelAGMForm.vb). The book is kept in memory; Save hands it to NPOI, which writes the .xls
 ' (or .xlsx for FileFormat.OpenXml) with the cells, formulas, styles, merges, print settings and pictures.
 Imports System.IO

@@ -1,4 +1,4 @@
-' Stand-in for ComponentOne C1Ribbon (C1.Win.C1Ribbon), written from its callers (002 MainForm,
+' Stand-in for ComponentOne C1Ribbon (C1.Win.C1Ribbon), written from its callers (ExecutionManager2013 MainForm,
 ' CFSelectFieldForm). The ribbon is a tab strip over a row of group boxes holding plain buttons and
 ' labels; the status bar lays its left and right pane items in one row.
 Imports System.ComponentModel

@@ -1,4 +1,4 @@
-' Stand-in for Excel, the host program, written from its callers (002 ExcelAGMForm.vb: GetObject/
+' Stand-in for Excel, the host program, written from its callers (ExecutionManager2013 ExcelAGMForm.vb: GetObject/
 ' CreateObject("Excel.Application"), late bound). There is no COM under Mono: VB's CreateObject finds
 ' this class by its ProgId among the program's assemblies. It opens a workbook file through NPOI,
 ' shows it (xdg-open, else a line on stderr), sets print title rows and saves them back.

@@ -1,5 +1,5 @@
 ' NC2Device.exe: a stand-in for the NC2 memory-card reader device, written from the program's own
-' protocol code (006 NC2Command; 002 NC2MemoryCard, NC2FormatForm, RS232 forms), not from the device.
+' protocol code (NC2IO NC2Command; ExecutionManager2013 NC2MemoryCard, NC2FormatForm, RS232 forms), not from the device.
 ' It holds the card image it is given (a file; none there = no card inserted), answers each frame
 ' NC2Command sends (STX, letter, hex arguments, CR LF) with ACK/NAK or STX data CR LF, and reads,
 ' writes and clears the image as commanded, saving it back to the file.

@@ -1,4 +1,4 @@
-' Stand-in for ScintillaNET's Scintilla editor, written from its callers (002 TextEditorForErrorForm):
+' Stand-in for ScintillaNET's Scintilla editor, written from its callers (ExecutionManager2013 TextEditorForErrorForm):
 ' a RichTextBox whose markers of symbol Background colour their lines, with an undo of whole edits.
 ' Mono's RichTextBox draws no back colour, so a marked line's text also takes a dark shade of it.
 Imports System.ComponentModel

@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft.VisualBasic.Compatibility.VB6.FileListBox, written from its callers
-' (002 CFSelectSourceForm): a ListBox listing the names of the files in Path that match Pattern.
+' (ExecutionManager2013 CFSelectSourceForm): a ListBox listing the names of the files in Path that match Pattern.
 Imports System.IO
 Imports System.Text.RegularExpressions
 

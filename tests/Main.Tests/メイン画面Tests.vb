@@ -1,4 +1,4 @@
-''' <summary>J2 現場検索、J3 杭一覧の編集と保存、J11 担当者・機種マスター（メイン画面のボタンから）。</summary>
+''' <summary>現場検索、杭一覧の編集と保存、担当者・機種マスター（メイン画面のボタンから）。</summary>
 Public Class メイン画面Tests
     Inherits メイン試験
 

@@ -1,4 +1,4 @@
-''' <summary>J1: App.Main から、DB の用意、確認、メイン画面まで。J17: 閉じると設定を保存する。</summary>
+''' <summary>App.Main から、DB の用意、確認、メイン画面まで。閉じると設定を保存する。</summary>
 Public Class 起動Tests
     Inherits メイン試験
 

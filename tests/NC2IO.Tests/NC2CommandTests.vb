@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports Xunit
 
-''' <summary>J21: 006's NC2Command over NC2Device against the NC2 device stand-in, and the replies it refuses.</summary>
+''' <summary>NC2IO's NC2Command over NC2Device against the NC2 device stand-in, and the replies it refuses.</summary>
 Public Class NC2CommandTests
   Private Const STX As String = ChrW(2)
 

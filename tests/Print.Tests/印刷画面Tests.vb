@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>J14：印刷画面（全部・1本）の帳票の選択、杭の絞り込み、用紙の設定、印刷とプレビューの呼び出し。</summary>
+''' <summary>印刷画面（全部・1本）の帳票の選択、杭の絞り込み、用紙の設定、印刷とプレビューの呼び出し。</summary>
 Public Class 印刷画面Tests
     Inherits 印刷試験
 

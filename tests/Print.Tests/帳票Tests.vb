@@ -3,7 +3,7 @@ Imports TELVOTOR.LanriVik.Printing
 Imports G = ExecutionManager2013.Graph
 Imports P = ExecutionManager2013.Print
 
-''' <summary>J14：帳票ごとの頁割り（杭一覧、グラフ 1頁1杭／複数、区間、階層、多層、日報、総括表）。</summary>
+''' <summary>帳票ごとの頁割り（杭一覧、グラフ 1頁1杭／複数、区間、階層、多層、日報、総括表）。</summary>
 Public Class 帳票Tests
     Inherits 印刷試験
 

@@ -3,7 +3,7 @@ Imports GrapeCity.Win.ElTabelleSheet.Editors
 Imports TELVOTOR.LanriVik.Common.ElTabelle
 Imports Xunit
 
-''' <summary>J22：007 のシート操作（コピー・貼り付け、比較子、行操作、列幅調整）。</summary>
+''' <summary>TELVOTORLanriVikCommonElTabelle のシート操作（コピー・貼り付け、比較子、行操作、列幅調整）。</summary>
 Public Class シートTests
 
     Private Shared Function 列0(ByVal s As Sheet) As String()

@@ -4,7 +4,7 @@ Imports GrapeCity.Win.ElTabelleSheet
 Imports TELVOTOR.LanriVik.Printing
 Imports Xunit
 
-''' <summary>J23：008 の印刷（頁番号、一覧、シートの印刷）。</summary>
+''' <summary>TELVOTORLanriVikPrinting の印刷（頁番号、一覧、シートの印刷）。</summary>
 Public Class 印刷Tests
 
     Private Class 三頁

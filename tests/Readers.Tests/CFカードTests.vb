@@ -1,4 +1,4 @@
-''' <summary>J5: CF カード（LOG の施工データ、SAMP02 の区間データ、SAMP06 の階層データ）の読込。</summary>
+''' <summary>CF カード（LOG の施工データ、SAMP02 の区間データ、SAMP06 の階層データ）の読込。</summary>
 Public Class CFカードTests
     Inherits 読込試験
 

@@ -1,4 +1,4 @@
-''' <summary>J7: GI タッチパネルの現場ファイル（.emdat/.csv）の選択と読込。</summary>
+''' <summary>GI タッチパネルの現場ファイル（.emdat/.csv）の選択と読込。</summary>
 Public Class タッチパネルTests
     Inherits 読込試験
 

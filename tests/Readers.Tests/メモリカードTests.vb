@@ -1,6 +1,6 @@
 Imports NC2IO
 
-''' <summary>J6: RS232 の NC2 機器にあるメモリカードの読込（機器は stubs/NC2Device の代役）。</summary>
+''' <summary>RS232 の NC2 機器にあるメモリカードの読込（機器は stubs/NC2Device の代役）。</summary>
 Public Class メモリカードTests
     Inherits 読込試験
 

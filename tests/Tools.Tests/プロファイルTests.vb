@@ -1,6 +1,6 @@
 Imports GrapeCity.Win.ElTabelleSheet
 
-''' <summary>J19: 004 の frm_Main でプロファイルを編集する（パスワードの後ろの画面）</summary>
+''' <summary>ExecutionManager2013.ProfileEditor の frm_Main でプロファイルを編集する（パスワードの後ろの画面）</summary>
 Public Class プロファイルTests
     Inherits ツール試験
 

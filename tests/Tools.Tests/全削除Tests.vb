@@ -1,4 +1,4 @@
-''' <summary>J18: 003 の Form1 で全データを削除する</summary>
+''' <summary>ExecutionManager2013.DeleteAll の Form1 で全データを削除する</summary>
 Public Class 全削除Tests
     Inherits ツール試験
 
