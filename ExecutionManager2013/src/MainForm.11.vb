@@ -170,8 +170,8 @@ Partial Public Class MainForm
                                 ' Power off and unlock are sent whenever power-on succeeded, also
                                 ' when an exception ends the read.
                             Finally
-                                    NC2Command.CardPowerOff(dev)
-                                    NC2Command.CardUnlock(dev)
+                                NC2Command.CardPowerOff(dev)
+                                NC2Command.CardUnlock(dev)
                             End Try
                         End If
                     End If

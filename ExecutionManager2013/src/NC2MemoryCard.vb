@@ -260,8 +260,8 @@ Public NotInheritable Class NC2MemoryCard
                                 LEDOff(m_device)
                             End If
                         Finally
-                                CardPowerOff(m_device)
-                                CardUnlock(m_device)
+                            CardPowerOff(m_device)
+                            CardUnlock(m_device)
                         End Try
                     End If
                 End If
@@ -396,8 +396,8 @@ Public NotInheritable Class NC2MemoryCard
                                 LEDOff(m_device)
                             End If
                         Finally
-                                CardPowerOff(m_device)
-                                CardUnlock(m_device)
+                            CardPowerOff(m_device)
+                            CardUnlock(m_device)
                         End Try
                     End If
                 End If

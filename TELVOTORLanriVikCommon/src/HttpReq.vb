@@ -300,8 +300,8 @@ Public Class HttpReq
                 resp.Close()
             End Using
         Catch
-                requ.Abort()
-                Throw
+            requ.Abort()
+            Throw
         End Try
 
         If _benchmark Then

@@ -49,7 +49,7 @@ Namespace Graph.OnlySectionData
                 End If
 
             Finally
-                    g.Dispose()
+                g.Dispose()
             End Try
 
 lastprocess:

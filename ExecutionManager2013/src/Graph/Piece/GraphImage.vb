@@ -56,7 +56,7 @@ Public NotInheritable Class GraphImage
             End If
 
         Finally
-                g.Dispose()
+            g.Dispose()
         End Try
 
         Return bmp
