@@ -573,31 +573,27 @@ Public Class CellPrinter
                     Dim outputString As String = Me.parseHeaderText(header.Text)
                     Dim renderSize As SizeF = header.GetRenderSize(g)
                     Dim currentX As Integer = 0
-                    Select Case header.HorzAlign
-                        Case CellPrinterHorzAlign.Left
-                            currentX = marginBounds.Left
-                            Using brush As New SolidBrush(header.ForeColor)
+                    Using brush As New SolidBrush(header.ForeColor)
+                        Select Case header.HorzAlign
+                            Case CellPrinterHorzAlign.Left
+                                currentX = marginBounds.Left
                                 g.DrawString(outputString, header.Font, brush, CType(currentX, Single), CType(currentYLeft, Single))
-                            End Using
-                            currentYLeft = CInt(currentYLeft + renderSize.Height)
-                            Exit Select
-                        Case CellPrinterHorzAlign.Center
-                            ' Centering example: a width of 800 and text 200 wide starts at Left +
-                            ' 300.
-                            currentX = CInt(marginBounds.Left + (marginBounds.Width - renderSize.Width) / 2)
-                            Using brush As New SolidBrush(header.ForeColor)
+                                currentYLeft = CInt(currentYLeft + renderSize.Height)
+                                Exit Select
+                            Case CellPrinterHorzAlign.Center
+                                ' Centering example: a width of 800 and text 200 wide starts at Left +
+                                ' 300.
+                                currentX = CInt(marginBounds.Left + (marginBounds.Width - renderSize.Width) / 2)
                                 g.DrawString(outputString, header.Font, brush, CType(currentX, Single), CType(currentYCenter, Single))
-                            End Using
-                            currentYCenter = CInt(currentYCenter + renderSize.Height)
-                            Exit Select
-                        Case CellPrinterHorzAlign.Right
-                            currentX = CType(marginBounds.Right - renderSize.Width, Integer)
-                            Using brush As New SolidBrush(header.ForeColor)
+                                currentYCenter = CInt(currentYCenter + renderSize.Height)
+                                Exit Select
+                            Case CellPrinterHorzAlign.Right
+                                currentX = CType(marginBounds.Right - renderSize.Width, Integer)
                                 g.DrawString(outputString, header.Font, brush, CType(currentX, Single), CType(currentYRight, Single))
-                            End Using
-                            currentYRight = CInt(currentYRight + renderSize.Height)
-                            Exit Select
-                    End Select
+                                currentYRight = CInt(currentYRight + renderSize.Height)
+                                Exit Select
+                        End Select
+                    End Using
                 Next
             End If
         End If
@@ -612,35 +608,31 @@ Public Class CellPrinter
                 Dim outputString As String = Me.parseHeaderText(footer.Text)
                 Dim renderSize As SizeF = footer.GetRenderSize(g)
                 Dim footerX As Integer = 0
-                Select Case footer.HorzAlign
-                    Case CellPrinterHorzAlign.Left
-                        footerX = marginBounds.Left
+                Using brush As New SolidBrush(footer.ForeColor)
+                    Select Case footer.HorzAlign
+                        Case CellPrinterHorzAlign.Left
+                            footerX = marginBounds.Left
 
-                        Using brush As New SolidBrush(footer.ForeColor)
                             g.DrawString(outputString, footer.Font, brush, CType(footerX, Single), CType(footerYLeft, Single))
-                        End Using
 
-                        footerYLeft = CInt(footerYLeft + renderSize.Height)
-                        Exit Select
-                    Case CellPrinterHorzAlign.Center
-                        footerX = CInt(marginBounds.Left + (marginBounds.Width - renderSize.Width) / 2)
+                            footerYLeft = CInt(footerYLeft + renderSize.Height)
+                            Exit Select
+                        Case CellPrinterHorzAlign.Center
+                            footerX = CInt(marginBounds.Left + (marginBounds.Width - renderSize.Width) / 2)
 
-                        Using brush As New SolidBrush(footer.ForeColor)
                             g.DrawString(outputString, footer.Font, brush, CType(footerX, Single), CType(footerYCenter, Single))
-                        End Using
 
-                        footerYCenter = CInt(footerYCenter + renderSize.Height)
-                        Exit Select
-                    Case CellPrinterHorzAlign.Right
-                        footerX = CType(marginBounds.Right - renderSize.Width, Integer)
+                            footerYCenter = CInt(footerYCenter + renderSize.Height)
+                            Exit Select
+                        Case CellPrinterHorzAlign.Right
+                            footerX = CType(marginBounds.Right - renderSize.Width, Integer)
 
-                        Using brush As New SolidBrush(footer.ForeColor)
                             g.DrawString(outputString, footer.Font, brush, CType(footerX, Single), CType(footerYRight, Single))
-                        End Using
 
-                        footerYRight = CInt(footerYRight + renderSize.Height)
-                        Exit Select
-                End Select
+                            footerYRight = CInt(footerYRight + renderSize.Height)
+                            Exit Select
+                    End Select
+                End Using
             Next
         End If
 
