@@ -24,6 +24,15 @@ Public NotInheritable Class ERRepInterval
             r.Add(False)
         Next
 
+        mark_無効データ(ers, r)
+
+        Return r
+    End Function
+
+    ''' <summary>
+    ''' Marks every row whose 各種フラグ bit2 (無効データ) is set, whatever the rules before it decided.
+    ''' </summary>
+    Private Shared Sub mark_無効データ(ByVal ers As List(Of ExecutionResult), ByVal r As List(Of Boolean))
         For i As Integer = 0 To ers.Count - 1
             Application.DoEvents()
             '各種フラグ　bit2（無効データ）をチェックする
@@ -31,9 +40,7 @@ Public NotInheritable Class ERRepInterval
                 r(i) = True
             End If
         Next
-
-        Return r
-    End Function
+    End Sub
 
     Private Shared Function pass_Interval_柱状(ByVal ers As List(Of ExecutionResult), ByVal prm As Param, ByVal pileid As Integer) As List(Of Boolean)
         Dim ud As UserSetting = UserSetting.GetObject(True)
@@ -168,13 +175,7 @@ Public NotInheritable Class ERRepInterval
             End If
         End If
 
-        '各種フラグ　bit2（無効データ）をチェックする
-        For i As Integer = 0 To ers.Count - 1
-            Application.DoEvents()
-            If (ers(i).各種フラグ And 4) = 4 Then
-                r(i) = True
-            End If
-        Next
+        mark_無効データ(ers, r)
 
 
         Return r
@@ -317,13 +318,7 @@ Public NotInheritable Class ERRepInterval
             End If
         End If
 
-        '各種フラグ　bit2（無効データ）をチェックする
-        For i As Integer = 0 To ers.Count - 1
-            Application.DoEvents()
-            If (ers(i).各種フラグ And 4) = 4 Then
-                r(i) = True
-            End If
-        Next
+        mark_無効データ(ers, r)
 
         Return r
     End Function
