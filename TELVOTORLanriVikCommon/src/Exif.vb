@@ -296,9 +296,9 @@ Public Class Exif
     Public ReadOnly Property Compression() As Int16?
         Get
             If (Me._compression Is Nothing) Then
-                ' The same checked conversion applies to every Int16 getter. A 2-byte tag
-                ' holding 40000 exceeds Int16.MaxValue (32767) and throws OverflowException
-                ' here instead of returning a value.
+                ' The same checked conversion applies to every Int16 getter but ColorSpace. A
+                ' 2-byte tag holding 40000 exceeds Int16.MaxValue (32767) and throws
+                ' OverflowException here instead of returning a value.
                 Me._compression = CType(GetLongValue(Me._image, 259), Int16)
             End If
             Return Me._compression
@@ -517,7 +517,9 @@ Public Class Exif
     Public ReadOnly Property ColorSpace() As Int16?
         Get
             If (Me._colorSpace Is Nothing) Then
-                Me._colorSpace = CType(GetLongValue(Me._image, 40961), Int16)
+                ' The tag is an unsigned 16-bit value. Its bits are kept, so Uncalibrated (65535)
+                ' reads as -1 instead of overflowing Int16.
+                Me._colorSpace = CType(GetLongValue(Me._image, 40961) << 48 >> 48, Int16)
             End If
             Return Me._colorSpace
         End Get
@@ -891,7 +893,8 @@ Public Class Exif
 
     ''' <summary>
     ''' Reads a numeric tag as an unsigned integer chosen by the item's byte length: 2 bytes as
-    ''' UInt16 and 4 bytes as UInt32. An absent tag, a Nothing image, a length no branch
+    ''' UInt16, 4 bytes as UInt32 and 8 bytes (a rational) as UInt64, the numerator in the low
+    ''' half and the denominator in the high half. An absent tag, a Nothing image, a length no branch
     ''' accepts, or any exception all return 0. Callers therefore cannot tell an absent tag from
     ''' a stored zero.
     ''' </summary>
@@ -906,7 +909,7 @@ Public Class Exif
                     result = BitConverter.ToUInt16(value.Value, 0)
                 ElseIf value.Len = 4 Then
                     result = BitConverter.ToUInt32(value.Value, 0)
-                ElseIf value.Len = 6 Then
+                ElseIf value.Len = 8 Then
                     result = CLng(BitConverter.ToUInt64(value.Value, 0))
                 End If
             End If

@@ -5,7 +5,8 @@ Public Class ReaderTests
         w.Write(CUShort(tag)) : w.Write(type) : w.Write(count) : w.Write(value)
     End Sub
 
-    ' A JPEG file with an APP1 Exif segment: IFD0 (Make, Orientation, DateTime, Exif IFD) and the Exif IFD.
+    ' A JPEG file with an APP1 Exif segment: IFD0 (Make, Orientation, DateTime, Exif IFD) and the Exif IFD
+    ' (ExposureTime 1/125, ExifVersion, ComponentsConfiguration, MakerNote, ColorSpace Uncalibrated, PixelXDimension).
     ' Loaded from a file: Mono's libgdiplus reads Exif from files, not from streams.
     Private Shared Function JpegWithExif() As Image
         Dim jpg As New MemoryStream, tiff As New MemoryStream, w As New BinaryWriter(tiff)
@@ -13,10 +14,10 @@ Public Class ReaderTests
             bmp.Save(jpg, Imaging.ImageFormat.Jpeg)
         End Using
         w.Write(Encoding.ASCII.GetBytes("II*" & vbNullChar)) : w.Write(8) : w.Write(4S)
-        Entry(w, 271, 2, 5, 116) : Entry(w, 274, 3, 1, 6) : Entry(w, 306, 2, 20, 121) : Entry(w, 34665, 4, 1, 62)
-        w.Write(0) : w.Write(4S)
-        Entry(w, 36864, 7, 4, &H30333230) : Entry(w, 37121, 7, 4, &H30201) : Entry(w, 37500, 7, 4, &H45544F4E) : Entry(w, 40962, 4, 1, 8)
-        w.Write(0) : w.Write(Encoding.ASCII.GetBytes("TELV" & vbNullChar & "2020:01:02 03:04:05" & vbNullChar))
+        Entry(w, 271, 2, 5, 148) : Entry(w, 274, 3, 1, 6) : Entry(w, 306, 2, 20, 153) : Entry(w, 34665, 4, 1, 62)
+        w.Write(0) : w.Write(6S) : Entry(w, 33434, 5, 1, 140)
+        Entry(w, 36864, 7, 4, &H30333230) : Entry(w, 37121, 7, 4, &H30201) : Entry(w, 37500, 7, 4, &H45544F4E) : Entry(w, 40961, 3, 1, 65535) : Entry(w, 40962, 4, 1, 8)
+        w.Write(0) : w.Write(1) : w.Write(125) : w.Write(Encoding.ASCII.GetBytes("TELV" & vbNullChar & "2020:01:02 03:04:05" & vbNullChar))
         Dim len = 8 + tiff.Length, j = jpg.ToArray()
         Dim app1 = {&HFF, &HE1, len >> 8, len And &HFF}.Select(Function(b) CByte(b)).Concat(Encoding.ASCII.GetBytes("Exif" & vbNullChar & vbNullChar)).Concat(tiff.ToArray())
         Dim f = Path.GetTempFileName() & ".jpg"
@@ -33,6 +34,8 @@ Public Class ReaderTests
         Assert.Equal("0230", x.ExifVersion)
         Assert.Equal(8, x.PixelXDimension.Value)
         Assert.Equal("NOTE", x.MakerNote)
+        Assert.Equal(-1S, x.ColorSpace.Value)
+        Assert.Equal(125L << 32 Or 1L, x.ExposureTime.Value)
         Assert.Null(x.Model)
     End Sub
 
