@@ -52,7 +52,7 @@ Public MustInherit Class XmlFile
                         fld.SetValue(Me, Color.FromArgb(Integer.Parse(val)))
                     ElseIf fld.FieldType Is GetType(Font) Then
                         fld.SetValue(Me, FontSerializer.StringToFont(val))
-                    ElseIf fld.FieldType Is GetType(Array) Then
+                    ElseIf fld.FieldType Is GetType(Array) OrElse fld.FieldType Is GetType(String()) Then
                         fld.SetValue(Me, val.Split(","))
                     ElseIf fld.FieldType Is GetType(String) Then
                         fld.SetValue(Me, val)
@@ -86,7 +86,7 @@ Public MustInherit Class XmlFile
                 dic.Add(fld.Name, FontSerializer.FontToString(fld.GetValue(Me)))
             ElseIf fld.FieldType Is GetType(String) Then
                 dic.Add(fld.Name, fld.GetValue(Me).ToString)
-            ElseIf fld.FieldType Is GetType(Array) Then
+            ElseIf fld.FieldType Is GetType(Array) OrElse fld.FieldType Is GetType(String()) Then
                 Dim a As Array = fld.GetValue(Me)
                 Dim sb As New Text.StringBuilder
                 For Each val As Object In a

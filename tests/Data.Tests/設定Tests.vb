@@ -21,6 +21,23 @@ Public Class 設定Tests
         Assert.Equal({"/media/cf", s.SQLite_Datasource, "2.75"}, {r.CF読込先, r.SQLite_Datasource, r.読込_除外深度_終了.ToString()})
     End Sub
 
+    Private Class 文字列配列設定
+        Inherits XmlFile
+        Public 号棟() As String = {"A", "B"}
+        Public Sub New()
+            MyBase.New("Test", "Test.xml", "")
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub 文字列配列の項目も保存して読むと戻る()
+        Dim fn As String = Path.Combine(作業, "Test.xml")
+        Assert.True(New 文字列配列設定 With {.号棟 = {"1", "2", "3"}}.Save(fn))
+        Dim r As New 文字列配列設定
+        Assert.True(r.Load(fn))
+        Assert.Equal({"1", "2", "3"}, r.号棟)
+    End Sub
+
     <Fact>
     Public Sub DBが無ければテンプレートから作り既定の場所はDBSetting_xmlに従う()
         Dim us As New UserSetting
