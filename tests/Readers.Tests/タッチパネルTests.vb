@@ -30,6 +30,7 @@ Public Class タッチパネルTests
         TELVOTOR.LanriVik.Common.GZip.Compress(b, Path.Combine(作業, "tp/B.emdat"))
         書く("tp/memo.txt", "x")
         us.CF新タッチパネル読込先 = Path.Combine(作業, "tp")
+        Dim 開始 As DateTime = DateTime.Now.AddSeconds(-1)
 
         Using frm As New CFSelectFieldForm
             frm.Show()
@@ -39,6 +40,8 @@ Public Class タッチパネルTests
             sht.ActivePosition = New GrapeCity.Win.ElTabelleSheet.Position(0, 1)
             Assert.Equal("B.emdat", frm.GetValue())
         End Using
+        ' The copy of B decompressed for the check is not left in the temp folder.
+        Assert.DoesNotContain(Directory.GetFiles(Path.GetTempPath(), "*.tmp"), Function(f) File.GetLastWriteTime(f) >= 開始 AndAlso File.ReadAllBytes(f).SequenceEqual(File.ReadAllBytes(b)))
 
         Dim cf As GiTouchPanelFile = 読む(a, GiTouchPanelFile.ReadResult.問題なし)
         Assert.False(cf.WithElectricCurrent)
